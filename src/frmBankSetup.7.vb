@@ -1,0 +1,252 @@
+Imports System.IO
+Imports Microsoft.Win32
+
+Partial Public Class frmBankSetup
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Every string value in this form's SQL is wrapped in Chr(34), so double quotes are the only
+    ''' character doubled here.
+    ''' </summary>
+    Private Function SqlText(ByVal Value As String) As String
+        'Doubles the quotes so the value stays inside its quoted literal
+        Return Replace(Value, Chr(34), Chr(34) & Chr(34))
+    End Function
+
+    ''' <summary>
+    ''' Overwrites every column of the row whose ID is BankID. BankAdd and Notes are always saved as
+    ''' empty strings.
+    ''' </summary>
+    Private Sub SaveBank()
+        On Error GoTo ErrorHandle
+        Dim MySQL As String
+
+        Me.Cursor = Cursors.WaitCursor
+
+        ' Must run before the statement is built, because it can move ImagePath to the copy in the
+        ' data folder, and ChequeImgPath has to store that new path.
+        CheckSaveImage()
+
+        ' Left and Width pass 0 and Top passes 1 to fPixelsToTwips. The eight date boxes share one
+        ' font, taken from Labels(5).
+        MySQL = "UPDATE BankDetails " & _
+                "SET BankName = " & Chr(34) & SqlText(txtBankName.Text) & Chr(34) & _
+                ", BankCode = " & Chr(34) & SqlText(txtBankCode.Text) & Chr(34) & _
+                ", AccNo = " & Chr(34) & SqlText(txtAccNo.Text) & Chr(34) & _
+                ", Branch = " & Chr(34) & SqlText(txtBranch.Text) & Chr(34) & _
+                ", BankAdd = " & Chr(34) & Chr(34) & _
+                ", ChequeRunNo = " & Chr(34) & SqlText(txtChequeNo.Text) & Chr(34) & _
+                ", Notes = " & Chr(34) & Chr(34) & _
+                ", AmountLanguage = " & Chr(34) & SqlText(cboLanguage.Text) & Chr(34) & _
+                ", ChequeImgPath = " & Chr(34) & SqlText(ImagePath) & Chr(34) & _
+                ", PrinterName = " & Chr(34) & SqlText(cboPrinterName.Text) & Chr(34) & _
+                ", Orientation = " & ChequeOrientation & _
+                ", ChequeWidth = " & ChequeWidth & _
+                ", ChequeHeight = " & ChequeHeight & _
+                ", ChequeTop = " & ChequeTop & _
+                ", ChequeLeft = " & ChequeLeft & _
+                ", DateType = " & cboDateType.SelectedIndex & _
+                ", DateLeft = " & fPixelsToTwips(Labels(0).Left, 0, Me) & _
+                ", DateTop = " & fPixelsToTwips(Labels(0).Top, 1, Me) & _
+                ", DateWidth = " & fPixelsToTwips(Labels(0).Width, 0, Me) & _
+                ", DateFont = " & Chr(34) & Labels(0).Font.Name & Chr(34) & _
+                ", DateFontSize = " & Labels(0).Font.Size & _
+                ", DateFontStyle = " & Labels(0).Font.Style & _
+                ", RecipientLeft = " & fPixelsToTwips(Labels(1).Left, 0, Me) & _
+                ", RecipientTop = " & fPixelsToTwips(Labels(1).Top, 1, Me) & _
+                ", RecipientWidth = " & fPixelsToTwips(Labels(1).Width, 0, Me) & _
+                ", RecipientFont = " & Chr(34) & Labels(1).Font.Name & Chr(34) & _
+                ", RecipientFontSize = " & Labels(1).Font.Size & _
+                ", RecipientFontStyle = " & Labels(1).Font.Style & _
+                ", AmountLeft = " & fPixelsToTwips(Labels(2).Left, 0, Me) & _
+                ", AmountTop = " & fPixelsToTwips(Labels(2).Top, 1, Me) & _
+                ", AmountWidth = " & fPixelsToTwips(Labels(2).Width, 0, Me) & _
+                ", AmountFont = " & Chr(34) & Labels(2).Font.Name & Chr(34) & _
+                ", AmountFontsize = " & Labels(2).Font.Size & _
+                ", AmountFontStyle = " & Labels(2).Font.Style & _
+                ", Word1Left = " & fPixelsToTwips(Labels(3).Left, 0, Me) & _
+                ", Word1Top = " & fPixelsToTwips(Labels(3).Top, 1, Me) & _
+                ", Word1Width = " & fPixelsToTwips(Labels(3).Width, 0, Me) & _
+                ", Word1Font = " & Chr(34) & Labels(3).Font.Name & Chr(34) & _
+                ", Word1FontSize = " & Labels(3).Font.Size & _
+                ", Word1FontStyle = " & Labels(3).Font.Style & _
+                ", Word2Left = " & fPixelsToTwips(Labels(4).Left, 0, Me) & _
+                ", Word2Top = " & fPixelsToTwips(Labels(4).Top, 1, Me) & _
+                ", Word2Width = " & fPixelsToTwips(Labels(4).Width, 0, Me) & _
+                ", Word2Font = " & Chr(34) & Labels(4).Font.Name & Chr(34) & _
+                ", Word2FontSize = " & Labels(4).Font.Size & _
+                ", Word2FontStyle = " & Labels(4).Font.Style & _
+                ", SDateD1Left = " & fPixelsToTwips(Labels(5).Left, 0, Me) & _
+                ", SDateD1Top = " & fPixelsToTwips(Labels(5).Top, 1, Me) & _
+                ", SDateD1Width = " & fPixelsToTwips(Labels(5).Width, 0, Me) & _
+                ", SDateD2Left = " & fPixelsToTwips(Labels(6).Left, 0, Me) & _
+                ", SDateD2Top = " & fPixelsToTwips(Labels(6).Top, 1, Me) & _
+                ", SDateD2Width = " & fPixelsToTwips(Labels(6).Width, 0, Me) & _
+                ", SDateM1Left = " & fPixelsToTwips(Labels(7).Left, 0, Me) & _
+                ", SDateM1Top = " & fPixelsToTwips(Labels(7).Top, 1, Me) & _
+                ", SDateM1Width = " & fPixelsToTwips(Labels(7).Width, 0, Me) & _
+                ", SDateM2Left = " & fPixelsToTwips(Labels(8).Left, 0, Me) & _
+                ", SDateM2Top = " & fPixelsToTwips(Labels(8).Top, 1, Me) & _
+                ", SDateM2Width = " & fPixelsToTwips(Labels(8).Width, 0, Me) & _
+                ", SDateY1Left = " & fPixelsToTwips(Labels(9).Left, 0, Me) & _
+                ", SDateY1Top = " & fPixelsToTwips(Labels(9).Top, 1, Me) & _
+                ", SDateY1Width = " & fPixelsToTwips(Labels(9).Width, 0, Me) & _
+                ", SDateY2Left = " & fPixelsToTwips(Labels(10).Left, 0, Me) & _
+                ", SDateY2Top = " & fPixelsToTwips(Labels(10).Top, 1, Me) & _
+                ", SDateY2Width = " & fPixelsToTwips(Labels(10).Width, 0, Me) & _
+                ", SDateY3Left = " & fPixelsToTwips(Labels(11).Left, 0, Me) & _
+                ", SDateY3Top = " & fPixelsToTwips(Labels(11).Top, 1, Me) & _
+                ", SDateY3Width = " & fPixelsToTwips(Labels(11).Width, 0, Me) & _
+                ", SDateY4Left = " & fPixelsToTwips(Labels(12).Left, 0, Me) & _
+                ", SDateY4Top = " & fPixelsToTwips(Labels(12).Top, 1, Me) & _
+                ", SDateY4Width = " & fPixelsToTwips(Labels(12).Width, 0, Me) & _
+                ", SDateFont = " & Chr(34) & Labels(5).Font.Name & Chr(34) & _
+                ", SDateFontSize = " & Labels(5).Font.Size & _
+                ", SDateFontStyle = " & Labels(5).Font.Style & _
+                ", PrintMemo = " & chkPrintMemo.Checked & _
+                ", MemoLeft = " & fPixelsToTwips(Labels(13).Left, 0, Me) & _
+                ", MemoTop = " & fPixelsToTwips(Labels(13).Top, 1, Me) & _
+                ", MemoWidth = " & fPixelsToTwips(Labels(13).Width, 0, Me) & _
+                ", MemoFont = " & Chr(34) & Labels(13).Font.Name & Chr(34) & _
+                ", MemoFontSize = " & Labels(13).Font.Size & _
+                ", MemoFontStyle = " & Labels(13).Font.Style & _
+                ", SecureStyle = " & cboSecureStyle.SelectedIndex & _
+                ", SecureChar = " & Chr(34) & SqlText(txtSecureChar.Text) & Chr(34) & _
+                ", PrinterPaperSource = " & Chr(34) & SqlText(cboPaperSource.Text) & Chr(34) & _
+                ", PrinterPaperSize = " & Chr(34) & SqlText(PaperSize) & Chr(34) & _
+                " WHERE ID = " & BankID
+
+        ChequeDB.BeginTrans()
+        ChequeDB.Execute(MySQL)
+        ChequeDB.CommitTrans()
+
+        MySQL = Nothing
+        Me.Cursor = Cursors.Default
+        Exit Sub
+
+ErrorHandle:
+        MsgBox("Error #: " & Err.Number.ToString & ControlChars.CrLf & "Error Desc: " & Err.Description & ControlChars.CrLf & "Save Bank", MsgBoxStyle.Exclamation)
+    End Sub
+
+    ''' <summary>
+    ''' Returns False on the first empty required field, on a duplicate code, or when neither add
+    ''' nor edit mode is active. The add or edit mode is read from which cancel button is visible.
+    ''' </summary>
+    Private Function SavingBank() As Boolean
+        'Function uses to save or add new bank
+
+        Dim rs As ADODB.Recordset 'To search the bank
+
+        Me.Cursor = Cursors.WaitCursor
+
+        If txtBankName.Text = "" Then
+            MsgBox("No empty Bank Name is allowed.", MsgBoxStyle.Exclamation, "Data validation")
+            TabControl1.SelectTab("TabPage1")
+            txtBankName.Focus()
+            SavingBank = False
+        ElseIf txtBankCode.Text = "" Then
+            MsgBox("No empty Bank Code is allowed.", MsgBoxStyle.Exclamation, "Data validation")
+            TabControl1.SelectTab("TabPage1")
+            txtBankCode.Focus()
+            SavingBank = False
+        ElseIf txtChequeNo.Text = "" Then
+            MsgBox("No empty Cheque number is allowed.", MsgBoxStyle.Exclamation, "Data validation")
+            TabControl1.SelectTab("TabPage1")
+            txtChequeNo.Focus()
+            SavingBank = False
+        ElseIf btnAddCancel.Visible = True Then 'In add mode
+            rs = New ADODB.Recordset
+            With rs 'Search to make sure no duplication occur
+                ' Only add mode runs this check. A new code is saved only if no existing row has
+                ' exactly this code.
+                .Open("SELECT * FROM BankDetails WHERE BankCode = " & Chr(34) & SqlText(txtBankCode.Text) & Chr(34), ChequeDB, ADODB.CursorTypeEnum.adOpenStatic)
+                If .EOF = True Then 'no duplication, save the record
+                    AddNewBank()
+                    txtBankCode.Enabled = True 'enable text box
+
+                    btnAdd.Visible = True 'Visible add button
+                    btnAddCancel.Visible = False 'Hide cancel button
+
+                    btnEdit.Enabled = True 'Enable edit button
+                    btnEditWizard.Enabled = True
+                    EnabledEdit(False) 'Disable Group box for edit Bank Setup
+                    OffPicHandle()
+
+                    ' Items.Count is read before the list reloads, so it is one past the last
+                    ' entry that was there before.
+                    RefreshBanksCombo(cboBanks.Items.Count)
+
+                    SavingBank = True 'Action return value
+                    MakeChanges = True 'Form been modified
+                Else ' duplication
+                    MsgBox("Bank Code already exist. Please re-type again.", MsgBoxStyle.Exclamation, "Duplication of Bank Code Error")
+                    txtBankCode.Focus()
+                    SavingBank = False 'Action return value
+                End If
+            End With
+            rs = Nothing
+        ElseIf btnEditCancel.Visible = True Then
+            SaveBank() 'Save the bank
+
+            btnAdd.Enabled = True
+            btnEdit.Visible = True
+            btnEditWizard.Enabled = True
+            btnEditCancel.Visible = False
+            EnabledEdit(False)
+            OffPicHandle()
+
+            'Call up the bank combo
+            'This will also update the bank into the system
+            RefreshBanksCombo(cboBanks.SelectedIndex)
+
+            SavingBank = True
+            MakeChanges = True
+        End If
+        Me.Cursor = Cursors.Default
+
+        Exit Function
+    End Function
+
+    Private Sub CheckSaveImage()
+        'This function uses to check image with the stored image and do the saving
+        Dim StorePath As String
+        Dim RegKey As RegistryKey
+
+        ' If the key or its DataDir value is missing, images go under the program's startup
+        ' folder.
+        RegKey = My.Computer.Registry.CurrentUser.OpenSubKey("Software\\calriLix\\ezyCheque Lite Edition\\Settings")
+        If RegKey Is Nothing Then
+            StorePath = System.Windows.Forms.Application.StartupPath
+        Else
+            StorePath = RegKey.GetValue("DataDir", System.Windows.Forms.Application.StartupPath)
+        End If
+
+        ' ImagePath is the copy kept in the data folder and ImagePathTemp is the image now chosen.
+        ' Nothing happens when they are the same.
+        If ImagePath <> ImagePathTemp Then ' images not same then do checking
+            If ImagePath <> "" Then
+                If File.Exists(ImagePath) Then ' if image path exist delete it
+                    ' The old copy is removed first, so a bank whose new image has a different
+                    ' extension does not keep a stale file.
+                    File.Delete(ImagePath)
+                End If
+            End If
+
+            If ImagePathTemp <> "" Then ' save the new image
+                If Not Directory.Exists(StorePath & "\CheqImg") Then 'check directory exist if no create one
+                    Directory.CreateDirectory(StorePath & "\CheqImg")
+                End If
+                ' The copy is named after the bank code plus the chosen file's extension. For
+                ' example, code ABC and C:\scans\chq.png give StorePath\CheqImg\ABC.png.
+                ImagePath = StorePath & "\CheqImg\" & txtBankCode.Text & Path.GetExtension(ImagePathTemp)
+                ' A chosen file that is already in CheqImg is not copied onto itself.
+                If Path.GetDirectoryName(ImagePathTemp) <> StorePath & "\CheqImg" Then
+                    ' Overwrite is on, so an existing file with the same name is replaced.
+                    File.Copy(ImagePathTemp, ImagePath, True)
+                End If
+            Else
+                File.Delete(ImagePath)
+            End If
+        End If
+    End Sub
+End Class

@@ -1,0 +1,69 @@
+Partial Class frmBankSetupWizard
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents panBanner As System.Windows.Forms.Panel
+    Friend WithEvents picPanImage As System.Windows.Forms.PictureBox
+    Friend WithEvents lblDescription As System.Windows.Forms.Label
+    Friend WithEvents picInformation As System.Windows.Forms.PictureBox
+    Friend WithEvents lblTitle As System.Windows.Forms.Label
+    Friend WithEvents btnCancel As System.Windows.Forms.Button
+    Friend WithEvents btnFinish As System.Windows.Forms.Button
+    Friend WithEvents btnNext As System.Windows.Forms.Button
+    Friend WithEvents btnPrevious As System.Windows.Forms.Button
+    Friend WithEvents panButton As System.Windows.Forms.Panel
+    Friend WithEvents panBottom As System.Windows.Forms.Panel
+    Friend WithEvents panMiddle As System.Windows.Forms.Panel
+
+    Friend WithEvents panBBorder As System.Windows.Forms.GroupBox
+    Friend WithEvents pan1IntroInfo As System.Windows.Forms.Panel
+    Friend WithEvents lblIntroDescription As System.Windows.Forms.Label
+    Friend WithEvents gbBanksDetail As System.Windows.Forms.GroupBox
+    Friend WithEvents txtBranch As System.Windows.Forms.TextBox
+    Friend WithEvents lblBranch As System.Windows.Forms.Label
+    Friend WithEvents txtChequeNo As System.Windows.Forms.TextBox
+    Friend WithEvents lblCurrChequeNo As System.Windows.Forms.Label
+    Friend WithEvents txtAccNo As System.Windows.Forms.TextBox
+    Friend WithEvents lblAccNo As System.Windows.Forms.Label
+    Friend WithEvents txtBankCode As System.Windows.Forms.TextBox
+    Friend WithEvents lblBankCode As System.Windows.Forms.Label
+    Friend WithEvents txtBankName As System.Windows.Forms.TextBox
+    Friend WithEvents lblBankName As System.Windows.Forms.Label
+    Friend WithEvents pan4PrintLoc As System.Windows.Forms.Panel
+    Friend WithEvents pan3AdjustFields As System.Windows.Forms.Panel
+
+    Friend WithEvents pan2Select As System.Windows.Forms.Panel
+    Friend WithEvents gb2Manual As System.Windows.Forms.GroupBox
+    Friend WithEvents gb2Template As System.Windows.Forms.GroupBox
+    Friend WithEvents radio2SelectManual As System.Windows.Forms.RadioButton
+    Friend WithEvents radio2SelectTemplate As System.Windows.Forms.RadioButton
+    Friend WithEvents lbl2Title As System.Windows.Forms.Label
+    Friend WithEvents lbTemplateFile As System.Windows.Forms.ListBox
+    Friend WithEvents gbChequeSize As System.Windows.Forms.GroupBox
+    Friend WithEvents txtChequeWidth As System.Windows.Forms.NumericUpDown
+    Friend WithEvents txtChequeHeight As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblMeasure2 As System.Windows.Forms.Label
+    Friend WithEvents lblMeasure1 As System.Windows.Forms.Label
+    Friend WithEvents lblChequeWidth As System.Windows.Forms.Label
+    Friend WithEvents lblChequeHeight As System.Windows.Forms.Label
+    Friend WithEvents cboDateType As System.Windows.Forms.ComboBox
+    Friend WithEvents lblDateType As System.Windows.Forms.Label
+    Friend WithEvents gbMeasurement As System.Windows.Forms.GroupBox
+    Friend WithEvents radioInches As System.Windows.Forms.RadioButton
+    Friend WithEvents radioCM As System.Windows.Forms.RadioButton
+    Friend WithEvents lbl4Title As System.Windows.Forms.Label
+    Friend WithEvents btnPrintSample As System.Windows.Forms.Button
+    Friend WithEvents panNotes As System.Windows.Forms.Panel
+    Friend WithEvents lblNotes As System.Windows.Forms.Label
+    Friend WithEvents gbAlign As System.Windows.Forms.GroupBox
+    Friend WithEvents btnBottomRight As System.Windows.Forms.Button
+    Friend WithEvents btnBottomMiddle As System.Windows.Forms.Button
+    Friend WithEvents btnBottomLeft As System.Windows.Forms.Button
+    Friend WithEvents btnMiddleRight As System.Windows.Forms.Button
+    Friend WithEvents btnMiddleLeft As System.Windows.Forms.Button
+    Friend WithEvents btnTopRight As System.Windows.Forms.Button
+    Friend WithEvents btnTopMiddle As System.Windows.Forms.Button
+    Friend WithEvents btnTopLeft As System.Windows.Forms.Button
+    Friend WithEvents panPreview As System.Windows.Forms.Panel
+    Friend WithEvents picPaper As System.Windows.Forms.Panel
+    Friend WithEvents lblCheque As System.Windows.Forms.Label
+End Class
