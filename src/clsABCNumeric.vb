@@ -256,17 +256,17 @@ Public Class HardwareFingerprint
         Return result
     End Function
 
-    Private Function diskId() As String
+    Public Function diskId() As String
         Dim id1 As String() = {"Model", "Signature", "TotalHeads", "Manufacturer"}
         Return identifier("Win32_DiskDrive", id1)
     End Function
 
-    Private Function baseId() As String
+    Public Function baseId() As String
         Dim id1 As String() = {"Manufacturer", "Model", "SerialNumber", "Name"}
         Return identifier("Win32_BaseBoard", id1)
     End Function
 
-    Private Function cpuId() As String
+    Public Function cpuId() As String
         'Uses first CPU identifier available in order of preference
         'Don't get all identifiers, as it is very time consuming
         Dim result As String = identifier("Win32_Processor", "UniqueId")
@@ -283,17 +283,17 @@ Public Class HardwareFingerprint
         Return result
     End Function
 
-    Private Function biosId() As String
+    Public Function biosId() As String
         Dim id1 As String() = {"Manufacturer", "SMBIOSBIOSVersion", "IdentificationCode", "SerialNumber", "ReleaseDate", "Version"}
         Return identifier("Win32_BIOS", id1)
     End Function
 
-    Private Function videoId() As String
+    Public Function videoId() As String
         Dim id1 As String() = {"DriverVersion", "Name"}
         Return identifier("Win32_VideoController", id1)
     End Function
 
-    Private Function macId() As String
+    Public Function macId() As String
         Return identifier("Win32_NetworkAdapterConfiguration", "MACAddress", "IPEnabled")
     End Function
 

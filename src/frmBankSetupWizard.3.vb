@@ -583,7 +583,7 @@ L0:
         ' vertpos.
         vertpos = cheque_height + Vert_StartBookMeasure
 
-        If frmMain.chequeMeasurement = e_MeasurementOption.eCM Then
+        If frmMain.chequeMeasurement = eMeasure.Centimeter Then
             ' 567 twips is one centimetre (1440 / 2.54). With 10 markers each tick is 1 mm; in
             ' inch mode, 1440 twips over 20 markers puts a tick every 0.05 inch.
             MeasureScreenVerticalCM = mGraphic.fTwipsToPrinter(567)

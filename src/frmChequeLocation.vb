@@ -8,25 +8,25 @@ Public Class frmChequeLocation
         cboPaperSize.Items.Add("Cheque Size")
         ' Setting Text on a DropDownList selects the matching item. If the stored value matches
         ' neither item, SelectedIndex stays -1 and the preview keeps its designer size.
-        cboPaperSize.Text = frmBankSetup.PaperSize()
+        cboPaperSize.Text = frmBankSetup.PaperSize
 
-        If frmBankSetup.ChequeOrientation() = PageOrientation.Landscape Then
+        If frmBankSetup.ChequeOrientation = PageOrientation.Landscape Then
             radioLandscape.Checked = True
         Else : radioPortrait.Checked = True
         End If
 
         ShowChequeOrientation()
 
-        If frmMain.chequeMeasurement = ChequeMeasurement.CM Then
+        If frmMain.chequeMeasurement = eMeasure.Centimeter Then
             ' Both units give the same preview size, because the size comes from twips and only
             ' the labels differ.
-            lblCheque.Width = mGraphic.fTwipsToPixels((frmBankSetup.ChequeWidth()), False, Me) / 10
-            lblCheque.Height = mGraphic.fTwipsToPixels((frmBankSetup.ChequeHeight()), False, Me) / 10
+            lblCheque.Width = mGraphic.fTwipsToPixels((frmBankSetup.ChequeWidth), False, Me) / 10
+            lblCheque.Height = mGraphic.fTwipsToPixels((frmBankSetup.ChequeHeight), False, Me) / 10
             lblMeasure1.Text = "CM"
             lblMeasure2.Text = "CM"
         Else
-            lblCheque.Width = mGraphic.fTwipsToPixels((frmBankSetup.ChequeWidth()), False, Me) / 10
-            lblCheque.Height = mGraphic.fTwipsToPixels((frmBankSetup.ChequeHeight()), False, Me) / 10
+            lblCheque.Width = mGraphic.fTwipsToPixels((frmBankSetup.ChequeWidth), False, Me) / 10
+            lblCheque.Height = mGraphic.fTwipsToPixels((frmBankSetup.ChequeHeight), False, Me) / 10
 
             lblMeasure1.Text = "Inches"
             lblMeasure2.Text = "Inches"
@@ -34,8 +34,8 @@ Public Class frmChequeLocation
 
         ' This runs after the orientation and paper size are set, because those handlers reset Top
         ' to 0 and would overwrite the stored value.
-        InsertTop(mGraphic.fTwipsToPixels((frmBankSetup.ChequeTop), Layout.Vertical, Me))
-        InsertLeft(mGraphic.fTwipsToPixels((frmBankSetup.ChequeLeft), Layout.Horizontal, Me))
+        InsertTop(mGraphic.fTwipsToPixels((frmBankSetup.ChequeTop), e_Vertical, Me))
+        InsertLeft(mGraphic.fTwipsToPixels((frmBankSetup.ChequeLeft), e_Horizontal, Me))
 
     End Sub
 
@@ -55,7 +55,7 @@ Public Class frmChequeLocation
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
 
-        If frmMain.chequeMeasurement = ChequeMeasurement.CM Then
+        If frmMain.chequeMeasurement = eMeasure.Centimeter Then
             ' Stored in twips, 567 per cm. 2.00 cm gives 1134. CLng rounds to the nearest twip.
             frmBankSetup.ChequeTop = CLng(txtTop.Value * 567)
             frmBankSetup.ChequeLeft = CLng(txtLeft.Value * 567)
@@ -66,9 +66,9 @@ Public Class frmChequeLocation
         End If
 
         If radioLandscape.Checked Then
-            frmBankSetup.ChequeOrientation() = PageOrientation.Landscape
+            frmBankSetup.ChequeOrientation = PageOrientation.Landscape
         Else
-            frmBankSetup.ChequeOrientation() = PageOrientation.Portrait
+            frmBankSetup.ChequeOrientation = PageOrientation.Portrait
         End If
 
         frmBankSetup.PaperSize = cboPaperSize.Text()
@@ -83,12 +83,12 @@ Public Class frmChequeLocation
     End Sub
 
     Private Sub txtTop_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTop.ValueChanged
-        If frmMain.chequeMeasurement = ChequeMeasurement.CM Then
+        If frmMain.chequeMeasurement = eMeasure.Centimeter Then
             ' Same one-tenth scale as the preview sheet, so the cheque box moves with the spin
             ' value.
-            lblCheque.Top = mGraphic.fTwipsToPixels(CLng(txtTop.Value * 567), Layout.Horizontal, Me) / 10
+            lblCheque.Top = mGraphic.fTwipsToPixels(CLng(txtTop.Value * 567), e_Horizontal, Me) / 10
         Else
-            lblCheque.Top = mGraphic.fTwipsToPixels(CLng(txtTop.Value * 1440), Layout.Horizontal, Me) / 10
+            lblCheque.Top = mGraphic.fTwipsToPixels(CLng(txtTop.Value * 1440), e_Horizontal, Me) / 10
         End If
 
 
@@ -96,10 +96,10 @@ Public Class frmChequeLocation
 
 
     Private Sub txtLeft_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLeft.ValueChanged
-        If frmMain.chequeMeasurement = ChequeMeasurement.CM Then
-            lblCheque.Left = mGraphic.fTwipsToPixels(CLng(txtLeft.Value * 567), Layout.Horizontal, Me) / 10
+        If frmMain.chequeMeasurement = eMeasure.Centimeter Then
+            lblCheque.Left = mGraphic.fTwipsToPixels(CLng(txtLeft.Value * 567), e_Horizontal, Me) / 10
         Else
-            lblCheque.Left = mGraphic.fTwipsToPixels(CLng(txtLeft.Value * 1440), Layout.Horizontal, Me) / 10
+            lblCheque.Left = mGraphic.fTwipsToPixels(CLng(txtLeft.Value * 1440), e_Horizontal, Me) / 10
         End If
 
     End Sub
@@ -198,8 +198,8 @@ L0:
         For i = 0 To 12
             ' PrintPage overwrites each label's Top and Left with printer units plus the offset
             ' from txtTop and txtLeft, so the caller saves and restores them around Print().
-            frmBankSetup.Labels(i).Top = mGraphic.fTwipsToPrinter(CLng(mGraphic.fPixelsToTwips(frmBankSetup.Labels(i).Top, Layout.Vertical, frmBankSetup) + (txtTop.Value * mGraphic.MScale)))
-            frmBankSetup.Labels(i).Left = mGraphic.fTwipsToPrinter(CLng(mGraphic.fPixelsToTwips(frmBankSetup.Labels(i).Left, Layout.Horizontal, frmBankSetup) + (txtLeft.Value * mGraphic.MScale)))
+            frmBankSetup.Labels(i).Top = mGraphic.fTwipsToPrinter(CLng(mGraphic.fPixelsToTwips(frmBankSetup.Labels(i).Top, e_Vertical, frmBankSetup) + (txtTop.Value * mGraphic.MScale)))
+            frmBankSetup.Labels(i).Left = mGraphic.fTwipsToPrinter(CLng(mGraphic.fPixelsToTwips(frmBankSetup.Labels(i).Left, e_Horizontal, frmBankSetup) + (txtLeft.Value * mGraphic.MScale)))
         Next
 
         'Sends instructions for printing
@@ -257,7 +257,7 @@ L0:
     ''' twips) or inches (1440 twips), shown to two decimals to match DecimalPlaces = 2.
     ''' </summary>
     Private Sub InsertTop(ByVal lTop As Int64)
-        If frmMain.chequeMeasurement = ChequeMeasurement.CM Then
+        If frmMain.chequeMeasurement = eMeasure.Centimeter Then
             txtTop.Text = Format(((mGraphic.fPixelsToTwips(lTop, 1, Me)) / 567), "0.00")
         Else
             txtTop.Text = Format(((mGraphic.fPixelsToTwips(lTop, 1, Me)) / 1440), "0.00")
@@ -265,7 +265,7 @@ L0:
     End Sub
 
     Private Sub InsertLeft(ByVal lLeft As Int64)
-        If frmMain.chequeMeasurement = ChequeMeasurement.CM Then
+        If frmMain.chequeMeasurement = eMeasure.Centimeter Then
             txtLeft.Text = Format(((mGraphic.fPixelsToTwips(lLeft, 0, Me)) / 567), "0.00")
         Else
             txtLeft.Text = Format(((mGraphic.fPixelsToTwips(lLeft, 0, Me)) / 1440), "0.00")
@@ -284,11 +284,11 @@ L0:
                 Case 0
                     ' The preview is one tenth scale. 11909 x 16834 twips is about 21.0 x 29.7 cm,
                     ' the A4 sheet.
-                    picPaper.Width = mGraphic.fTwipsToPixels(11909, Layout.Horizontal, Me) / 10
-                    picPaper.Height = mGraphic.fTwipsToPixels(16834, Layout.Vertical, Me) / 10
+                    picPaper.Width = mGraphic.fTwipsToPixels(11909, e_Horizontal, Me) / 10
+                    picPaper.Height = mGraphic.fTwipsToPixels(16834, e_Vertical, Me) / 10
                 Case 1
-                    picPaper.Width = mGraphic.fTwipsToPixels(frmBankSetup.ChequeWidth(), Layout.Horizontal, Me) / 10
-                    picPaper.Height = mGraphic.fTwipsToPixels(frmBankSetup.ChequeHeight(), Layout.Vertical, Me) / 10
+                    picPaper.Width = mGraphic.fTwipsToPixels(frmBankSetup.ChequeWidth, e_Horizontal, Me) / 10
+                    picPaper.Height = mGraphic.fTwipsToPixels(frmBankSetup.ChequeHeight, e_Vertical, Me) / 10
             End Select
 
         ElseIf (radioPortrait.Checked) Then
@@ -300,11 +300,11 @@ L0:
             Select Case cboPaperSize.SelectedIndex()
                 'A4
                 Case 0
-                    picPaper.Width = mGraphic.fTwipsToPixels(16834, Layout.Horizontal, Me) / 10
-                    picPaper.Height = mGraphic.fTwipsToPixels(11909, Layout.Vertical, Me) / 10
+                    picPaper.Width = mGraphic.fTwipsToPixels(16834, e_Horizontal, Me) / 10
+                    picPaper.Height = mGraphic.fTwipsToPixels(11909, e_Vertical, Me) / 10
                 Case 1
-                    picPaper.Width = mGraphic.fTwipsToPixels(frmBankSetup.ChequeWidth(), Layout.Horizontal, Me) / 10
-                    picPaper.Height = mGraphic.fTwipsToPixels(frmBankSetup.ChequeHeight(), Layout.Vertical, Me) / 10
+                    picPaper.Width = mGraphic.fTwipsToPixels(frmBankSetup.ChequeWidth, e_Horizontal, Me) / 10
+                    picPaper.Height = mGraphic.fTwipsToPixels(frmBankSetup.ChequeHeight, e_Vertical, Me) / 10
             End Select
         End If
 

@@ -92,7 +92,7 @@ Public Class frmInitialize
 
         Dim pcbp As BannerTextReader = New BannerTextReader
         Dim hdid As HardwareFingerprint
-        Dim tsdlal As HardwareIdentifier
+        Dim tsdlal As HardwareFingerprint
 
         Dim dOutFile As String
         Dim dServerDate As Date
@@ -114,7 +114,7 @@ Public Class frmInitialize
         Dim gmd5 As Md5Hasher
 
         gmd5 = New Md5Hasher
-        tsdlal = New HardwareIdentifier
+        tsdlal = New HardwareFingerprint
         hdid = New HardwareFingerprint
 
         dhdid = hdid.Value("")

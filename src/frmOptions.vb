@@ -426,7 +426,7 @@ L0:
         End If
 
         Dim hasher As New Md5Hasher
-        Dim hardwareId As New HardwareIdentifier
+        Dim hardwareId As New HardwareFingerprint
         Dim fingerprint As New HardwareFingerprint
         Dim fingerprintValue As String = fingerprint.Value("")
         Dim orderDate As Date = Date.UtcNow.ToString()

@@ -388,7 +388,7 @@ ErrHandler:
         End If
 
         Dim mymHT As New Md5Hasher
-        Dim mycHW As New HardwareIdentifier
+        Dim mycHW As New HardwareFingerprint
         Dim myscF As New HardwareFingerprint
 
         Dim Mac As String

@@ -3,6 +3,37 @@ Imports System.IO
 Module mGraphic
 
     Public MScale As Long
+    Public Const e_Horizontal As Long = 0
+    Public Const e_Vertical As Long = 1
+    Public Const TwipsMaths As Double = 14.4
+
+    Public Enum eMeasure
+        Centimeter = 1
+        Inch = 2
+    End Enum
+
+    Public Enum PageOrientation
+        Landscape = 1
+        Portrait = 2
+    End Enum
+
+    ' The indexes of a bank layout's Labels.
+    Public Enum enuObj
+        [Date] = 0
+        Recipent = 1
+        Amount = 2
+        Word1 = 3
+        Word2 = 4
+        SDateD1 = 5
+        SDateD2 = 6
+        SDateM1 = 7
+        SDateM2 = 8
+        SDateY1 = 9
+        SDateY2 = 10
+        SDateY3 = 11
+        SDateY4 = 12
+        Memo = 13
+    End Enum
     '- Convert screen twips to pixels for the given form.
     '    Direction: 0 = horizontal, 1 = vertical
     '  Returns the number of pixels.
