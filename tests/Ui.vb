@@ -1,0 +1,98 @@
+Imports System.Reflection
+Imports Microsoft.Win32
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Test helpers: a fresh copy of the built database opened as the program opens it, the program's
+''' default form instances, and answers for the dialogs the program shows while a test waits.
+''' </summary>
+Friend Module Ui
+    Public ReadOnly Messages As New List(Of String)
+    Private ReadOnly Handlers As New Queue(Of KeyValuePair(Of String, Action(Of Form)))
+    Private WithEvents Ticker As Timer
+
+    Public ReadOnly Property Forms As ezyCheque_Lite_Edition_2.My.MyProject.MyForms
+        Get
+            Return ezyCheque_Lite_Edition_2.My.MyProject.Forms
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Copies the built database into a new folder, points the DataDir setting at it and opens it
+    ''' with General.OpenChequeDB; upgraded also runs General.CheckDatabaseVersion.
+    ''' </summary>
+    Public Function FreshDb(Optional ByVal upgraded As Boolean = True) As String
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            f.Close()
+        Next
+        Messages.Clear()
+        Handlers.Clear()
+        Dim dir As String = Path.Combine(Path.GetTempPath(), "ezyTest" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "chequedb.base.mdb"), Path.Combine(dir, "chequedb.mdb"))
+        Using key As RegistryKey = Registry.CurrentUser.CreateSubKey(General.RegAdd_Set)
+            key.SetValue("DataDir", dir)
+        End Using
+        If General.ChequeDB IsNot Nothing Then General.ChequeDB.Close()
+        Assert.Equal(1, General.OpenChequeDB())
+        If upgraded Then General.CheckDatabaseVersion()
+        Return dir
+    End Function
+
+    ''' <summary>Runs SQL on the open database, for a test's own rows.</summary>
+    Public Sub Sql(ByVal text As String)
+        General.ChequeDB.Execute(text)
+    End Sub
+
+    ''' <summary>The first column of the first row, or Nothing.</summary>
+    Public Function Scalar(ByVal text As String) As Object
+        Dim rs As New ADODB.Recordset
+        rs.Open(text, General.ChequeDB)
+        If rs.EOF Then Return Nothing
+        Return rs.Fields(0).Value
+    End Function
+
+    ''' <summary>
+    ''' When the next form whose type is named typeName shows (a modal one runs its own loop), act
+    ''' runs on it. A message box with no handler waiting is answered OK; every message box text is
+    ''' kept in Messages.
+    ''' </summary>
+    Public Sub OnShown(ByVal typeName As String, ByVal act As Action(Of Form))
+        Handlers.Enqueue(New KeyValuePair(Of String, Action(Of Form))(typeName, act))
+        StartTicker()
+    End Sub
+
+    ''' <summary>Answers the next message box with result.</summary>
+    Public Sub Answer(ByVal result As DialogResult)
+        OnShown("MessageBoxForm", Sub(f) f.DialogResult = result)
+    End Sub
+
+    Public Sub StartTicker()
+        If Ticker Is Nothing Then
+            Ticker = New Timer With {.Interval = 100}
+        End If
+        Ticker.Start()
+    End Sub
+
+    Private Sub Ticker_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Ticker.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not f.Visible Then Continue For
+            Dim isMessage As Boolean = f.GetType().Name = "MessageBoxForm"
+            If Handlers.Count > 0 AndAlso f.GetType().Name = Handlers.Peek().Key Then
+                If isMessage Then Messages.Add(MessageText(f))
+                Handlers.Dequeue().Value.Invoke(f)
+                Exit For
+            ElseIf isMessage Then
+                Messages.Add(MessageText(f))
+                f.DialogResult = DialogResult.OK
+                Exit For
+            End If
+        Next
+    End Sub
+
+    Private Function MessageText(ByVal f As Form) As String
+        Dim field As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Return If(field Is Nothing, f.Text, CStr(field.GetValue(f)))
+    End Function
+End Module

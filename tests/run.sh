@@ -1,0 +1,20 @@
+#!/usr/bin/env bash
+# Builds the program and its tests, then runs every test under Mono and Xvfb; the last line is
+# "N passed, N failed". The trial-server stand-in answers through http_proxy while they run.
+set -u
+cd "$(dirname "$0")"
+bash ../.ci/printer > /dev/null 2>&1
+dotnet build Tests.vbproj -v q -nologo || exit 1
+out=bin/Debug/net48
+port=18642
+mono $out/TrialServer.exe $port > /dev/null 2>&1 &
+server=$!
+trap 'kill $server 2>/dev/null' EXIT
+export MONO_IOMAP=all http_proxy=http://127.0.0.1:$port
+xvfb-run -a -s "-screen 0 1280x1024x24" mono $out/xunit.console.exe $out/Tests.dll -noappdomain -parallel none "$@" | tee /tmp/ezy-tests.log
+rc=${PIPESTATUS[0]}
+total=$(grep -oE 'Total: [0-9]+' /tmp/ezy-tests.log | tail -1 | grep -oE '[0-9]+')
+failed=$(grep -oE 'Failed: [0-9]+' /tmp/ezy-tests.log | tail -1 | grep -oE '[0-9]+')
+skipped=$(grep -oE 'Skipped: [0-9]+' /tmp/ezy-tests.log | tail -1 | grep -oE '[0-9]+')
+echo "$(( ${total:-0} - ${failed:-0} - ${skipped:-0} )) passed, ${failed:-0} failed"
+[ "$rc" = 0 ] && [ -n "$total" ]
