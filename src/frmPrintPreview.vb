@@ -420,7 +420,6 @@ L0:     MsgBox("Error #: " & Err.Number.ToString & vbCrLf & "Error Desc: " & Err
             Labels(1).Text = ConvertPayee(Labels(1).Text, True)
             Labels(14).Text = ConvertPayee(Labels(14).Text, True)
             Call mChequePrint.PrintCheque(DateType, frmMain.chkPrintDate.Checked, Labels, ChequeOrientation, fTwipsToPrinter(Me.picCheque.Height), myGraphics, PrintCheque)
-            myGraphics.Dispose()
         End With
     End Sub
 

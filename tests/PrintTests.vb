@@ -1,0 +1,81 @@
+Imports System.Diagnostics
+
+Public Class PrintTests
+    Private Shared ReadOnly English As String = Path.Combine(Application.StartupPath, "clang", "English.txt")
+
+    <Fact>
+    Public Sub AmountInWordsReadsTheShippedEnglishFile()
+        Assert.Equal("English", ReadLanguageTitle(English))
+        Assert.Equal("One Thousand Two Hundred Thirty Four And Cents Fifty Six Only.", strConvert("1,234.56", English))
+        Assert.Equal("Cents Fifty Six Only.", strConvert("0.56", English))
+        Assert.Equal("Five Hundred Only.", strConvert("500.00", English))
+        Assert.Equal("One Million Five Only.", strConvert("1,000,005.00", English))
+        Assert.Equal("Nine Hundred Ninety Nine Billion Twelve Thousand Only.", strConvert("999,000,012,000.00", English))
+    End Sub
+
+    ''' <summary>The default layout frmStart inserts, with a narrow payee line and secure characters.</summary>
+    Private Shared Sub InsertBank(ByVal code As String)
+        Dim layout As String = "BankName=Test Bank|BankCode=" & code & "|ChequeRunNo=000101|AmountLanguage=English|ChequeImgPath=|PrinterName=[Default]|Orientation=1|ChequeWidth=11520|ChequeHeight=5760|ChequeTop=0|ChequeLeft=0|DateType=0|DateLeft=6360|DateTop=360|DateWidth=1575|RecipientLeft=600|RecipientTop=1440|RecipientWidth=2400|AmountLeft=6240|AmountTop=1800|AmountWidth=2400|Word1Left=720|Word1Top=1920|Word1Width=4000|Word2Left=240|Word2Top=2400|Word2Width=5655|SDateD1Left=6360|SDateD1Top=360|SDateD1Width=255|SDateD2Left=6600|SDateD2Top=360|SDateD2Width=305|SDateM1Left=6935|SDateM1Top=360|SDateM1Width=305|SDateM2Left=7240|SDateM2Top=360|SDateM2Width=305|SDateY1Left=7545|SDateY1Top=360|SDateY1Width=305|SDateY2Left=7850|SDateY2Top=360|SDateY2Width=305|SDateY3Left=8155|SDateY3Top=360|SDateY3Width=305|SDateY4Left=8460|SDateY4Top=360|SDateY4Width=305|PrintMemo=1|MemoLeft=240|MemoTop=2880|MemoWidth=5655|SecureStyle=4|SecureChar=*|PrinterPaperSource=|PrinterPaperSize=A4"
+        For Each f As String In {"Date", "Recipient", "Amount", "Word1", "Word2", "SDate", "Memo"}
+            layout &= "|" & f & "Font=Arial|" & f & "FontSize=9|" & f & "FontStyle=0"
+        Next
+        Dim pairs = layout.Split("|"c).Select(Function(p) p.Split("="c)).ToList()
+        Dim cmd As New ADODB.Command
+        cmd.ActiveConnection = General.ChequeDB
+        cmd.CommandText = "INSERT INTO BankDetails (" & String.Join(", ", pairs.Select(Function(p) p(0))) & ") VALUES (" & String.Join(", ", pairs.Select(Function(p) "?")) & ")"
+        For Each p In pairs
+            cmd.Parameters.Append(cmd.CreateParameter(p(0), ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, p(1)))
+        Next
+        cmd.Execute()
+    End Sub
+
+    Private Shared Sub SetMain(ByVal amount As String)
+        With Forms.frmMain
+            .BankCode = "TB" : .ChequeType = 1 : .DateFormat = "dd/MM/yyyy" : .WordCase = "Proper Case"
+            .PrintPayee = True : .PrintAmountWord = True : .ShowUpdate = False : .ClearFields = False
+            .cboRecipient.Text = "Northwind Trading Company & Sons of Kuala Lumpur"
+            .txtAmount.Text = amount : .txtMemo.Text = "Invoice 42" : .txtChequeNo.Text = "000101"
+            .chkPrintDate.Checked = True : .dpDate.Value = New Date(2024, 3, 9)
+        End With
+    End Sub
+
+    <Fact>
+    Public Sub PreviewLaysOutTheChequeAndPrintsItToPdf()
+        FreshDb()
+        InsertBank("TB")
+        Sql("INSERT INTO Register (Name, Code) VALUES ('t', 'ID:01012030:3Q')")
+        SetMain("1,234.56")
+        Dim pdfDir As String = Environment.GetEnvironmentVariable("PDF_DIR")
+        Dim before = If(Directory.Exists(pdfDir), Directory.GetFiles(pdfDir, "*.pdf"), {})
+
+        Dim p = Forms.frmPrintPreview
+        p.Show()
+        Application.DoEvents()
+        Assert.Equal("English", p.cboLanguage.Text)
+        Assert.Equal("09/03/2024", p.Labels(0).Text)
+        Assert.StartsWith(" Northwind", p.Labels(14).Text)
+        Assert.EndsWith("Lumpur", p.Labels(1).Text.TrimEnd("*"c))
+        Assert.Equal("1,234.56", p.Labels(2).Text.TrimEnd("*"c).Trim())
+        Dim words As String = (p.Labels(3).Text & p.Labels(4).Text).TrimEnd("*"c).Trim()
+        Assert.Equal("One Thousand Two Hundred Thirty Four And Cents Fifty Six Only.", words.Replace("  ", " "))
+        Assert.NotEqual("", p.Labels(4).Text)
+        Assert.Equal("Invoice 42", p.Labels(13).Text)
+
+        p.cmdPrint.PerformClick()
+
+        Assert.Equal("000102", Scalar("SELECT ChequeRunNo FROM BankDetails WHERE BankCode = 'TB'"))
+        Assert.Equal("ID:01012030:" & New TrialValidator().TrialNo2Code(11), Scalar("SELECT Code FROM Register"))
+        Dim pdf As String = Nothing
+        Dim watch = Stopwatch.StartNew()
+        While pdf Is Nothing AndAlso watch.Elapsed.TotalSeconds < 60
+            Threading.Thread.Sleep(500)
+            If Directory.Exists(pdfDir) Then pdf = Directory.GetFiles(pdfDir, "*.pdf").Except(before).FirstOrDefault()
+        End While
+        Assert.NotNull(pdf)
+        Threading.Thread.Sleep(1000)
+        Dim text As String = Process.Start(New ProcessStartInfo("pdftotext", "-raw """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}).StandardOutput.ReadToEnd()
+        For Each part In {"Northwind", "Lumpur", "1,234.56", "Thousand Two Hundred", "Fifty Six Only.", "09/03/2024", "Invoice 42"}
+            Assert.Contains(part, text)
+        Next
+    End Sub
+End Class
