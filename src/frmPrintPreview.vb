@@ -63,10 +63,11 @@ Public Class frmPrintPreview
             ' literal.
             RS.Open("SELECT * FROM BankDetails WHERE BankCode = """ & Replace(frmMain.BankCode, """", """""") & """", _
                 ChequeDB, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockUnspecified)
-            ' If no BankDetails row matches, the form closes before any label is built.
+            ' If no BankDetails row matches, the form closes before any label is built. The close
+            ' waits for the dialog's loop: closing inside Load disposes the form under ShowDialog.
             If .EOF Then
                 MsgBox("Error retrieving Bank's cheque data. Try again.", MsgBoxStyle.Exclamation, "Error")
-                Me.Close()
+                Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
                 Exit Sub
             End If
             Call AdjustChequeSize(.Fields("ChequeWidth").Value, .Fields("ChequeHeight").Value)

@@ -14,8 +14,8 @@ Public Class PrintTests
     End Sub
 
     ''' <summary>The default layout frmStart inserts, with a narrow payee line and secure characters.</summary>
-    Private Shared Sub InsertBank(ByVal code As String)
-        Dim layout As String = "BankName=Test Bank|BankCode=" & code & "|ChequeRunNo=000101|AmountLanguage=English|ChequeImgPath=|PrinterName=[Default]|Orientation=1|ChequeWidth=11520|ChequeHeight=5760|ChequeTop=0|ChequeLeft=0|DateType=0|DateLeft=6360|DateTop=360|DateWidth=1575|RecipientLeft=600|RecipientTop=1440|RecipientWidth=2400|AmountLeft=6240|AmountTop=1800|AmountWidth=2400|Word1Left=720|Word1Top=1920|Word1Width=4000|Word2Left=240|Word2Top=2400|Word2Width=5655|SDateD1Left=6360|SDateD1Top=360|SDateD1Width=255|SDateD2Left=6600|SDateD2Top=360|SDateD2Width=305|SDateM1Left=6935|SDateM1Top=360|SDateM1Width=305|SDateM2Left=7240|SDateM2Top=360|SDateM2Width=305|SDateY1Left=7545|SDateY1Top=360|SDateY1Width=305|SDateY2Left=7850|SDateY2Top=360|SDateY2Width=305|SDateY3Left=8155|SDateY3Top=360|SDateY3Width=305|SDateY4Left=8460|SDateY4Top=360|SDateY4Width=305|PrintMemo=1|MemoLeft=240|MemoTop=2880|MemoWidth=5655|SecureStyle=4|SecureChar=*|PrinterPaperSource=|PrinterPaperSize=A4"
+    Private Shared Sub InsertBank(ByVal code As String, Optional ByVal dateType As Integer = 0)
+        Dim layout As String = "BankName=Test Bank|BankCode=" & code & "|ChequeRunNo=000101|AmountLanguage=English|ChequeImgPath=|PrinterName=[Default]|Orientation=1|ChequeWidth=11520|ChequeHeight=5760|ChequeTop=0|ChequeLeft=0|DateType=" & dateType & "|DateLeft=6360|DateTop=360|DateWidth=1575|RecipientLeft=600|RecipientTop=1440|RecipientWidth=2400|AmountLeft=6240|AmountTop=1800|AmountWidth=2400|Word1Left=720|Word1Top=1920|Word1Width=4000|Word2Left=240|Word2Top=2400|Word2Width=5655|SDateD1Left=6360|SDateD1Top=360|SDateD1Width=255|SDateD2Left=6600|SDateD2Top=360|SDateD2Width=305|SDateM1Left=6935|SDateM1Top=360|SDateM1Width=305|SDateM2Left=7240|SDateM2Top=360|SDateM2Width=305|SDateY1Left=7545|SDateY1Top=360|SDateY1Width=305|SDateY2Left=7850|SDateY2Top=360|SDateY2Width=305|SDateY3Left=8155|SDateY3Top=360|SDateY3Width=305|SDateY4Left=8460|SDateY4Top=360|SDateY4Width=305|PrintMemo=1|MemoLeft=240|MemoTop=2880|MemoWidth=5655|SecureStyle=4|SecureChar=*|PrinterPaperSource=|PrinterPaperSize=A4"
         For Each f As String In {"Date", "Recipient", "Amount", "Word1", "Word2", "SDate", "Memo"}
             layout &= "|" & f & "Font=Arial|" & f & "FontSize=9|" & f & "FontStyle=0"
         Next
@@ -61,21 +61,58 @@ Public Class PrintTests
         Assert.NotEqual("", p.Labels(4).Text)
         Assert.Equal("Invoice 42", p.Labels(13).Text)
 
+        p.radioUpper.Checked = True
         p.cmdPrint.PerformClick()
+
+        Assert.Equal("UPPER CASE", Forms.frmMain.WordCase)
 
         Assert.Equal("000102", Scalar("SELECT ChequeRunNo FROM BankDetails WHERE BankCode = 'TB'"))
         Assert.Equal("ID:01012030:" & New TrialValidator().TrialNo2Code(11), Scalar("SELECT Code FROM Register"))
-        Dim pdf As String = Nothing
+        ' Other runs may print into the same folder: the page is the new PDF that holds this payee.
+        Dim text As String = ""
         Dim watch = Stopwatch.StartNew()
-        While pdf Is Nothing AndAlso watch.Elapsed.TotalSeconds < 60
-            Threading.Thread.Sleep(500)
-            If Directory.Exists(pdfDir) Then pdf = Directory.GetFiles(pdfDir, "*.pdf").Except(before).FirstOrDefault()
+        While Not text.Contains("Northwind") AndAlso watch.Elapsed.TotalSeconds < 60
+            Threading.Thread.Sleep(1000)
+            If Directory.Exists(pdfDir) Then text = String.Join("", Directory.GetFiles(pdfDir, "*.pdf").Except(before).Select(AddressOf PdfText))
         End While
-        Assert.NotNull(pdf)
-        Threading.Thread.Sleep(1000)
-        Dim text As String = Process.Start(New ProcessStartInfo("pdftotext", "-raw """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}).StandardOutput.ReadToEnd()
-        For Each part In {"Northwind", "Lumpur", "1,234.56", "Thousand Two Hundred", "Fifty Six Only.", "09/03/2024", "Invoice 42"}
+        text = System.Text.RegularExpressions.Regex.Replace(text.Replace("*", ""), "\s+", " ")
+        For Each part In {"Northwind Trading", "Company & Sons of Kuala Lumpur", "1,234.56", "ONE THOUSAND TWO HUNDRED THIRTY FOUR AND CENTS FIFTY SIX ONLY.", "09/03/2024", "Invoice 42"}
             Assert.Contains(part, text)
         Next
+    End Sub
+
+    Private Shared Function PdfText(ByVal pdf As String) As String
+        Dim run = Process.Start(New ProcessStartInfo("pdftotext", "-raw """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Return run.StandardOutput.ReadToEnd()
+    End Function
+
+    <Fact>
+    Public Sub PreviewReportsAMissingBankAndATooLongAmount()
+        FreshDb()
+        InsertBank("TB")
+        SetMain("1,234,567,890,123.00")
+        Forms.frmMain.BankCode = "XX"
+        StartTicker()
+        Forms.frmPrintPreview.ShowDialog()
+        Assert.Equal({"Error retrieving Bank's cheque data. Try again."}, Messages)
+
+        Forms.frmMain.BankCode = "TB"
+        Forms.frmPrintPreview.Show()
+        Assert.Equal("Invalid amount. Amount can't exceed trillion value.", Messages.Last())
+        Forms.frmPrintPreview.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SeparationChequeShowsOnlyTheDateInItsBoxes()
+        FreshDb()
+        InsertBank("TB", 2)
+        SetMain("1,234.56")
+        Forms.frmMain.ChequeType = 2
+        Dim p = Forms.frmPrintPreview
+        p.Show()
+        Assert.Equal("09032024", String.Concat(p.Labels.Skip(5).Take(8).Select(Function(l) l.Text)))
+        Assert.Equal({False, False, False, False, False, True, True, True, True, True, True, True, True, False, False}, p.Labels.Select(Function(l) l.Visible).ToArray())
+        Assert.False(p.chkPrintWord.Enabled)
+        p.Close()
     End Sub
 End Class
