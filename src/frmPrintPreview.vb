@@ -63,10 +63,11 @@ Public Class frmPrintPreview
             ' literal.
             RS.Open("SELECT * FROM BankDetails WHERE BankCode = """ & Replace(frmMain.BankCode, """", """""") & """", _
                 ChequeDB, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockUnspecified)
-            ' If no BankDetails row matches, the form closes before any label is built.
+            ' If no BankDetails row matches, the form closes before any label is built. The close
+            ' waits for the dialog's loop: closing inside Load disposes the form under ShowDialog.
             If .EOF Then
                 MsgBox("Error retrieving Bank's cheque data. Try again.", MsgBoxStyle.Exclamation, "Error")
-                Me.Close()
+                Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
                 Exit Sub
             End If
             Call AdjustChequeSize(.Fields("ChequeWidth").Value, .Fields("ChequeHeight").Value)
@@ -420,7 +421,6 @@ L0:     MsgBox("Error #: " & Err.Number.ToString & vbCrLf & "Error Desc: " & Err
             Labels(1).Text = ConvertPayee(Labels(1).Text, True)
             Labels(14).Text = ConvertPayee(Labels(14).Text, True)
             Call mChequePrint.PrintCheque(DateType, frmMain.chkPrintDate.Checked, Labels, ChequeOrientation, fTwipsToPrinter(Me.picCheque.Height), myGraphics, PrintCheque)
-            myGraphics.Dispose()
         End With
     End Sub
 
