@@ -409,13 +409,13 @@ Partial Public Class frmStart
 
     Private Sub panLoginInfo_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles pan6LoginInfo.VisibleChanged
         If pan6LoginInfo.Visible = False Then
-            If CurrentPage = 100 Then
+            If CurrentPage = 8 Then
                 If txtNewPass1.Text <> txtNewPass2.Text Then
                     MsgBox("Password are not match. Please re-enter passsword.", MsgBoxStyle.Exclamation)
                     txtNewPass1.Text = ""
                     txtNewPass2.Text = ""
-                    CurrentPage = 13
-                    PreviousPage = 12
+                    CurrentPage = 6
+                    PreviousPage = 5
                 End If
             End If
         Else
