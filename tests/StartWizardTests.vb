@@ -79,7 +79,7 @@ Public Class StartWizardTests
         Assert.True(w.btnFinish.Enabled)
         Assert.Equal(0L, Scalar("SELECT COUNT(*) FROM Register"))
         Assert.Equal(0L, Scalar("SELECT COUNT(*) FROM BankDetails"))
-        Assert.Null(Registry.LocalMachine.OpenSubKey("Software\calriLix\ezyCheque Lite Edition\2"))
+        Assert.Null(Registry.LocalMachine.OpenSubKey("Software\\calriLix\\ezyCheque Lite Edition\\2"))
     End Sub
 
     ' Types a password in the login box and presses OK.
