@@ -298,8 +298,6 @@ ErrorHandler:
             Labels(i).Top -= fTwipsToPrinter(500)
         Next i
 
-        e.Graphics.Dispose()
-
         Exit Sub
 ErrorHandler:
         MsgBox("Error #: " & Err.Number.ToString & vbNewLine & "Error Desc: " & Err.Description & vbNewLine & "Print Sample - Printing", MsgBoxStyle.Exclamation)
@@ -447,7 +445,6 @@ ErrorHandler:
             .DrawString("1. Cut the dotted line with a small knife." & vbNewLine & "2. Place the cheque on top of this paper with the top-left and bottom-right corners of the cheque inserted into the hole you just cut." & vbNewLine & "3. Measure the words accordingly." & vbNewLine & vbNewLine & "Please follow the instruction in the manual to align the word.", New Font("Arial", 11.0!, FontStyle.Regular), Brushes.Black, 0, PageHeight + GG * 3)
             .DrawString("www.product.example", New Font("Arial", 11.0!, FontStyle.Regular), Brushes.Black, 0, e.PageBounds.Height - GG)
 
-            .Dispose()
         End With
 
         Exit Sub

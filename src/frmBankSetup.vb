@@ -103,7 +103,7 @@ Partial Public Class frmBankSetup
     Dim CurrLabel As Label 'For Getting current Selected Label Object
     Dim textFieldClick As Boolean 'Flagging whether the text field are being selected
     Dim RefreshInProgress As Boolean 'Flagging whether a manual refresh of the form is in progress
-    Dim MakeChanges As Boolean 'Flagging whether to save the changes without asking
+    Friend MakeChanges As Boolean 'Flagging whether to save the changes without asking
     Dim ChangePic As Boolean 'Flagging whether to save the picture without asking i.e. after deleting a picture
     Public ImagePath As String 'Global variable of Image Path
     Public ImagePathTemp As String 'Global variable of Image Path when add new

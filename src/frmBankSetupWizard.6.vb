@@ -72,7 +72,7 @@ ErrorLine:
                 AddNewBank()
                 frmBankSetup.RefreshBanksCombo(frmBankSetup.cboBanks.Items.Count)
                 SavingBank = True
-                MakeChanges = True
+                frmBankSetup.MakeChanges = True
             Else
                 ' On a duplicate code, the wizard goes back to page 1 and focuses the code box so
                 ' the user can retype it.
@@ -87,7 +87,7 @@ ErrorLine:
             SaveBank()
             frmBankSetup.RefreshBanksCombo(frmBankSetup.cboBanks.SelectedIndex)
             SavingBank = True
-            MakeChanges = True
+            frmBankSetup.MakeChanges = True
         End If
         Me.Cursor = Cursors.Default
     End Function

@@ -1,0 +1,143 @@
+Public Class BankSetupTests
+    Private Shared Sub AddBank(ByVal code As String, ByVal name As String)
+        Dim cmd As New ADODB.Command
+        cmd.ActiveConnection = General.ChequeDB
+        cmd.CommandText = "INSERT INTO BankDetails (BankName, BankCode, AccNo, Branch, BankAdd, ChequeRunNo, Notes, AmountLanguage, ChequeImgPath, PrinterName, Orientation, ChequeWidth, ChequeHeight, ChequeTop, ChequeLeft, DateType, DateLeft, DateTop, DateWidth, DateFont, DateFontSize, DateFontStyle, RecipientLeft, RecipientTop, RecipientWidth, RecipientFont, RecipientFontSize, RecipientFontStyle, AmountLeft, AmountTop, AmountWidth, AmountFont, AmountFontsize, AmountFontStyle, Word1Left, Word1Top, Word1Width, Word1Font, Word1FontSize, Word1FontStyle, Word2Left, Word2Top, Word2Width, Word2Font, Word2FontSize, Word2FontStyle, SDateD1Left, SDateD1Top, SDateD1Width, SDateD2Left, SDateD2Top, SDateD2Width, SDateM1Left, SDateM1Top, SDateM1Width, SDateM2Left, SDateM2Top, SDateM2Width, SDateY1Left, SDateY1Top, SDateY1Width, SDateY2Left, SDateY2Top, SDateY2Width, SDateY3Left, SDateY3Top, SDateY3Width, SDateY4Left, SDateY4Top, SDateY4Width, SDateFont, SDateFontSize, SDateFontStyle, PrintMemo, MemoLeft, MemoTop, MemoWidth, MemoFont, MemoFontSize, MemoFontStyle, SecureStyle, SecureChar, PrinterPaperSource, PrinterPaperSize) VALUES (" & _
+            "?, ?, ""1"", """", """", ""100001"", """", ""English"", """", ""[Default]"", 1, 11520, 5760, 0, 0, 0, 6360, 360, 1575, ""Arial"", 9, 0, 600, 1440, 4695, ""Arial"", 9, 0, 6240, 1800, 1695, ""Arial"", 9, 0, 720, 1920, 5295, ""Arial"", 9, 0, 240, 2400, 5655, ""Arial"", 9, 0, 6360, 360, 255, 6600, 360, 305, 6935, 360, 305, 7240, 360, 305, 7545, 360, 305, 7850, 360, 305, 8155, 360, 305, 8460, 360, 305, ""Arial"", 9, 0, FALSE, 240, 2880, 5655, ""Arial"", 9, 0, 0, ""*"", """", ""A4"")"
+        For Each v As String In {name, code}
+            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, v))
+        Next
+        cmd.Execute()
+    End Sub
+
+    ''' <summary>Two banks (AAA, BBB) after sql runs, frmMain's list loaded and the bank screen shown.</summary>
+    Private Shared Function Open(Optional ByVal sql As String = Nothing) As frmBankSetup
+        FreshDb()
+        AddBank("AAA", "Ledger Bank")
+        AddBank("BBB", "Second")
+        If sql IsNot Nothing Then Ui.Sql(sql)
+        mGraphic.MScale = 567
+        Forms.frmMain.chequeMeasurement = 1
+        Forms.frmMain.cboBanks.SelectedIndex = -1
+        Forms.frmMain.LoadBanksComboBox()
+        Forms.frmBankSetup.Show()
+        Return Forms.frmBankSetup
+    End Function
+
+    Private Shared Function Col(ByVal code As String, ByVal name As String) As Object
+        Return Scalar("SELECT " & name & " FROM BankDetails WHERE BankCode = '" & code & "'")
+    End Function
+
+    Private Shared Sub Mouse(ByVal c As Control, ByVal what As String, ByVal x As Integer, ByVal y As Integer)
+        GetType(Control).GetMethod("OnMouse" & what, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})
+    End Sub
+
+    ''' <summary>Types path into the next file dialog and presses its Save or Open button.</summary>
+    Private Shared Sub Choose(ByVal path As String)
+        OnShown("DialogForm", Sub(d)
+                                  d.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
+                                  d.Controls.OfType(Of Button).First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
+                              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EditSavesAccountNumberAndDraggedAmount()
+        Dim f = Open()
+        f.btnEdit.PerformClick()
+        f.txtAccNo.Text = "12-345"
+        Mouse(f.Labels(2), "Down", 5, 5)
+        Mouse(f.Labels(2), "Move", 5, 5)
+        Mouse(f.Labels(2), "Move", 45, 25)
+        Mouse(f.Labels(2), "Up", 45, 25)
+        f.btnSave.PerformClick()
+        Assert.Equal("12-345", Col("AAA", "AccNo"))
+        Assert.Equal(6240L + 600, CLng(Col("AAA", "AmountLeft")))
+        Assert.Equal(1800L + 300, CLng(Col("AAA", "AmountTop")))
+        Assert.Equal("1", Col("BBB", "AccNo"))
+        Assert.Empty(Messages)
+    End Sub
+
+    <Fact>
+    Public Sub ExportedBankImportsIntoTheOtherBank()
+        Dim f = Open("UPDATE BankDetails SET AmountLeft = 6840, AmountTop = 2100, ChequeWidth = 12000, DateType = 2, SDateFontSize = 12 WHERE BankCode = 'AAA'")
+        Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".ebf")
+        f.btnEdit.PerformClick()
+        f.TabControl1.SelectTab("TabPage4")
+        Choose(file)
+        f.btnExport.PerformClick()
+        Assert.Equal({"Export file successed."}, Messages)
+        f.btnEditCancel.PerformClick()
+        f.cboBanks.SelectedIndex = 1
+        f.btnEdit.PerformClick()
+        f.TabControl1.SelectTab("TabPage4")
+        Answer(DialogResult.Yes)
+        Choose(file)
+        f.btnImport.PerformClick()
+        f.btnSave.PerformClick()
+        For Each name As String In {"AmountLeft", "AmountTop", "ChequeWidth", "DateType", "SDateFontSize", "SDateY4Left", "MemoTop"}
+            Assert.Equal(Col("AAA", name), Col("BBB", name))
+        Next
+        Assert.Equal("Second", Col("BBB", "BankName"))
+    End Sub
+
+    <Fact>
+    Public Sub DeleteAsksRemovesTheBankAndRefreshesTheMainList()
+        Dim f = Open()
+        Answer(DialogResult.No)
+        f.btnDelete.PerformClick()
+        Assert.Equal(2L, Scalar("SELECT COUNT(*) FROM BankDetails"))
+        Answer(DialogResult.Yes)
+        f.btnDelete.PerformClick()
+        Assert.Null(Col("AAA", "ID"))
+        Assert.Equal("BBB - Second", f.cboBanks.Text)
+        f.cmdExit.PerformClick()
+        Assert.Equal({"BBB - Second"}, Forms.frmMain.cboBanks.Items.Cast(Of String))
+    End Sub
+
+    <Fact>
+    Public Sub ChequeLocationIsSavedWithTheBank()
+        Dim f = Open()
+        f.btnEdit.PerformClick()
+        f.TabControl1.SelectTab("TabPage3")
+        OnShown("frmChequeLocation", Sub(l)
+                                         Dim c = DirectCast(l, frmChequeLocation)
+                                         c.radioPortrait.Checked = True
+                                         c.txtTop.Value = 2
+                                         c.txtLeft.Value = 1
+                                         c.btnOK.PerformClick()
+                                     End Sub)
+        f.btnChangeChequeLocation.PerformClick()
+        Assert.Equal("Portrait", f.lblOrientation.Text)
+        f.btnSave.PerformClick()
+        Assert.Equal(2L, CLng(Col("AAA", "Orientation")))
+        Assert.Equal(1134L, CLng(Col("AAA", "ChequeTop")))
+        Assert.Equal(567L, CLng(Col("AAA", "ChequeLeft")))
+    End Sub
+
+    <Fact>
+    Public Sub SampleAndRulerPrintToThePdfPrinter()
+        Dim since As DateTime = DateTime.Now.AddSeconds(-1)
+        Dim f = Open()
+        f.btnEdit.PerformClick()
+        f.TabControl1.SelectTab("TabPage3")
+        f.btnPrintSample.PerformClick()
+        f.btnPrintRuler.PerformClick()
+        f.btnEditCancel.PerformClick()
+        Assert.Empty(Messages)
+        Dim texts As New List(Of String)
+        For i As Integer = 1 To 60
+            texts = Directory.GetFiles(Environment.GetEnvironmentVariable("PDF_DIR"), "*.pdf").Where(Function(p) IO.File.GetLastWriteTime(p) >= since).Select(AddressOf PdfText).ToList()
+            If texts.Where(Function(t) t.Contains("Ledger Bank")).Count() >= 2 Then Exit For
+            Threading.Thread.Sleep(500)
+        Next
+        Assert.Contains(texts, Function(t) t.Contains("AAA - Ledger Bank - Sample Output") AndAlso t.Contains("123,456,789.00"))
+        Assert.Contains(texts, Function(t) t.Contains("AAA - Ledger Bank") AndAlso t.Contains("Measure the words accordingly"))
+    End Sub
+
+    Private Shared Function PdfText(ByVal pdf As String) As String
+        Dim p = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("pdftotext", """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+        Dim text As String = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return text
+    End Function
+End Class
