@@ -73,10 +73,10 @@ Partial Public Class frmBankSetup
 
         With Me
             ' The second argument is 0 for horizontal values and 1 for vertical ones. Each result
-            ' is formatted to two decimals.
-            txtFieldLeft.Text = Format(mGraphic.fPixelsToTwips(lLeft, 0, Me) / mGraphic.MScale, "0.00")
-            txtFieldTop.Text = Format(mGraphic.fPixelsToTwips(lTop, 1, Me) / mGraphic.MScale, "0.00")
-            txtFieldWidth.Text = Format(mGraphic.fPixelsToTwips(lWidth, 0, Me) / mGraphic.MScale, "0.00")
+            ' is rounded to two decimals and set as the box's Value, no lower than its Minimum 0.
+            txtFieldLeft.Value = Math.Max(0D, CDec(Format(mGraphic.fPixelsToTwips(lLeft, 0, Me) / mGraphic.MScale, "0.00")))
+            txtFieldTop.Value = Math.Max(0D, CDec(Format(mGraphic.fPixelsToTwips(lTop, 1, Me) / mGraphic.MScale, "0.00")))
+            txtFieldWidth.Value = Math.Max(0D, CDec(Format(mGraphic.fPixelsToTwips(lWidth, 0, Me) / mGraphic.MScale, "0.00")))
         End With
     End Sub
 

@@ -258,17 +258,17 @@ L0:
     ''' </summary>
     Private Sub InsertTop(ByVal lTop As Int64)
         If frmMain.chequeMeasurement = eMeasure.Centimeter Then
-            txtTop.Text = Format(((mGraphic.fPixelsToTwips(lTop, 1, Me)) / 567), "0.00")
+            txtTop.Value = CDec(Format(((mGraphic.fPixelsToTwips(lTop, 1, Me)) / 567), "0.00"))
         Else
-            txtTop.Text = Format(((mGraphic.fPixelsToTwips(lTop, 1, Me)) / 1440), "0.00")
+            txtTop.Value = CDec(Format(((mGraphic.fPixelsToTwips(lTop, 1, Me)) / 1440), "0.00"))
         End If
     End Sub
 
     Private Sub InsertLeft(ByVal lLeft As Int64)
         If frmMain.chequeMeasurement = eMeasure.Centimeter Then
-            txtLeft.Text = Format(((mGraphic.fPixelsToTwips(lLeft, 0, Me)) / 567), "0.00")
+            txtLeft.Value = CDec(Format(((mGraphic.fPixelsToTwips(lLeft, 0, Me)) / 567), "0.00"))
         Else
-            txtLeft.Text = Format(((mGraphic.fPixelsToTwips(lLeft, 0, Me)) / 1440), "0.00")
+            txtLeft.Value = CDec(Format(((mGraphic.fPixelsToTwips(lLeft, 0, Me)) / 1440), "0.00"))
         End If
     End Sub
 

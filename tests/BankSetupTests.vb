@@ -102,16 +102,15 @@ Public Class BankSetupTests
         OnShown("frmChequeLocation", Sub(l)
                                          Dim c = DirectCast(l, frmChequeLocation)
                                          c.radioPortrait.Checked = True
-                                         c.txtTop.Value = 2
-                                         c.txtLeft.Value = 1
+                                         c.btnBottomRight.PerformClick()
                                          c.btnOK.PerformClick()
                                      End Sub)
         f.btnChangeChequeLocation.PerformClick()
         Assert.Equal("Portrait", f.lblOrientation.Text)
         f.btnSave.PerformClick()
         Assert.Equal(2L, CLng(Col("AAA", "Orientation")))
-        Assert.Equal(1134L, CLng(Col("AAA", "ChequeTop")))
-        Assert.Equal(567L, CLng(Col("AAA", "ChequeLeft")))
+        Assert.Equal(6152L, CLng(Col("AAA", "ChequeTop")))
+        Assert.Equal(5250L, CLng(Col("AAA", "ChequeLeft")))
     End Sub
 
     <Fact>
