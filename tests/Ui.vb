@@ -20,7 +20,7 @@ Friend Module Ui
 
     ''' <summary>
     ''' Copies the built database into a new folder, points the DataDir setting at it and opens it
-    ''' with General.OpenChequeDB; upgraded also runs General.CheckDatabaseVersion.
+    ''' with General.OpenChequeDB, as a start that is not the first; upgraded also runs General.CheckDatabaseVersion.
     ''' </summary>
     Public Function FreshDb(Optional ByVal upgraded As Boolean = True) As String
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
@@ -28,6 +28,7 @@ Friend Module Ui
         Next
         Messages.Clear()
         Handlers.Clear()
+        General.FirstTime = False
         Dim dir As String = Path.Combine(Path.GetTempPath(), "ezyTest" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(dir)
         File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "chequedb.base.mdb"), Path.Combine(dir, "chequedb.mdb"))
