@@ -273,6 +273,11 @@ Partial Public Class frmBankSetupWizard
     Handles chkDrawGrid.CheckedChanged
         picCheque.Invalidate()
     End Sub
+    Private Sub chkShowChequeImage_CheckedChanged(ByVal sender As System.Object, _
+                                                  ByVal e As System.EventArgs) _
+    Handles chkShowChequeImage.CheckedChanged
+        CheckImage()
+    End Sub
     Private Sub CheckImage()
         If chkShowChequeImage.Checked = True Then
             picCheque.Image = mGraphic.GetImage(ImagePathTemp)
@@ -514,7 +519,6 @@ L0:
             Labels(i).Top -= mGraphic.fTwipsToPrinter(500)
         Next
 
-        g.Dispose()
         Exit Sub
 L0:
         MsgBox("Error #: " & Err.Number.ToString & vbCrLf & "Error Desc: " & Err.Description & vbCrLf & "Print Sample - Printing", vbExclamation)
@@ -710,7 +714,6 @@ L0:
                     0, _
                      e.PageBounds.Height - Vert_StartBookMeasure)
 
-        g.Dispose()
         Exit Sub
 L0:
         MsgBox("Error #: " & Err.Number.ToString & vbCrLf & "Error Desc: " & Err.Description & vbCrLf & "Print Sample - Printing Ruler", vbExclamation)
@@ -752,11 +755,11 @@ L0:
     End Sub
     Private Sub InsertTop(ByVal lTop As Long)
         ' Shows the offset in the user's unit with two decimals, for example 1.50.
-        txtTop.Text = Format(mGraphic.fPixelsToTwips(lTop, e_Vertical, Me) / MScale, "0.00")
+        txtTop.Value = CDec(Format(mGraphic.fPixelsToTwips(lTop, e_Vertical, Me) / MScale, "0.00"))
     End Sub
 
     Private Sub InsertLeft(ByVal lLeft As Long)
-        txtLeft.Text = Format(mGraphic.fPixelsToTwips(lLeft, e_Horizontal, Me) / MScale, "0.00")
+        txtLeft.Value = CDec(Format(mGraphic.fPixelsToTwips(lLeft, e_Horizontal, Me) / MScale, "0.00"))
     End Sub
 
     Private Sub ShowChequeOrientation()

@@ -71,7 +71,7 @@ eh:
         ' decides where the next two header lines start.
         objGraphic.DrawString(lblTemp.Text, lblTemp.Font, Brushes.Black, 0, 0)
 
-        objGraphic.DrawString("Cheque Height: " & txtChequeWidth.Value.ToString("0.00") & " " & lblMeasure1.Text & " Cheque Width: " & txtChequeHeight.Value.ToString("0.00") & " " & lblMeasure2.Text, New Font("Arial", 8, FontStyle.Regular), Brushes.Black, BackMarginLeft + lblTemp.Width + 10, 5)
+        objGraphic.DrawString("Cheque Height: " & txtChequeHeight.Value.ToString("0.00") & " " & lblMeasure1.Text & " Cheque Width: " & txtChequeWidth.Value.ToString("0.00") & " " & lblMeasure2.Text, New Font("Arial", 8, FontStyle.Regular), Brushes.Black, BackMarginLeft + lblTemp.Width + 10, 5)
         objGraphic.DrawString("ezyCheque Mock Cheque for cheque printing location adjustment", New Font("Arial", 10, FontStyle.Regular), Brushes.Black, BackMarginLeft, lblTemp.Height + 5)
 
         '''make the margin longer to clearly separate the first header -----
@@ -148,9 +148,6 @@ eh:
             '''jump a line if can print more than 1 to separate cheque print out -----
             BackMarginTop += ChequeHeight
         Loop
-
-        'dispose the Picture Graphics objects variable from memory
-        objGraphic.Dispose()
     End Sub
 
     ''' <summary>
@@ -551,7 +548,7 @@ eh:
         For Each oSubFile As FileInfo In oFile
             ' Page 2 appends SelectedItem.ToString to the Bank Files folder path, so each item's
             ' text must be the bare file name.
-            lbTemplateFile.Items.Add(oSubFile)
+            lbTemplateFile.Items.Add(oSubFile.Name)
         Next
 
         'Load the Location Guide combobox data
