@@ -120,7 +120,7 @@ Partial Public Class frmBankSetupWizard
 	''' </summary>
 	Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
 		'UPGRADE_NOTE: Object frmBankSetupWizard may not be destroyed until it is garbage collected. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6E35BFF6-CD74-4B09-9689-3E1A43DF8969"'
-        Me.Dispose()
+        Me.Close() : Me.Dispose()
 	End Sub
 
 	Private Sub btnFinish_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFinish.Click
@@ -128,7 +128,7 @@ Partial Public Class frmBankSetupWizard
         ' user can change the entries.
         If SavingBank() Then
             'UPGRADE_NOTE: Object frmBankSetupWizard may not be destroyed until it is garbage collected. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6E35BFF6-CD74-4B09-9689-3E1A43DF8969"'
-            Me.Dispose()
+            Me.Close() : Me.Dispose()
         End If
     End Sub
 

@@ -1,0 +1,151 @@
+Imports System.Reflection
+
+''' <summary>The bank setup wizard as frmBankSetup opens it: Add (template, by hand) and Edit Wizard.</summary>
+Public Class BankWizardTests
+    Private Shared Function Printed(since As Date, part As String) As String
+        For n As Integer = 1 To 60
+            For Each pdf In Directory.GetFiles(Environment.GetEnvironmentVariable("PDF_DIR"), "*.pdf")
+                If File.GetLastWriteTime(pdf) < since Then Continue For
+                Dim p = Process.Start(New ProcessStartInfo("pdftotext", """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+                Dim text = p.StandardOutput.ReadToEnd()
+                If text.Contains(part) Then Return text
+            Next
+            Threading.Thread.Sleep(500)
+        Next
+        Return ""
+    End Function
+
+    ''' <summary>Opens frmBankSetup on a fresh database; with a bank, adds it from the template first.</summary>
+    Private Shared Sub Start(Optional ByVal code As String = Nothing)
+        FreshDb()
+        mGraphic.MScale = 567
+        Forms.frmMain.chequeMeasurement = 1
+        Forms.frmMain.DateFormat = "d/M/yyyy"
+        Forms.frmBankSetup.Show()
+        If code IsNot Nothing Then Wizard(Sub(w)
+                                              Page1(w, "First Bank", code)
+                                              w.lbTemplateFile.SelectedItem = "Default.ebf"
+                                              w.btnNext.PerformClick()
+                                              NextToFinish(w)
+                                          End Sub, Forms.frmBankSetup.btnAdd)
+    End Sub
+
+    Private Shared Sub Wizard(act As Action(Of frmBankSetupWizard), opener As Button)
+        OnShown("frmBankSetupWizard", Sub(f) act(CType(f, frmBankSetupWizard)))
+        opener.PerformClick()
+    End Sub
+
+    Private Shared Sub Page1(w As frmBankSetupWizard, name As String, code As String)
+        w.txtBankName.Text = name
+        w.txtBankCode.Text = code
+        w.txtChequeNo.Text = "100001"
+        w.btnNext.PerformClick()
+    End Sub
+
+    Private Shared Sub NextToFinish(w As frmBankSetupWizard)
+        While w.btnNext.Enabled
+            w.btnNext.PerformClick()
+        End While
+        w.btnFinish.PerformClick()
+    End Sub
+
+    ''' <summary>Runs act while its message boxes get OK (Ui's ticker is busy running the wizard).</summary>
+    Private Shared Sub Answering(act As Action)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.Cast(Of Form).Where(Function(m) m.Visible AndAlso m.GetType().Name = "MessageBoxForm").ToList()
+                                   Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                                   f.DialogResult = DialogResult.OK
+                               Next
+                           End Sub
+        t.Start()
+        act()
+        t.Stop()
+    End Sub
+
+    Private Shared Sub Mouse(l As Label, name As String, button As MouseButtons, x As Integer, y As Integer)
+        GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(l, {New MouseEventArgs(button, 1, x, y, 0)})
+    End Sub
+
+    <Fact>
+    Public Sub AddFromTheTemplatePrintsAMockChequeAndASample()
+        Start()
+        Dim since = Date.Now, templates As String = ""
+        Wizard(Sub(w)
+                   Page1(w, "First Bank", "FB")
+                   templates = String.Join(";", w.lbTemplateFile.Items.Cast(Of Object))
+                   w.lbTemplateFile.SelectedIndex = 0
+                   w.btnNext.PerformClick()
+                   w.btnTopRight.PerformClick()
+                   w.btnPrintMockCheque.PerformClick()
+                   w.btnPrintSample.PerformClick()
+                   NextToFinish(w)
+               End Sub, Forms.frmBankSetup.btnAdd)
+
+        Assert.Equal("Default.ebf", templates)
+        Assert.Equal("FB - First Bank", Forms.frmBankSetup.cboBanks.Text)
+        Assert.Equal({11520L, 5760L, 0L, 301L, 600L, 6930L}, {"ChequeWidth", "ChequeHeight", "ChequeTop", "ChequeLeft", "RecipientLeft", "SDateM1Left"}.Select(Function(c) CLng(Scalar("SELECT " & c & " FROM BankDetails WHERE BankCode = 'FB'"))))
+        Assert.Contains("Cheque Height: 10.16 CM Cheque Width: 20.32 CM", Printed(since, "First Bank (FB)"))
+        Assert.Contains("ONE HUNDRED TWENTY THREE MILLION", Printed(since, "CHEQUE WRITER"))
+    End Sub
+
+    <Fact>
+    Public Sub AddByHandWithItsOwnSizeAndAMovedFieldAfterARepeatedCodeIsRefused()
+        Start("FB")
+        Dim since = Date.Now, backToPage1 As Boolean
+        Wizard(Sub(w)
+                   Page1(w, "Second Bank", "FB")
+                   w.radio2SelectManual.Checked = True
+                   w.txtChequeWidth.Value = 18
+                   w.txtChequeHeight.Value = 8
+                   w.btnNext.PerformClick()
+                   Dim recipient = w.Labels(1)
+                   Mouse(recipient, "OnMouseDown", MouseButtons.Left, 5, 5)
+                   Mouse(recipient, "OnMouseMove", MouseButtons.Left, 5, 5)
+                   Mouse(recipient, "OnMouseMove", MouseButtons.Left, 35, 15)
+                   Mouse(recipient, "OnMouseUp", MouseButtons.Left, 35, 15)
+                   w.GetType().GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(w, {New KeyEventArgs(Keys.Right)})
+                   w.btnPrintFieldsSample.PerformClick()
+                   w.btnPrintRuler.PerformClick()
+                   Answering(Sub() NextToFinish(w))
+                   backToPage1 = w.txtBankName.Visible
+                   w.txtBankCode.Text = "SB"
+                   NextToFinish(w)
+               End Sub, Forms.frmBankSetup.btnAdd)
+
+        Assert.True(backToPage1)
+        Assert.Contains("Bank Code already exist. Please re-type again.", Messages)
+        Assert.Equal("SB - Second Bank", Forms.frmBankSetup.cboBanks.Text)
+        Assert.Equal({10206L, 4536L, 1065L, 1590L}, {"ChequeWidth", "ChequeHeight", "RecipientLeft", "RecipientTop"}.Select(Function(c) CLng(Scalar("SELECT " & c & " FROM BankDetails WHERE BankCode = 'SB'"))))
+        Assert.Equal("First Bank", Scalar("SELECT BankName FROM BankDetails WHERE BankCode = 'FB'"))
+        Assert.Contains("Hold both cheque and paper up to a light source", Printed(since, "Second Bank (FB) - Sample Output"))
+        Assert.Contains("Measure the words accordingly.", Printed(since, "Cut the dotted line with a small knife."))
+    End Sub
+
+    <Fact>
+    Public Sub EditWizardUpdatesTheBank()
+        Start("FB")
+        Dim png = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".png"), shown As Boolean
+        Using b As New Drawing.Bitmap(8, 4)
+            b.Save(png)
+        End Using
+        Forms.frmBankSetup.ImagePath = png
+        Wizard(Sub(w)
+                   w.txtBankName.Text = "Renamed Bank"
+                   w.btnNext.PerformClick()
+                   w.btnNext.PerformClick()
+                   w.chkShowChequeImage.Checked = True
+                   shown = w.picCheque.Image IsNot Nothing
+                   w.btnNext.PerformClick()
+                   w.btn4Down.PerformClick()
+                   w.btnNext.PerformClick()
+                   w.cboSecureStyle.SelectedIndex = 2
+                   NextToFinish(w)
+               End Sub, Forms.frmBankSetup.btnEditWizard)
+
+        Assert.True(shown)
+        Assert.Equal("FB - Renamed Bank", Forms.frmBankSetup.cboBanks.Text)
+        Assert.Equal(1L, Scalar("SELECT COUNT(*) FROM BankDetails"))
+        Assert.Equal({11520L, 57L, 2L, 600L}, {"ChequeWidth", "ChequeTop", "SecureStyle", "RecipientLeft"}.Select(Function(c) CLng(Scalar("SELECT " & c & " FROM BankDetails"))))
+    End Sub
+End Class
