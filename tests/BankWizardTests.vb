@@ -31,7 +31,7 @@ Public Class BankWizardTests
     End Sub
 
     Private Shared Sub Wizard(act As Action(Of frmBankSetupWizard), opener As Button)
-        OnShown("frmBankSetupWizard", Sub(f) act(CType(f, frmBankSetupWizard)))
+        OnShown("frmBankSetupWizard", Sub(f) Answering(Sub() act(CType(f, frmBankSetupWizard))))
         opener.PerformClick()
     End Sub
 
@@ -79,12 +79,13 @@ Public Class BankWizardTests
                    w.btnTopRight.PerformClick()
                    w.btnPrintMockCheque.PerformClick()
                    w.btnPrintSample.PerformClick()
+                   w.btnBottomLeft.PerformClick()
                    NextToFinish(w)
                End Sub, Forms.frmBankSetup.btnAdd)
 
         Assert.Equal("Default.ebf", templates)
         Assert.Equal("FB - First Bank", Forms.frmBankSetup.cboBanks.Text)
-        Assert.Equal({11520L, 5760L, 0L, 301L, 600L, 6930L}, {"ChequeWidth", "ChequeHeight", "ChequeTop", "ChequeLeft", "RecipientLeft", "SDateM1Left"}.Select(Function(c) CLng(Scalar("SELECT " & c & " FROM BankDetails WHERE BankCode = 'FB'"))))
+        Assert.Equal({11520L, 5760L, 11102L, 0L, 600L, 6930L}, {"ChequeWidth", "ChequeHeight", "ChequeTop", "ChequeLeft", "RecipientLeft", "SDateM1Left"}.Select(Function(c) CLng(Scalar("SELECT " & c & " FROM BankDetails WHERE BankCode = 'FB'"))))
         Assert.Contains("Cheque Height: 10.16 CM Cheque Width: 20.32 CM", Printed(since, "First Bank (FB)"))
         Assert.Contains("ONE HUNDRED TWENTY THREE MILLION", Printed(since, "CHEQUE WRITER"))
     End Sub
@@ -107,7 +108,7 @@ Public Class BankWizardTests
                    w.GetType().GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(w, {New KeyEventArgs(Keys.Right)})
                    w.btnPrintFieldsSample.PerformClick()
                    w.btnPrintRuler.PerformClick()
-                   Answering(Sub() NextToFinish(w))
+                   NextToFinish(w)
                    backToPage1 = w.txtBankName.Visible
                    w.txtBankCode.Text = "SB"
                    NextToFinish(w)
@@ -134,8 +135,10 @@ Public Class BankWizardTests
                    w.txtBankName.Text = "Renamed Bank"
                    w.btnNext.PerformClick()
                    w.btnNext.PerformClick()
+                   w.chkShowChequeImage.Checked = False
+                   shown = w.picCheque.Image Is Nothing
                    w.chkShowChequeImage.Checked = True
-                   shown = w.picCheque.Image IsNot Nothing
+                   shown = shown AndAlso w.picCheque.Image IsNot Nothing
                    w.btnNext.PerformClick()
                    w.btn4Down.PerformClick()
                    w.btnNext.PerformClick()
