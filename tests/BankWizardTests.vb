@@ -31,7 +31,10 @@ Public Class BankWizardTests
     End Sub
 
     Private Shared Sub Wizard(act As Action(Of frmBankSetupWizard), opener As Button)
-        OnShown("frmBankSetupWizard", Sub(f) Answering(Sub() act(CType(f, frmBankSetupWizard))))
+        OnShown("frmBankSetupWizard", Sub(f)
+                                           Answering(Sub() act(CType(f, frmBankSetupWizard)))
+                                           If Not f.IsDisposed Then f.Close()
+                                       End Sub)
         opener.PerformClick()
     End Sub
 
@@ -43,9 +46,9 @@ Public Class BankWizardTests
     End Sub
 
     Private Shared Sub NextToFinish(w As frmBankSetupWizard)
-        While w.btnNext.Enabled
-            w.btnNext.PerformClick()
-        End While
+        For page As Integer = 1 To 5
+            If w.btnNext.Enabled Then w.btnNext.PerformClick()
+        Next
         w.btnFinish.PerformClick()
     End Sub
 
