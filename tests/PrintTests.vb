@@ -34,7 +34,7 @@ Public Class PrintTests
             .BankCode = "TB" : .ChequeType = 1 : .DateFormat = "dd/MM/yyyy" : .WordCase = "Proper Case"
             .PrintPayee = True : .PrintAmountWord = True : .ShowUpdate = False : .ClearFields = False
             .cboRecipient.Text = "Northwind Trading Company & Sons of Kuala Lumpur"
-            .txtAmount.Text = amount : .txtMemo.Text = "Invoice 42" : .txtChequeNo.Text = "000101"
+            .txtAmount.Text = amount : .txtMemo.Text = "Invoice 42" : .txtMemo.Enabled = True : .txtChequeNo.Text = "000101"
             .chkPrintDate.Checked = True : .dpDate.Value = New Date(2024, 3, 9)
         End With
     End Sub
