@@ -1,0 +1,118 @@
+''' <summary>
+''' The recipient list, opened from the main window, with its add, edit and delete dialogs. After
+''' each step the list and the Recipients table must agree.
+''' </summary>
+Public Class RecipientTests
+    Private ReadOnly Steps As New List(Of String)
+
+    ''' <summary>
+    ''' As Ui.OnShown, but act runs from the form's own message loop after the tick returns, so
+    ''' the dialogs and message boxes it opens are answered too (Mono does not re-enter a tick).
+    ''' </summary>
+    Private Shared Sub Later(ByVal typeName As String, ByVal act As Action(Of Form))
+        OnShown(typeName, Sub(f) f.BeginInvoke(Sub() act(f)))
+    End Sub
+
+    ''' <summary>Opens the list from the main window and runs act on it, then closes it.</summary>
+    Private Sub WithList(ByVal act As Action(Of frmViewRecipients))
+        General.FirstTime = True
+        Forms.frmMain.Show()
+        Later("frmViewRecipients", Sub(f)
+                                         act(DirectCast(f, frmViewRecipients))
+                                         DirectCast(f, frmViewRecipients).btnClose.PerformClick()
+                                     End Sub)
+        Forms.frmMain.btnRecipients.PerformClick()
+    End Sub
+
+    ''' <summary>Keeps what the list shows and what the table holds, each as Name,TelNo,Email rows.</summary>
+    Private Sub Check(ByVal v As frmViewRecipients)
+        Dim listed As New List(Of String)
+        For Each item As ListViewItem In v.lvRecipients.Items
+            listed.Add(item.Text & "," & item.SubItems(1).Text & "," & item.SubItems(2).Text)
+        Next
+        Dim stored As New List(Of String)
+        Dim rs As New ADODB.Recordset
+        rs.Open("SELECT Name, TelNo, Email FROM Recipients ORDER BY Name", General.ChequeDB)
+        Do While Not rs.EOF
+            stored.Add(rs.Fields(0).Value & "," & rs.Fields(1).Value & "," & rs.Fields(2).Value)
+            rs.MoveNext()
+        Loop
+        Steps.Add(String.Join(";", listed) & " | " & String.Join(";", stored))
+    End Sub
+
+    Private Sub Add(ByVal v As frmViewRecipients, ByVal name As String, ByVal tel As String, Optional ByVal address As String = "")
+        Later("frmAddRecipient", Sub(f)
+                                       Dim a As frmAddRecipient = DirectCast(f, frmAddRecipient)
+                                       a.txtName.Text = name
+                                       a.txtPhone.Text = tel
+                                       a.txtEmail.Text = name & "@mail"
+                                       a.txtAddress.Text = address
+                                       a.btnSave.PerformClick()
+                                       If a.Visible Then a.btnCancel.PerformClick()
+                                   End Sub)
+        v.btnAdd.PerformClick()
+        Check(v)
+    End Sub
+
+    <Fact>
+    Public Sub AddRefusesAnEmptyOrExistingName()
+        FreshDb()
+        WithList(Sub(v)
+                     Add(v, "Bob", "111", "1 High St")
+                     Add(v, "Alice", "222")
+                     Add(v, "bob", "333")
+                     Add(v, "", "444")
+                 End Sub)
+
+        Dim both As String = "Alice,222,Alice@mail;Bob,111,Bob@mail"
+        Assert.Equal({"Bob,111,Bob@mail | Bob,111,Bob@mail", both & " | " & both, both & " | " & both, both & " | " & both}, Steps)
+        Assert.Equal("1 High St", Scalar("SELECT StreetAddress FROM Recipients WHERE Name = 'Bob'"))
+        Assert.Equal({"Recipient name bob already exist.", "No emtpy recipient Name is allowed."}, Messages)
+        Assert.Equal({"Alice", "Bob"}, Forms.frmMain.cboRecipient.Items.Cast(Of String))
+    End Sub
+
+    <Fact>
+    Public Sub EditSavesTheChangesOfTheSelectedName()
+        FreshDb()
+        Sql("INSERT INTO Recipients (Name, StreetAddress, City, State, ZipCode, Country, TelNo, FaxNo, Email) VALUES ('Alice', '', '', '', '', '', '222', '', 'a@mail')")
+        Sql("INSERT INTO Recipients (Name, StreetAddress, City, State, ZipCode, Country, TelNo, FaxNo, Email) VALUES ('Bob', '1 High St', 'Town', '', '', '', '111', '', 'b@mail')")
+        Dim shown As String = Nothing
+        WithList(Sub(v)
+                     v.lvRecipients.Items(1).Selected = True
+                     Later("frmAddRecipient", Sub(f)
+                                                    Dim a As frmAddRecipient = DirectCast(f, frmAddRecipient)
+                                                    shown = a.txtName.Text & "," & a.txtAddress.Text & "," & a.txtCity.Text
+                                                    a.txtPhone.Text = "999"
+                                                    a.btnSave.PerformClick()
+                                                End Sub)
+                     v.btnEdit.PerformClick()
+                     Check(v)
+                 End Sub)
+
+        Assert.Equal("Bob,1 High St,Town", shown)
+        Dim rows As String = "Alice,222,a@mail;Bob,999,b@mail"
+        Assert.Equal({rows & " | " & rows}, Steps)
+        Assert.Empty(Messages)
+    End Sub
+
+    <Fact>
+    Public Sub DeleteAsksRemovesTheRowAndTheMainWindowReloads()
+        FreshDb()
+        Sql("INSERT INTO Recipients (Name, StreetAddress, City, State, ZipCode, Country, TelNo, FaxNo, Email) VALUES ('Alice', '', '', '', '', '', '222', '', 'a@mail')")
+        Sql("INSERT INTO Recipients (Name, StreetAddress, City, State, ZipCode, Country, TelNo, FaxNo, Email) VALUES ('Bob', '', '', '', '', '', '111', '', 'b@mail')")
+        WithList(Sub(v)
+                     v.lvRecipients.Items(0).Selected = True
+                     Answer(DialogResult.No)
+                     v.btnDelete.PerformClick()
+                     Check(v)
+                     Answer(DialogResult.Yes)
+                     v.btnDelete.PerformClick()
+                     Check(v)
+                 End Sub)
+
+        Dim both As String = "Alice,222,a@mail;Bob,111,b@mail"
+        Assert.Equal({both & " | " & both, "Bob,111,b@mail | Bob,111,b@mail"}, Steps)
+        Assert.Equal({"Are you sure you want to delete all the information of Alice?", "Are you sure you want to delete all the information of Alice?"}, Messages)
+        Assert.Equal({"Bob"}, Forms.frmMain.cboRecipient.Items.Cast(Of String))
+    End Sub
+End Class
