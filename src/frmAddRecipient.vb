@@ -106,11 +106,11 @@ L0:
         lblTitle.Text = "Add New Recipient"
         lblDescription.Text = "Add new recipient and his information"
         chkShowUpdate.Visible = False
-        ' The buttons move up into the hidden checkbox's slot at y = 392, and the form shrinks to
-        ' match.
-        btnSave.Top = 392
-        btnCancel.Top = 392
-        Me.Height = 454
+        ' The buttons move up into the hidden checkbox's slot, and the form shrinks to match (the
+        ' slot is read from the checkbox, as the form's scaling moves it).
+        Me.Height -= btnSave.Top - chkShowUpdate.Top
+        btnSave.Top = chkShowUpdate.Top
+        btnCancel.Top = chkShowUpdate.Top
 
         picPanImage2.Visible = True
         txtName.Focus()
@@ -127,9 +127,9 @@ L0:
         lblTitle.Text = "Edit Recipient"
         lblDescription.Text = "Edit recipient's information"
         chkShowUpdate.Visible = False
-        btnSave.Top = 392
-        btnCancel.Top = 392
-        Me.Height = 454
+        Me.Height -= btnSave.Top - chkShowUpdate.Top
+        btnSave.Top = chkShowUpdate.Top
+        btnCancel.Top = chkShowUpdate.Top
 
         txtName.Text = strName
         txtName.Enabled = False
