@@ -132,11 +132,4 @@ Public Class BankSetupTests
         Assert.Contains(texts, Function(t) t.Contains("AAA - Ledger Bank - Sample Output") AndAlso t.Contains("123,456,789.00"))
         Assert.Contains(texts, Function(t) t.Contains("AAA - Ledger Bank") AndAlso t.Contains("Measure the words accordingly"))
     End Sub
-
-    Private Shared Function PdfText(ByVal pdf As String) As String
-        Dim p = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("pdftotext", """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
-        Dim text As String = p.StandardOutput.ReadToEnd()
-        p.WaitForExit()
-        Return text
-    End Function
 End Class

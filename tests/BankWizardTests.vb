@@ -6,8 +6,7 @@ Public Class BankWizardTests
         For n As Integer = 1 To 60
             For Each pdf In Directory.GetFiles(Environment.GetEnvironmentVariable("PDF_DIR"), "*.pdf")
                 If File.GetLastWriteTime(pdf) < since Then Continue For
-                Dim p = Process.Start(New ProcessStartInfo("pdftotext", """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
-                Dim text = p.StandardOutput.ReadToEnd()
+                Dim text = PdfText(pdf)
                 If text.Contains(part) Then Return text
             Next
             Threading.Thread.Sleep(500)

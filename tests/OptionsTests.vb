@@ -5,14 +5,6 @@ Imports System.Reflection
 ''' </summary>
 Public Class OptionsTests
     ''' <summary>
-    ''' As Ui.OnShown, but act runs from the form's own message loop after the tick returns, so
-    ''' the dialogs and message boxes it opens are answered too (Mono does not re-enter a tick).
-    ''' </summary>
-    Private Shared Sub Later(ByVal typeName As String, ByVal act As Action(Of Form))
-        OnShown(typeName, Sub(f) f.BeginInvoke(Sub() act(f)))
-    End Sub
-
-    ''' <summary>
     ''' Picks name in the folder a file dialog opens in, once the folder has been listed (Mono's
     ''' dialog can hang when Open is clicked while it is still listing).
     ''' </summary>

@@ -81,11 +81,6 @@ Public Class PrintTests
         Next
     End Sub
 
-    Private Shared Function PdfText(ByVal pdf As String) As String
-        Dim run = Process.Start(New ProcessStartInfo("pdftotext", "-raw """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Return run.StandardOutput.ReadToEnd()
-    End Function
-
     <Fact>
     Public Sub PreviewReportsAMissingBankAndATooLongAmount()
         FreshDb()

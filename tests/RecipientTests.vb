@@ -5,14 +5,6 @@
 Public Class RecipientTests
     Private ReadOnly Steps As New List(Of String)
 
-    ''' <summary>
-    ''' As Ui.OnShown, but act runs from the form's own message loop after the tick returns, so
-    ''' the dialogs and message boxes it opens are answered too (Mono does not re-enter a tick).
-    ''' </summary>
-    Private Shared Sub Later(ByVal typeName As String, ByVal act As Action(Of Form))
-        OnShown(typeName, Sub(f) f.BeginInvoke(Sub() act(f)))
-    End Sub
-
     ''' <summary>Opens the list from the main window and runs act on it, then closes it.</summary>
     Private Sub WithList(ByVal act As Action(Of frmViewRecipients))
         General.FirstTime = True

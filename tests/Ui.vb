@@ -92,6 +92,22 @@ Friend Module Ui
         Next
     End Sub
 
+    ''' <summary>
+    ''' As OnShown, but act runs from the form's own message loop after the tick returns, so the
+    ''' dialogs and message boxes it opens are answered too (Mono does not re-enter a tick).
+    ''' </summary>
+    Public Sub Later(ByVal typeName As String, ByVal act As Action(Of Form))
+        OnShown(typeName, Sub(f) f.BeginInvoke(Sub() act(f)))
+    End Sub
+
+    ''' <summary>The text of a printed PDF, read by pdftotext.</summary>
+    Public Function PdfText(ByVal pdf As String, Optional ByVal raw As Boolean = False) As String
+        Dim run = Process.Start(New ProcessStartInfo("pdftotext", If(raw, "-raw ", "") & """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+        Dim text As String = run.StandardOutput.ReadToEnd()
+        run.WaitForExit()
+        Return text
+    End Function
+
     Private Function MessageText(ByVal f As Form) As String
         Dim field As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
         Return If(field Is Nothing, f.Text, CStr(field.GetValue(f)))
