@@ -80,4 +80,27 @@ Public Class MainWindowTests
         Assert.True(main.PayeeCase)
         main.Close()
     End Sub
+
+    <Fact>
+    Public Sub AStartThatIsNotTheFirstAsksForThePassword()
+        FreshDb()
+        Sql("INSERT INTO usersinfo (pID) VALUES ('secret')")
+        Later("frmLogin", Sub(f)
+                              For i As Integer = 1 To 3
+                                  CType(f, frmLogin).txtPass.Text = "wrong"
+                                  CType(f, frmLogin).btnOK.PerformClick()
+                              Next
+                          End Sub)
+        Forms.frmMain.Show()
+        Assert.False(Forms.frmMain.Visible)
+        Assert.Equal(New String() {"Access Denied", "Access Denied", "Access Denied"}, Messages.ToArray())
+
+        Later("frmLogin", Sub(f)
+                              CType(f, frmLogin).txtPass.Text = "secret"
+                              CType(f, frmLogin).btnOK.PerformClick()
+                          End Sub)
+        Forms.frmMain.Show()
+        Assert.True(Forms.frmMain.Visible)
+        Forms.frmMain.Close()
+    End Sub
 End Class
