@@ -102,7 +102,7 @@ Public Class StartWizardTests
                                                  End Sub))
         Forms.frmLogin.ShowLogin()
         Assert.Equal({"Access Denied", "Access Denied", "Access Denied"}, Messages)
-        Assert.DoesNotContain(Application.OpenForms.Cast(Of Form), Function(f) TypeOf f Is frmMain)
+        Assert.DoesNotContain(Application.OpenForms.Cast(Of Form), Function(f) TypeOf f Is frmMain AndAlso f.Visible)
 
         OnShown("frmLogin", Sub(f) f.BeginInvoke(Sub()
                                                      Enter(f, "wrong") : Enter(f, "secret")

@@ -26,6 +26,10 @@ Friend Module Ui
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             f.Close()
         Next
+        ' Every test begins with new default instances, as a new start of the program does.
+        For Each p As PropertyInfo In Forms.GetType().GetProperties()
+            If GetType(Form).IsAssignableFrom(p.PropertyType) Then p.SetValue(Forms, Nothing)
+        Next
         Messages.Clear()
         Handlers.Clear()
         General.FirstTime = False
