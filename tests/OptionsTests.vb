@@ -5,14 +5,16 @@ Imports System.Reflection
 ''' </summary>
 Public Class OptionsTests
     ''' <summary>
-    ''' Picks name in the folder a file dialog opens in, once the folder has been listed (Mono's
-    ''' dialog can hang when Open is clicked while it is still listing).
+    ''' Picks name in the folder a file dialog opens in, once the folder has been listed and the
+    ''' file's thumbnail made and drawn (Mono's dialog hangs when Open is clicked while either runs).
     ''' </summary>
-    Private Shared Sub PickFile(ByVal dialog As FileDialog, ByVal name As String)
+    Private Shared Sub PickFile(ByVal dialog As FileDialog, ByVal name As String, Optional ByVal made As Boolean = False)
         Later("DialogForm", Sub(d)
                                 Dim field = Function(n As String) GetType(FileDialog).GetField(n, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog)
-                                If DirectCast(field("mwfFileView"), ListView).Items.Count = 0 Then
-                                    PickFile(dialog, name)
+                                Dim item = DirectCast(field("mwfFileView"), ListView).Items.Cast(Of ListViewItem).FirstOrDefault(Function(i) i.Text = name)
+                                If Not made Then
+                                    Dim entry = If(item Is Nothing, Nothing, item.GetType().GetProperty("FSEntry").GetValue(item))
+                                    PickFile(dialog, name, entry IsNot Nothing AndAlso entry.GetType().GetProperty("Image", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(entry) IsNot Nothing)
                                     Return
                                 End If
                                 DirectCast(field("fileNameComboBox"), ComboBox).Text = name
