@@ -32,14 +32,6 @@ Public Class BankSetupTests
         GetType(Control).GetMethod("OnMouse" & what, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})
     End Sub
 
-    ''' <summary>Types path into the next file dialog and presses its Save or Open button.</summary>
-    Private Shared Sub Choose(ByVal path As String)
-        OnShown("DialogForm", Sub(d)
-                                  d.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
-                                  d.Controls.OfType(Of Button).First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
-                              End Sub)
-    End Sub
-
     <Fact>
     Public Sub EditSavesAccountNumberAndDraggedAmount()
         Dim f = Open()
@@ -63,7 +55,7 @@ Public Class BankSetupTests
         Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".ebf")
         f.btnEdit.PerformClick()
         f.TabControl1.SelectTab("TabPage4")
-        Choose(file)
+        ChooseFile(file)
         f.btnExport.PerformClick()
         Assert.Equal({"Export file successed."}, Messages)
         f.btnEditCancel.PerformClick()
@@ -71,7 +63,7 @@ Public Class BankSetupTests
         f.btnEdit.PerformClick()
         f.TabControl1.SelectTab("TabPage4")
         Answer(DialogResult.Yes)
-        Choose(file)
+        ChooseFile(file)
         f.btnImport.PerformClick()
         f.btnSave.PerformClick()
         For Each name As String In {"AmountLeft", "AmountTop", "ChequeWidth", "DateType", "SDateFontSize", "SDateY4Left", "MemoTop"}

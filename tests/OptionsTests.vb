@@ -1,27 +1,7 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' The options dialog opened from the main window: settings, company details and logo, password.
 ''' </summary>
 Public Class OptionsTests
-    ''' <summary>
-    ''' Picks name in the folder a file dialog opens in, once the folder has been listed and the
-    ''' file's thumbnail made and drawn (Mono's dialog hangs when Open is clicked while either runs).
-    ''' </summary>
-    Private Shared Sub PickFile(ByVal dialog As FileDialog, ByVal name As String, Optional ByVal made As Boolean = False)
-        Later("DialogForm", Sub(d)
-                                Dim field = Function(n As String) GetType(FileDialog).GetField(n, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog)
-                                Dim item = DirectCast(field("mwfFileView"), ListView).Items.Cast(Of ListViewItem).FirstOrDefault(Function(i) i.Text = name)
-                                If Not made Then
-                                    Dim entry = If(item Is Nothing, Nothing, item.GetType().GetProperty("FSEntry").GetValue(item))
-                                    PickFile(dialog, name, entry IsNot Nothing AndAlso entry.GetType().GetProperty("Image", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(entry) IsNot Nothing)
-                                    Return
-                                End If
-                                DirectCast(field("fileNameComboBox"), ComboBox).Text = name
-                                DirectCast(field("openSaveButton"), Button).PerformClick()
-                            End Sub)
-    End Sub
-
     ''' <summary>A database with the wizard's rows, and the main window shown on it.</summary>
     Private Shared Sub ShowMain()
         FreshDb()
@@ -57,7 +37,7 @@ Public Class OptionsTests
                         o.chkAlertUser.Checked = False
                         o.txtCoName.Text = "New Co"
                         o.txtCoEmail.Text = "new@co"
-                        PickFile(o.OpenFile, "logo.png")
+                        ChooseFile("logo.png")
                         o.LBNav.SelectedItem = "Company Details"
                         o.btnChangeLogo.PerformClick()
                         o.btnOK.PerformClick()

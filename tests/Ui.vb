@@ -104,6 +104,26 @@ Friend Module Ui
         OnShown(typeName, Sub(f) f.BeginInvoke(Sub() act(f)))
     End Sub
 
+    ''' <summary>
+    ''' Types name into the next file dialog and presses its Save or Open button, once Mono has
+    ''' listed the dialog's folder and drawn the thumbnail of each image in it: pressed sooner,
+    ''' Mono's dialog hangs, or its listing thread throws and ends the run.
+    ''' </summary>
+    Public Sub ChooseFile(ByVal name As String, Optional ByVal ready As Boolean = False)
+        Later("DialogForm", Sub(d)
+                                Const Any As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
+                                Dim view As ListView = d.Controls.OfType(Of ListView).First()
+                                Dim entries = view.Items.Cast(Of ListViewItem).Select(Function(i) i.GetType().GetProperty("FSEntry").GetValue(i))
+                                If Not ready Then
+                                    ChooseFile(name, view.GetType().GetField("thumbCreator", Any).GetValue(view) IsNot Nothing AndAlso
+                                               entries.All(Function(e) Not CBool(e.GetType().GetMethod("IsImageFile", Any).Invoke(e, Nothing)) OrElse e.GetType().GetProperty("Image", Any).GetValue(e) IsNot Nothing))
+                                    Return
+                                End If
+                                d.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = name
+                                d.Controls.OfType(Of Button).First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
+                            End Sub)
+    End Sub
+
     ''' <summary>The text of a printed PDF, read by pdftotext.</summary>
     Public Function PdfText(ByVal pdf As String, Optional ByVal raw As Boolean = False) As String
         Dim run = Process.Start(New ProcessStartInfo("pdftotext", If(raw, "-raw ", "") & """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
