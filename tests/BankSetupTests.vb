@@ -28,19 +28,12 @@ Public Class BankSetupTests
         Return Scalar("SELECT " & name & " FROM BankDetails WHERE BankCode = '" & code & "'")
     End Function
 
-    Private Shared Sub Mouse(ByVal c As Control, ByVal what As String, ByVal x As Integer, ByVal y As Integer)
-        GetType(Control).GetMethod("OnMouse" & what, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})
-    End Sub
-
     <Fact>
     Public Sub EditSavesAccountNumberAndDraggedAmount()
         Dim f = Open()
         f.btnEdit.PerformClick()
         f.txtAccNo.Text = "12-345"
-        Mouse(f.Labels(2), "Down", 5, 5)
-        Mouse(f.Labels(2), "Move", 5, 5)
-        Mouse(f.Labels(2), "Move", 45, 25)
-        Mouse(f.Labels(2), "Up", 45, 25)
+        Drag(f.Labels(2), 5, 5, 45, 25)
         f.btnSave.PerformClick()
         Assert.Equal("12-345", Col("AAA", "AccNo"))
         Assert.Equal(6240L + 600, CLng(Col("AAA", "AmountLeft")))
@@ -115,13 +108,7 @@ Public Class BankSetupTests
         f.btnPrintRuler.PerformClick()
         f.btnEditCancel.PerformClick()
         Assert.Empty(Messages)
-        Dim texts As New List(Of String)
-        For i As Integer = 1 To 60
-            texts = Directory.GetFiles(Environment.GetEnvironmentVariable("PDF_DIR"), "*.pdf").Where(Function(p) IO.File.GetLastWriteTime(p) >= since).Select(AddressOf PdfText).ToList()
-            If texts.Where(Function(t) t.Contains("Ledger Bank")).Count() >= 2 Then Exit For
-            Threading.Thread.Sleep(500)
-        Next
-        Assert.Contains(texts, Function(t) t.Contains("AAA - Ledger Bank - Sample Output") AndAlso t.Contains("123,456,789.00"))
-        Assert.Contains(texts, Function(t) t.Contains("AAA - Ledger Bank") AndAlso t.Contains("Measure the words accordingly"))
+        Assert.Contains("123,456,789.00", Printed(since, "AAA - Ledger Bank - Sample Output"))
+        Assert.Contains("AAA - Ledger Bank", Printed(since, "Measure the words accordingly"))
     End Sub
 End Class

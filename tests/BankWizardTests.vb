@@ -2,18 +2,6 @@ Imports System.Reflection
 
 ''' <summary>The bank setup wizard as frmBankSetup opens it: Add (template, by hand) and Edit Wizard.</summary>
 Public Class BankWizardTests
-    Private Shared Function Printed(since As Date, part As String) As String
-        For n As Integer = 1 To 60
-            For Each pdf In Directory.GetFiles(Environment.GetEnvironmentVariable("PDF_DIR"), "*.pdf")
-                If File.GetLastWriteTime(pdf) < since Then Continue For
-                Dim text = PdfText(pdf)
-                If text.Contains(part) Then Return text
-            Next
-            Threading.Thread.Sleep(500)
-        Next
-        Return ""
-    End Function
-
     ''' <summary>Opens frmBankSetup on a fresh database; with a bank, adds it from the template first.</summary>
     Private Shared Sub Start(Optional ByVal code As String = Nothing)
         FreshDb()
@@ -30,10 +18,10 @@ Public Class BankWizardTests
     End Sub
 
     Private Shared Sub Wizard(act As Action(Of frmBankSetupWizard), opener As Button)
-        OnShown("frmBankSetupWizard", Sub(f)
-                                           Answering(Sub() act(CType(f, frmBankSetupWizard)))
-                                           If Not f.IsDisposed Then f.Close()
-                                       End Sub)
+        Later("frmBankSetupWizard", Sub(f)
+                                         act(CType(f, frmBankSetupWizard))
+                                         If Not f.IsDisposed Then f.Close()
+                                     End Sub)
         opener.PerformClick()
     End Sub
 
@@ -49,24 +37,6 @@ Public Class BankWizardTests
             If w.btnNext.Enabled Then w.btnNext.PerformClick()
         Next
         w.btnFinish.PerformClick()
-    End Sub
-
-    ''' <summary>Runs act while its message boxes get OK (Ui's ticker is busy running the wizard).</summary>
-    Private Shared Sub Answering(act As Action)
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f In Application.OpenForms.Cast(Of Form).Where(Function(m) m.Visible AndAlso m.GetType().Name = "MessageBoxForm").ToList()
-                                   Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-                                   f.DialogResult = DialogResult.OK
-                               Next
-                           End Sub
-        t.Start()
-        act()
-        t.Stop()
-    End Sub
-
-    Private Shared Sub Mouse(l As Label, name As String, button As MouseButtons, x As Integer, y As Integer)
-        GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(l, {New MouseEventArgs(button, 1, x, y, 0)})
     End Sub
 
     <Fact>
@@ -103,10 +73,7 @@ Public Class BankWizardTests
                    w.txtChequeHeight.Value = 8
                    w.btnNext.PerformClick()
                    Dim recipient = w.Labels(1)
-                   Mouse(recipient, "OnMouseDown", MouseButtons.Left, 5, 5)
-                   Mouse(recipient, "OnMouseMove", MouseButtons.Left, 5, 5)
-                   Mouse(recipient, "OnMouseMove", MouseButtons.Left, 35, 15)
-                   Mouse(recipient, "OnMouseUp", MouseButtons.Left, 35, 15)
+                   Drag(recipient, 5, 5, 35, 15)
                    w.GetType().GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(w, {New KeyEventArgs(Keys.Right)})
                    w.btnPrintFieldsSample.PerformClick()
                    w.btnPrintRuler.PerformClick()

@@ -45,8 +45,7 @@ Public Class PrintTests
         InsertBank("TB")
         Sql("INSERT INTO Register (Name, Code) VALUES ('t', 'ID:01012030:3Q')")
         SetMain("1,234.56")
-        Dim pdfDir As String = Environment.GetEnvironmentVariable("PDF_DIR")
-        Dim before = If(Directory.Exists(pdfDir), Directory.GetFiles(pdfDir, "*.pdf"), {})
+        Dim since = Date.Now
 
         Dim p = Forms.frmPrintPreview
         p.Show()
@@ -69,13 +68,7 @@ Public Class PrintTests
         Assert.Equal("000102", Scalar("SELECT ChequeRunNo FROM BankDetails WHERE BankCode = 'TB'"))
         Assert.Equal("ID:01012030:" & New TrialValidator().TrialNo2Code(11), Scalar("SELECT Code FROM Register"))
         ' Other runs may print into the same folder: the page is the new PDF that holds this payee.
-        Dim text As String = ""
-        Dim watch = Stopwatch.StartNew()
-        While Not text.Contains("Northwind") AndAlso watch.Elapsed.TotalSeconds < 60
-            Threading.Thread.Sleep(1000)
-            If Directory.Exists(pdfDir) Then text = String.Join("", Directory.GetFiles(pdfDir, "*.pdf").Except(before).Select(AddressOf PdfText))
-        End While
-        text = System.Text.RegularExpressions.Regex.Replace(text.Replace("*", ""), "\s+", " ")
+        Dim text As String = System.Text.RegularExpressions.Regex.Replace(Printed(since, "Northwind").Replace("*", ""), "\s+", " ")
         For Each part In {"Northwind Trading", "Company & Sons of Kuala Lumpur", "1,234.56", "ONE THOUSAND TWO HUNDRED THIRTY FOUR AND CENTS FIFTY SIX ONLY.", "09/03/2024", "Invoice 42"}
             Assert.Contains(part, text)
         Next

@@ -124,13 +124,31 @@ Friend Module Ui
                             End Sub)
     End Sub
 
-    ''' <summary>The text of a printed PDF, read by pdftotext.</summary>
-    Public Function PdfText(ByVal pdf As String, Optional ByVal raw As Boolean = False) As String
-        Dim run = Process.Start(New ProcessStartInfo("pdftotext", If(raw, "-raw ", "") & """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
-        Dim text As String = run.StandardOutput.ReadToEnd()
-        run.WaitForExit()
-        Return text
+    ''' <summary>
+    ''' The text, read by pdftotext, of the first PDF printed since then that holds part; the
+    ''' printer gets 30 s to write it. Empty when none does.
+    ''' </summary>
+    Public Function Printed(ByVal since As Date, ByVal part As String) As String
+        Dim dir As String = Environment.GetEnvironmentVariable("PDF_DIR")
+        For n As Integer = 1 To 60
+            For Each pdf In If(Directory.Exists(dir), Directory.GetFiles(dir, "*.pdf"), {})
+                If File.GetLastWriteTime(pdf) < since Then Continue For
+                Dim run = Process.Start(New ProcessStartInfo("pdftotext", """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+                Dim text As String = run.StandardOutput.ReadToEnd()
+                run.WaitForExit()
+                If text.Contains(part) Then Return text
+            Next
+            Threading.Thread.Sleep(500)
+        Next
+        Return ""
     End Function
+
+    ''' <summary>Drags c with the left button from (x1, y1) to (x2, y2), as a user's mouse does.</summary>
+    Public Sub Drag(ByVal c As Control, ByVal x1 As Integer, ByVal y1 As Integer, ByVal x2 As Integer, ByVal y2 As Integer)
+        For Each e In {("Down", x1, y1), ("Move", x1, y1), ("Move", x2, y2), ("Up", x2, y2)}
+            GetType(Control).GetMethod("OnMouse" & e.Item1, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New MouseEventArgs(MouseButtons.Left, 1, e.Item2, e.Item3, 0)})
+        Next
+    End Sub
 
     Private Function MessageText(ByVal f As Form) As String
         Dim field As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
