@@ -219,6 +219,8 @@ errHandler:
                 CheckPrintMemo()
                 GoTo Leave
             Else
+                btnDelete.Enabled = True
+                btnEdit.Enabled = True
                 While .EOF = False
                     cboBanks.Items.Add(.Fields("BankCode").Value & " - " & .Fields("BankName").Value)
                     .MoveNext()

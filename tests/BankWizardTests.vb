@@ -42,7 +42,8 @@ Public Class BankWizardTests
     <Fact>
     Public Sub AddFromTheTemplatePrintsAMockChequeAndASample()
         Start()
-        Dim since = Date.Now, templates As String = ""
+        Dim f = Forms.frmBankSetup, since = Date.Now, templates As String = ""
+        Assert.False(f.btnEdit.Enabled OrElse f.btnDelete.Enabled)
         Wizard(Sub(w)
                    Page1(w, "First Bank", "FB")
                    templates = String.Join(";", w.lbTemplateFile.Items.Cast(Of Object))
@@ -53,10 +54,15 @@ Public Class BankWizardTests
                    w.btnPrintSample.PerformClick()
                    w.btnBottomLeft.PerformClick()
                    NextToFinish(w)
-               End Sub, Forms.frmBankSetup.btnAdd)
+               End Sub, f.btnAdd)
 
         Assert.Equal("Default.ebf", templates)
-        Assert.Equal("FB - First Bank", Forms.frmBankSetup.cboBanks.Text)
+        Assert.Equal("FB - First Bank", f.cboBanks.Text)
+        Assert.True(f.btnEdit.Enabled AndAlso f.btnDelete.Enabled)
+        f.btnEdit.PerformClick()
+        f.txtAccNo.Text = "12-345"
+        f.btnSave.PerformClick()
+        Assert.Equal("12-345", Scalar("SELECT AccNo FROM BankDetails WHERE BankCode = 'FB'"))
         Assert.Equal({11520L, 5760L, 11102L, 0L, 600L, 6930L}, {"ChequeWidth", "ChequeHeight", "ChequeTop", "ChequeLeft", "RecipientLeft", "SDateM1Left"}.Select(Function(c) CLng(Scalar("SELECT " & c & " FROM BankDetails WHERE BankCode = 'FB'"))))
         Assert.Contains("Cheque Height: 10.16 CM Cheque Width: 20.32 CM", Printed(since, "First Bank (FB)"))
         Assert.Contains("ONE HUNDRED TWENTY THREE MILLION", Printed(since, "CHEQUE WRITER"))
