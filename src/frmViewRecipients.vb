@@ -12,7 +12,10 @@ Public Class frmViewRecipients
     End Sub
 
     Private Sub lvRecipients_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles lvRecipients.ColumnClick
-
+        ' Reordered once, with no sorter kept: RefreshList adds each row before its sub-items.
+        Dim rows() As ListViewItem = lvRecipients.Items.Cast(Of ListViewItem).OrderBy(Function(i) i.SubItems(e.Column).Text).ToArray()
+        lvRecipients.Items.Clear()
+        lvRecipients.Items.AddRange(rows)
     End Sub
 
     Private Sub lvRecipients_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvRecipients.DoubleClick

@@ -107,4 +107,20 @@ Public Class RecipientTests
         Assert.Equal({"Are you sure you want to delete all the information of Alice?", "Are you sure you want to delete all the information of Alice?"}, Messages)
         Assert.Equal({"Bob"}, Forms.frmMain.cboRecipient.Items.Cast(Of String))
     End Sub
+
+    <Fact>
+    Public Sub AColumnClickOrdersTheRowsByThatColumn()
+        FreshDb()
+        For Each row As String In {"'Carol', '111'", "'Alice', '333'", "'Bob', '222'"}
+            Sql("INSERT INTO Recipients (Name, TelNo, StreetAddress, City, State, ZipCode, Country, FaxNo, Email) VALUES (" & row & ", '', '', '', '', '', '', '')")
+        Next
+        WithList(Sub(v)
+                     For Each column As Integer In {1, 0}
+                         v.lvRecipients.GetType().GetMethod("OnColumnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(v.lvRecipients, {New ColumnClickEventArgs(column)})
+                         Steps.Add(String.Join(",", v.lvRecipients.Items.Cast(Of ListViewItem).Select(Function(i) i.Text)))
+                     Next
+                 End Sub)
+
+        Assert.Equal({"Carol,Bob,Alice", "Alice,Bob,Carol"}, Steps)
+    End Sub
 End Class
