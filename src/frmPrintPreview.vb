@@ -237,6 +237,7 @@ Labels_13_Setting: 'Memo
                 FontSize = CLng(RS.Fields("MemoFontSize").Value)
                 FontFormat = CInt(RS.Fields("MemoFontStyle").Value)
                 .Font = New Drawing.Font(FontName, FontSize, FontFormat)
+                .Visible = RS.Fields("PrintMemo").Value
             End With
 
             SecureStyle = CInt(RS.Fields("SecureStyle").Value)   'secure style
@@ -288,7 +289,6 @@ Labels_13_Show:
             Call CheckPayee()
             Call CheckAmountWord()
 
-            If frmMain.txtMemo.Enabled Then Labels(13).Visible = True Else Labels(13).Visible = False
             Me.Text = "Print Preview: Cheque #" & frmMain.txtChequeNo.Text
             ' This must be set before ShowCase, which does nothing while it is False.
             ChequeReady = True

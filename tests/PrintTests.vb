@@ -32,46 +32,64 @@ Public Class PrintTests
     Private Shared Sub SetMain(ByVal amount As String)
         With Forms.frmMain
             .BankCode = "TB" : .ChequeType = 1 : .DateFormat = "dd/MM/yyyy" : .WordCase = "Proper Case"
-            .PrintPayee = True : .PrintAmountWord = True : .ShowUpdate = False : .ClearFields = False
+            .PrintPayee = True : .PrintAmountWord = True : .ShowUpdate = False : .ClearFields = False : .PayeeCase = False
             .cboRecipient.Text = "Northwind Trading Company & Sons of Kuala Lumpur"
-            .txtAmount.Text = amount : .txtMemo.Text = "Invoice 42" : .txtMemo.Enabled = True : .txtChequeNo.Text = "000101"
+            .txtAmount.Text = amount : .txtMemo.Text = "Invoice 42" : .txtChequeNo.Text = "000101"
             .chkPrintDate.Checked = True : .dpDate.Value = New Date(2024, 3, 9)
         End With
     End Sub
 
+    ''' <summary>
+    ''' Prints from the main window's Print button, as a user does, and keeps what the preview
+    ''' showed (language, date, payee lines, second line of words, amount, words, memo and whether
+    ''' it shows); returns the printed page's text.
+    ''' </summary>
+    Private Shared Function PrintFromMain(ByVal shown As List(Of String)) As String
+        Dim since = Date.Now
+        Later("frmPrintPreview", Sub(f)
+                                     Dim p As frmPrintPreview = CType(f, frmPrintPreview)
+                                     Dim words As String = (p.Labels(3).Text & p.Labels(4).Text).TrimEnd("*"c).Trim().Replace("  ", " ")
+                                     shown.AddRange({p.cboLanguage.Text, p.Labels(0).Text, p.Labels(14).Text, p.Labels(1).Text.TrimEnd("*"c), p.Labels(4).Text, p.Labels(2).Text.TrimEnd("*"c).Trim(), words, p.Labels(13).Text, CStr(p.Labels(13).Visible)})
+                                     p.radioUpper.Checked = True
+                                     p.cmdPrint.PerformClick()
+                                     p.Close()
+                                 End Sub)
+        Forms.frmMain.btnPrint.PerformClick()
+        ' Other runs may print into the same folder: the page is the new PDF that holds this payee.
+        Return System.Text.RegularExpressions.Regex.Replace(Printed(since, "Northwind").Replace("*", ""), "\s+", " ")
+    End Function
+
     <Fact>
-    Public Sub PreviewLaysOutTheChequeAndPrintsItToPdf()
+    Public Sub PreviewFromTheMainWindowPrintsTheChequeWithTheMemoOnlyForABankThatPrintsIt()
         FreshDb()
         InsertBank("TB")
+        InsertBank("NM")
+        Sql("UPDATE BankDetails SET PrintMemo = FALSE WHERE BankCode = 'NM'")
         Sql("INSERT INTO Register (Name, Code) VALUES ('t', 'ID:01012030:3Q')")
+        General.FirstTime = True
+        Forms.frmMain.Show()
         SetMain("1,234.56")
-        Dim since = Date.Now
+        Dim shown As New List(Of String)
 
-        Dim p = Forms.frmPrintPreview
-        p.Show()
-        Application.DoEvents()
-        Assert.Equal("English", p.cboLanguage.Text)
-        Assert.Equal("09/03/2024", p.Labels(0).Text)
-        Assert.StartsWith(" Northwind", p.Labels(14).Text)
-        Assert.EndsWith("Lumpur", p.Labels(1).Text.TrimEnd("*"c))
-        Assert.Equal("1,234.56", p.Labels(2).Text.TrimEnd("*"c).Trim())
-        Dim words As String = (p.Labels(3).Text & p.Labels(4).Text).TrimEnd("*"c).Trim()
-        Assert.Equal("One Thousand Two Hundred Thirty Four And Cents Fifty Six Only.", words.Replace("  ", " "))
-        Assert.NotEqual("", p.Labels(4).Text)
-        Assert.Equal("Invoice 42", p.Labels(13).Text)
-
-        p.radioUpper.Checked = True
-        p.cmdPrint.PerformClick()
-
+        Dim text As String = PrintFromMain(shown)
+        Assert.Equal({"English", "09/03/2024"}, shown.Take(2))
+        Assert.StartsWith(" Northwind", shown(2))
+        Assert.EndsWith("Lumpur", shown(3))
+        Assert.NotEqual("", shown(4))
+        Assert.Equal({"1,234.56", "One Thousand Two Hundred Thirty Four And Cents Fifty Six Only.", "Invoice 42", "True"}, shown.Skip(5))
         Assert.Equal("UPPER CASE", Forms.frmMain.WordCase)
-
         Assert.Equal("000102", Scalar("SELECT ChequeRunNo FROM BankDetails WHERE BankCode = 'TB'"))
         Assert.Equal("ID:01012030:" & New TrialValidator().TrialNo2Code(11), Scalar("SELECT Code FROM Register"))
-        ' Other runs may print into the same folder: the page is the new PDF that holds this payee.
-        Dim text As String = System.Text.RegularExpressions.Regex.Replace(Printed(since, "Northwind").Replace("*", ""), "\s+", " ")
         For Each part In {"Northwind Trading", "Company & Sons of Kuala Lumpur", "1,234.56", "ONE THOUSAND TWO HUNDRED THIRTY FOUR AND CENTS FIFTY SIX ONLY.", "09/03/2024", "Invoice 42"}
             Assert.Contains(part, text)
         Next
+
+        shown.Clear()
+        Forms.frmMain.cboBanks.SelectedIndex = 1
+        text = PrintFromMain(shown)
+        Assert.Equal({"Invoice 42", "False"}, shown.Skip(7))
+        Assert.Contains("1,234.56", text)
+        Assert.DoesNotContain("Invoice 42", text)
     End Sub
 
     <Fact>

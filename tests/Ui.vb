@@ -33,6 +33,7 @@ Friend Module Ui
         Messages.Clear()
         Handlers.Clear()
         General.FirstTime = False
+        mString.CachedCode = 0 ' the trial count at its default; a test of the refusal sets it to -1
         Dim dir As String = Path.Combine(Path.GetTempPath(), "ezyTest" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(dir)
         File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "chequedb.base.mdb"), Path.Combine(dir, "chequedb.mdb"))
