@@ -112,4 +112,65 @@ Public Class StartWizardTests
         Assert.True(Forms.frmMain.Visible)
         Forms.frmMain.Close()
     End Sub
+
+    <Fact>
+    Public Sub AnOldVersionIsImportedAndItsBankPrintsFromTheMainWindow()
+        FreshDb()
+        ' The old version's database, at the path the wizard reads, holds a company, settings and two banks.
+        Dim oldDir As String = Path.Combine(FileIO.SpecialDirectories.ProgramFiles, "ezyCheque Lite")
+        Directory.CreateDirectory(oldDir)
+        Try
+            File.WriteAllBytes(Path.Combine(oldDir, "chequedb.mdb"), {})
+            Dim old As New ADODB.Connection
+            old.ConnectionString = "data source=" & Path.Combine(oldDir, "chequedb.mdb")
+            old.Open()
+            old.Execute("CREATE TABLE Company (Name)")
+            old.Execute("INSERT INTO Company VALUES ('Old Payee')")
+            old.Execute("CREATE TABLE Settings (DateFormat, WordCase, ClearData, AlertUser, RegisterUser)")
+            old.Execute("INSERT INTO Settings VALUES ('dd/mm/yyyy', 'UPPER CASE', 0, 1, 'Old Co')")
+            Dim layout As String = "AmountLanguage=1|PrinterName='[Default]'|Orientation='L'|ChequeWidth=11520|ChequeHeight=5760|ChequeTop=0|ChequeLeft=0|DateType=0|DateLeft=6360|DateTop=360|DateWidth=1575|RecipientLeft=600|RecipientTop=1440|RecipientWidth=4695|AmountLeft=6240|AmountTop=1800|AmountWidth=1695|Word1Left=720|Word1Top=1920|Word1Width=5295|Word2Left=240|Word2Top=2400|Word2Width=5655"
+            For Each f As String In {"D1", "D2", "M1", "M2", "Y1", "Y2", "Y3", "Y4"}
+                layout &= "|SDate" & f & "Left=6360|SDate" & f & "Top=360|SDate" & f & "Width=255"
+            Next
+            For Each f As String In {"Date", "Recipient", "Amount", "Word1", "Word2", "SDate"}
+                layout &= "|" & f & "Font='Arial'|" & f & "FontSize=9|" & f & "FontStyle=0"
+            Next
+            Dim pairs = layout.Split("|"c).Select(Function(p) p.Split("="c)).ToList()
+            old.Execute("CREATE TABLE BankCheque (BankName, BankCode, AccNo, BankAdd, Notes, " & String.Join(", ", pairs.Select(Function(p) p(0))) & ")")
+            For Each bank As String In {"'Old Bank', 'OB'", "'Other Bank', 'OT'"}
+                old.Execute("INSERT INTO BankCheque VALUES (" & bank & ", '1', '', '', " & String.Join(", ", pairs.Select(Function(p) p(1))) & ")")
+            Next
+            old.Close()
+            Answer(DialogResult.Yes)
+            Forms.frmStart.Show()
+        Finally
+            Directory.Delete(oldDir, True)
+        End Try
+
+        Assert.Equal("Total banks record(s) imported: 2", Messages.Last())
+        Assert.Equal("Old Co", Forms.frmStart.txtCoName.Text)
+        Assert.Equal("dd/MM/yyyy", Registry.CurrentUser.OpenSubKey(General.RegAdd_Set).GetValue("DateFormat"))
+        Assert.Equal("Old Payee", Scalar("SELECT Name FROM Recipients"))
+        Assert.Equal(2L, Scalar("SELECT COUNT(*) FROM BankDetails WHERE AmountLanguage = 'English' AND PrinterPaperSource = '' AND PrinterPaperSize = 'A4'"))
+        Forms.frmStart.Close()
+        Messages.Clear()
+
+        Sql("INSERT INTO Register (Name, Code) VALUES ('t', 'ID:01012030:3Q')")
+        General.FirstTime = True
+        Dim main As frmMain = Forms.frmMain, since = Date.Now, amount As String = Nothing
+        main.Show()
+        main.cboBanks.SelectedIndex = 1
+        main.cboRecipient.Text = "Old Payee"
+        main.txtAmount.Text = "10.00"
+        Later("frmPrintPreview", Sub(f)
+                                     amount = CType(f, frmPrintPreview).Labels(2).Text
+                                     CType(f, frmPrintPreview).cmdPrint.PerformClick()
+                                     f.Close()
+                                 End Sub)
+        main.btnPrint.PerformClick()
+        Assert.Empty(Messages)
+        Assert.Contains("10.00", amount)
+        Assert.Contains("OLD PAYEE", Printed(since, "10.00").ToUpper())
+        main.Close()
+    End Sub
 End Class
