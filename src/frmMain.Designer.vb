@@ -47,6 +47,7 @@ Partial Class frmMain
         Me.lblCoName.Location = New System.Drawing.Point(120, 12)
         Me.lblCoName.Name = "lblCoName"
         Me.lblCoName.Size = New System.Drawing.Size(340, 54)
+        Me.lblCoName.UseMnemonic = False
         Me.lblBank.Location = New System.Drawing.Point(12, 80)
         Me.lblBank.Size = New System.Drawing.Size(100, 20)
         Me.lblBank.Text = "Bank:"

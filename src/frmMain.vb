@@ -141,7 +141,8 @@ Public Class frmMain
         If Not rs.EOF Then
             lblCoName.Text = rs.Fields("CoName").Value & ""
             picLogo.Image = Nothing
-            mGraphic.InsertLogo(rs.Fields("LogoDir").Value & "", picLogo)
+            ' The name sits after the logo, which InsertLogo widens to the logo's proportions.
+            If mGraphic.InsertLogo(rs.Fields("LogoDir").Value & "", picLogo) Then lblCoName.Left = picLogo.Right + 12 Else lblCoName.Left = 120
         End If
         rs.Close()
     End Sub

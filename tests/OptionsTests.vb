@@ -21,7 +21,7 @@ Public Class OptionsTests
     Public Sub OkKeepsSettingsCompanyDetailsAndLogoAfterARestart()
         ShowMain()
         Dim logo As String = Path.Combine(Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName, "logo.png")
-        Using bmp As New Drawing.Bitmap(40, 20)
+        Using bmp As New Drawing.Bitmap(120, 40)
             bmp.Save(logo, Drawing.Imaging.ImageFormat.Png)
         End Using
         ' The logo dialog opens in the folder kept from the last pick.
@@ -35,7 +35,7 @@ Public Class OptionsTests
                         o.chkShowRecipientUpdate.Checked = False
                         o.chkClearFields.Checked = False
                         o.chkAlertUser.Checked = False
-                        o.txtCoName.Text = "New Co"
+                        o.txtCoName.Text = "Wizco Holdings & Sons"
                         o.txtCoEmail.Text = "new@co"
                         ChooseFile("logo.png")
                         o.LBNav.SelectedItem = "Company Details"
@@ -45,13 +45,15 @@ Public Class OptionsTests
 
         Dim copied As String = Path.Combine(Application.StartupPath, Path.GetFileName(logo))
         Assert.Equal("Sample: " & Format(Today, "dd-MMM-yyyy"), sample)
-        Assert.Equal("New Co", Scalar("SELECT CoName FROM UserContact"))
+        Assert.Equal("Wizco Holdings & Sons", Scalar("SELECT CoName FROM UserContact"))
         Assert.Equal("new@co", Scalar("SELECT CoEmail FROM UserContact"))
         Assert.Equal("Ann", Scalar("SELECT FirstName FROM UserContact"))
         Assert.Equal(copied, CStr(Scalar("SELECT LogoDir FROM UserContact")).Replace("\", "/"))
         Assert.True(File.Exists(copied))
-        Assert.Equal("New Co", Forms.frmMain.lblCoName.Text)
+        Assert.Equal("Wizco Holdings & Sons", Forms.frmMain.lblCoName.Text)
         Assert.NotNull(Forms.frmMain.picLogo.Image)
+        ' A 3:1 logo is 162 wide; the name starts after it.
+        Assert.True(Forms.frmMain.lblCoName.Left > Forms.frmMain.picLogo.Right)
 
         Forms.frmMain.Close()
         Forms.frmMain.Show()
