@@ -72,6 +72,7 @@ Public Class OptionsTests
         Assert.Equal("", Scalar("SELECT LogoDir FROM UserContact"))
         Assert.False(File.Exists(copied))
         Assert.Null(Forms.frmMain.picLogo.Image)
+        Assert.Equal(120, Forms.frmMain.lblCoName.Left)
     End Sub
 
     <Fact>
