@@ -39,26 +39,6 @@ Public Class PrintTests
         End With
     End Sub
 
-    ''' <summary>
-    ''' Prints from the main window's Print button, as a user does, and keeps what the preview
-    ''' showed (language, date, payee lines, second line of words, amount, words, memo and whether
-    ''' it shows); returns the printed page's text.
-    ''' </summary>
-    Private Shared Function PrintFromMain(ByVal shown As List(Of String)) As String
-        Dim since = Date.Now
-        Later("frmPrintPreview", Sub(f)
-                                     Dim p As frmPrintPreview = CType(f, frmPrintPreview)
-                                     Dim words As String = (p.Labels(3).Text & p.Labels(4).Text).TrimEnd("*"c).Trim().Replace("  ", " ")
-                                     shown.AddRange({p.cboLanguage.Text, p.Labels(0).Text, p.Labels(14).Text, p.Labels(1).Text.TrimEnd("*"c), p.Labels(4).Text, p.Labels(2).Text.TrimEnd("*"c).Trim(), words, p.Labels(13).Text, CStr(p.Labels(13).Visible)})
-                                     p.radioUpper.Checked = True
-                                     p.cmdPrint.PerformClick()
-                                     p.Close()
-                                 End Sub)
-        Forms.frmMain.btnPrint.PerformClick()
-        ' Other runs may print into the same folder: the page is the new PDF that holds this payee.
-        Return System.Text.RegularExpressions.Regex.Replace(Printed(since, "Northwind").Replace("*", ""), "\s+", " ")
-    End Function
-
     <Fact>
     Public Sub PreviewFromTheMainWindowPrintsTheChequeWithTheMemoOnlyForABankThatPrintsIt()
         FreshDb()
@@ -71,7 +51,7 @@ Public Class PrintTests
         SetMain("1,234.56")
         Dim shown As New List(Of String)
 
-        Dim text As String = PrintFromMain(shown)
+        Dim text As String = PrintFromMain(shown, "Northwind")
         Assert.Equal({"English", "09/03/2024"}, shown.Take(2))
         Assert.StartsWith(" Northwind", shown(2))
         Assert.EndsWith("Lumpur", shown(3))
@@ -86,7 +66,7 @@ Public Class PrintTests
 
         shown.Clear()
         Forms.frmMain.cboBanks.SelectedIndex = 1
-        text = PrintFromMain(shown)
+        text = PrintFromMain(shown, "Northwind")
         Assert.Equal({"Invoice 42", "False"}, shown.Skip(7))
         Assert.Contains("1,234.56", text)
         Assert.DoesNotContain("Invoice 42", text)

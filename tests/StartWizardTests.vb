@@ -157,20 +157,15 @@ Public Class StartWizardTests
 
         Sql("INSERT INTO Register (Name, Code) VALUES ('t', 'ID:01012030:3Q')")
         General.FirstTime = True
-        Dim main As frmMain = Forms.frmMain, since = Date.Now, amount As String = Nothing
+        Dim main As frmMain = Forms.frmMain, shown As New List(Of String)
         main.Show()
         main.cboBanks.SelectedIndex = 1
         main.cboRecipient.Text = "Old Payee"
         main.txtAmount.Text = "10.00"
-        Later("frmPrintPreview", Sub(f)
-                                     amount = CType(f, frmPrintPreview).Labels(2).Text
-                                     CType(f, frmPrintPreview).cmdPrint.PerformClick()
-                                     f.Close()
-                                 End Sub)
-        main.btnPrint.PerformClick()
+        Dim text As String = PrintFromMain(shown, "10.00")
         Assert.Empty(Messages)
-        Assert.Contains("10.00", amount)
-        Assert.Contains("OLD PAYEE", Printed(since, "10.00").ToUpper())
+        Assert.Contains("10.00", shown(5))
+        Assert.Contains("OLD PAYEE", text.ToUpper())
         main.Close()
     End Sub
 End Class

@@ -144,6 +144,26 @@ Friend Module Ui
         Return ""
     End Function
 
+    ''' <summary>
+    ''' Prints from the main window's Print button, as a user does, and keeps what the preview
+    ''' showed (language, date, payee lines, second line of words, amount, words, memo and whether
+    ''' it shows); returns the text, without secure characters, of the printed page that holds part.
+    ''' </summary>
+    Public Function PrintFromMain(ByVal shown As List(Of String), ByVal part As String) As String
+        Dim since = Date.Now
+        Later("frmPrintPreview", Sub(f)
+                                     Dim p As frmPrintPreview = CType(f, frmPrintPreview)
+                                     Dim words As String = (p.Labels(3).Text & p.Labels(4).Text).TrimEnd("*"c).Trim().Replace("  ", " ")
+                                     shown.AddRange({p.cboLanguage.Text, p.Labels(0).Text, p.Labels(14).Text, p.Labels(1).Text.TrimEnd("*"c), p.Labels(4).Text, p.Labels(2).Text.TrimEnd("*"c).Trim(), words, p.Labels(13).Text, CStr(p.Labels(13).Visible)})
+                                     p.radioUpper.Checked = True
+                                     p.cmdPrint.PerformClick()
+                                     p.Close()
+                                 End Sub)
+        Forms.frmMain.btnPrint.PerformClick()
+        ' Other runs may print into the same folder: the page is the new PDF that holds part.
+        Return System.Text.RegularExpressions.Regex.Replace(Printed(since, part).Replace("*", ""), "\s+", " ")
+    End Function
+
     ''' <summary>Drags c with the left button from (x1, y1) to (x2, y2), as a user's mouse does.</summary>
     Public Sub Drag(ByVal c As Control, ByVal x1 As Integer, ByVal y1 As Integer, ByVal x2 As Integer, ByVal y2 As Integer)
         For Each e In {("Down", x1, y1), ("Move", x1, y1), ("Move", x2, y2), ("Up", x2, y2)}
