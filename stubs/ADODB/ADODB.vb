@@ -72,8 +72,10 @@ Namespace ADODB
             Db = Nothing
         End Sub
 
+        ' A transaction begun inside another is a savepoint: its rollback undoes only its own work,
+        ' and the outermost commit or rollback ends them all.
         Public Sub BeginTrans()
-            If TransDepth = 0 Then Transaction = Db.BeginTransaction()
+            If TransDepth = 0 Then Transaction = Db.BeginTransaction() Else Run("SAVEPOINT t" & TransDepth, New List(Of Parameter))
             TransDepth += 1
         End Sub
 
@@ -82,6 +84,20 @@ Namespace ADODB
             If TransDepth = 0 Then
                 Transaction.Commit()
                 Transaction = Nothing
+            Else
+                Run("RELEASE t" & TransDepth, New List(Of Parameter))
+            End If
+        End Sub
+
+        Public Sub RollbackTrans()
+            If TransDepth = 0 Then Throw New InvalidOperationException("No transaction is active.")
+            TransDepth -= 1
+            If TransDepth = 0 Then
+                Transaction.Rollback()
+                Transaction = Nothing
+            Else
+                Run("ROLLBACK TO t" & TransDepth, New List(Of Parameter))
+                Run("RELEASE t" & TransDepth, New List(Of Parameter))
             End If
         End Sub
 
