@@ -35,6 +35,8 @@ Public Class frmAddRecipient
                               ByVal e As System.EventArgs) Handles btnSave.Click
         On Error GoTo L0
         Dim rsRecipient As ADODB.Recordset
+        ' True while this save's transaction is open, so that an error rolls it back.
+        Dim blnTrans As Boolean
 
         ' Add mode rejects a duplicate name and leaves the dialog open so the name can be
         ' corrected.
@@ -49,14 +51,18 @@ Public Class frmAddRecipient
                 If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
                 .Open("SELECT * FROM Recipients WHERE Name = """ & SqlText(txtName.Text) & """", ChequeDB, ADODB.CursorTypeEnum.adOpenStatic)
                 If .EOF Then
+                    .Close()
                     ChequeDB.BeginTrans()
+                    blnTrans = True
                     ChequeDB.Execute("INSERT INTO Recipients (Name, StreetAddress, City, State, ZipCode, Country, TelNo, FaxNo, Email) VALUES (""" & SqlText(txtName.Text) & """, """ & _
                                       SqlText(txtAddress.Text) & """, """ & SqlText(txtCity.Text) & """, """ & SqlText(txtState.Text) & """, """ & SqlText(txtZipCode.Text) & """, """ & _
                                       SqlText(txtCountry.Text) & """, """ & SqlText(txtPhone.Text) & """, """ & SqlText(txtFax.Text) & """, """ & SqlText(txtEmail.Text) & """)")
                     ChequeDB.CommitTrans()
+                    blnTrans = False
 
                     frmViewRecipients.RefreshList()
                 Else
+                    .Close()
                     MsgBox("Recipient name " & txtName.Text & " already exist.", MsgBoxStyle.Exclamation)
                     txtName.Focus()
                     Return
@@ -67,23 +73,26 @@ Public Class frmAddRecipient
             ' Update and edit match the row by Name. txtName is disabled in both modes, so the
             ' WHERE clause uses the name that was passed in.
             ChequeDB.BeginTrans()
+            blnTrans = True
             ChequeDB.Execute("UPDATE Recipients SET StreetAddress = """ & SqlText(txtAddress.Text) & _
                                 """, City = """ & SqlText(txtCity.Text) & """, State = """ & SqlText(txtState.Text) & _
                                 """, ZipCode  = """ & SqlText(txtZipCode.Text) & """, Country = """ & _
                                 SqlText(txtCountry.Text) & """, TelNo = """ & SqlText(txtPhone.Text) & """, FaxNo = """ & _
                                 SqlText(txtFax.Text) & """, Email = """ & SqlText(txtEmail.Text) & """ WHERE Name = """ & SqlText(txtName.Text) & """")
             ChequeDB.CommitTrans()
+            blnTrans = False
 
             If intRecipientType = EDIT_RECIPIENT Then
                 frmViewRecipients.RefreshList()
             End If
         End If
 
-        ' Close runs only on success; any error jumps to L0 and the dialog stays open with the
-        ' entered values.
+        ' Close runs only on success; any error jumps to L0, which rolls back an open save, and
+        ' the dialog stays open with the entered values.
         Me.Close()
         Exit Sub
 L0:
+        If blnTrans Then ChequeDB.RollbackTrans()
         MsgBox("Error #: " & Err.Number.ToString & vbNewLine & "Error Desc: " & Err.Description & vbNewLine & "Saving Recipient", MsgBoxStyle.Exclamation)
     End Sub
 
@@ -139,6 +148,7 @@ L0:
             .Open("SELECT * FROM Recipients WHERE Name = """ & SqlText(txtName.Text) & """", ChequeDB, ADODB.CursorTypeEnum.adOpenStatic)
             If .EOF Then
                 MsgBox("No record found", MsgBoxStyle.Exclamation)
+                .Close()
                 ' Exit Sub here skips ShowDialog, so the dialog is never shown for a missing name.
                 Me.Close()
                 Exit Sub

@@ -44,6 +44,8 @@ Public Class frmViewRecipients
             If MsgBox("Are you sure you want to delete all the information of " & _
                       lvRecipients.SelectedItems(0).Text & "?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 ChequeDB.BeginTrans()
+                ' A failed delete rolls back at L0 and leaves the list as it was.
+                On Error GoTo L0
                 Dim cmd As New ADODB.Command
                 cmd.ActiveConnection = ChequeDB
                 ' Every row with this exact name is removed, so duplicate names are all deleted
@@ -55,10 +57,15 @@ Public Class frmViewRecipients
                                       Math.Max(1, Len(lvRecipients.SelectedItems(0).Text)), lvRecipients.SelectedItems(0).Text))
                 cmd.Execute()
                 ChequeDB.CommitTrans()
+                On Error GoTo 0
                 ' Reload after the commit so the deleted row leaves the list.
                 Call RefreshList()
             End If
         End If
+        Exit Sub
+L0:
+        ChequeDB.RollbackTrans()
+        MsgBox("Error #: " & Err.Number.ToString & vbNewLine & "Error Desc: " & Err.Description & vbNewLine & "Deleting Recipient", MsgBoxStyle.Exclamation)
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click

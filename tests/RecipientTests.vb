@@ -9,9 +9,13 @@ Public Class RecipientTests
     Private Sub WithList(ByVal act As Action(Of frmViewRecipients))
         General.FirstTime = True
         Forms.frmMain.Show()
+        ' The list closes even when act fails, so that a broken job fails instead of hanging.
         Later("frmViewRecipients", Sub(f)
-                                         act(DirectCast(f, frmViewRecipients))
-                                         DirectCast(f, frmViewRecipients).btnClose.PerformClick()
+                                         Try
+                                             act(DirectCast(f, frmViewRecipients))
+                                         Finally
+                                             DirectCast(f, frmViewRecipients).btnClose.PerformClick()
+                                         End Try
                                      End Sub)
         Forms.frmMain.btnRecipients.PerformClick()
     End Sub
@@ -49,7 +53,10 @@ Public Class RecipientTests
     <Fact>
     Public Sub AddRefusesAnEmptyOrExistingName()
         FreshDb()
+        ' A save the database refuses leaves nothing open: the adds after it last past a new start.
+        Refuse("INSERT", "Recipients", "NEW.Name = 'Carol'")
         WithList(Sub(v)
+                     Add(v, "Carol", "555")
                      Add(v, "Bob", "111", "1 High St")
                      Add(v, "Alice", "222")
                      Add(v, "bob", "333")
@@ -57,10 +64,13 @@ Public Class RecipientTests
                  End Sub)
 
         Dim both As String = "Alice,222,Alice@mail;Bob,111,Bob@mail"
-        Assert.Equal({"Bob,111,Bob@mail | Bob,111,Bob@mail", both & " | " & both, both & " | " & both, both & " | " & both}, Steps)
-        Assert.Equal("1 High St", Scalar("SELECT StreetAddress FROM Recipients WHERE Name = 'Bob'"))
-        Assert.Equal({"Recipient name bob already exist.", "No emtpy recipient Name is allowed."}, Messages)
+        Assert.Equal({" | ", "Bob,111,Bob@mail | Bob,111,Bob@mail", both & " | " & both, both & " | " & both, both & " | " & both}, Steps)
+        Assert.Contains("refused", Messages(0))
+        Assert.Equal({"Recipient name bob already exist.", "No emtpy recipient Name is allowed."}, Messages.Skip(1))
         Assert.Equal({"Alice", "Bob"}, Forms.frmMain.cboRecipient.Items.Cast(Of String))
+        Reopen()
+        Assert.Equal("1 High St", Scalar("SELECT StreetAddress FROM Recipients WHERE Name = 'Bob'"))
+        Assert.Equal(2L, Scalar("SELECT COUNT(*) FROM Recipients"))
     End Sub
 
     <Fact>
@@ -68,12 +78,16 @@ Public Class RecipientTests
         FreshDb()
         Sql("INSERT INTO Recipients (Name, StreetAddress, City, State, ZipCode, Country, TelNo, FaxNo, Email) VALUES ('Alice', '', '', '', '', '', '222', '', 'a@mail')")
         Sql("INSERT INTO Recipients (Name, StreetAddress, City, State, ZipCode, Country, TelNo, FaxNo, Email) VALUES ('Bob', '1 High St', 'Town', '', '', '', '111', '', 'b@mail')")
+        ' The database refuses the first save; the second, corrected, lasts past a new start.
+        Refuse("UPDATE", "Recipients", "NEW.TelNo = '000'")
         Dim shown As String = Nothing
         WithList(Sub(v)
                      v.lvRecipients.Items(1).Selected = True
                      Later("frmAddRecipient", Sub(f)
                                                     Dim a As frmAddRecipient = DirectCast(f, frmAddRecipient)
                                                     shown = a.txtName.Text & "," & a.txtAddress.Text & "," & a.txtCity.Text
+                                                    a.txtPhone.Text = "000"
+                                                    a.btnSave.PerformClick()
                                                     a.txtPhone.Text = "999"
                                                     a.btnSave.PerformClick()
                                                 End Sub)
@@ -84,7 +98,9 @@ Public Class RecipientTests
         Assert.Equal("Bob,1 High St,Town", shown)
         Dim rows As String = "Alice,222,a@mail;Bob,999,b@mail"
         Assert.Equal({rows & " | " & rows}, Steps)
-        Assert.Empty(Messages)
+        Assert.Contains("refused", Messages.Single())
+        Reopen()
+        Assert.Equal("999", Scalar("SELECT TelNo FROM Recipients WHERE Name = 'Bob'"))
     End Sub
 
     <Fact>
@@ -92,7 +108,13 @@ Public Class RecipientTests
         FreshDb()
         Sql("INSERT INTO Recipients (Name, StreetAddress, City, State, ZipCode, Country, TelNo, FaxNo, Email) VALUES ('Alice', '', '', '', '', '', '222', '', 'a@mail')")
         Sql("INSERT INTO Recipients (Name, StreetAddress, City, State, ZipCode, Country, TelNo, FaxNo, Email) VALUES ('Bob', '', '', '', '', '', '111', '', 'b@mail')")
+        Sql("INSERT INTO Recipients (Name, StreetAddress, City, State, ZipCode, Country, TelNo, FaxNo, Email) VALUES ('Carol', '', '', '', '', '', '333', '', 'c@mail')")
+        ' The database refuses to delete Carol; the delete of Alice after it lasts past a new start.
+        Refuse("DELETE", "Recipients", "OLD.Name = 'Carol'")
         WithList(Sub(v)
+                     v.lvRecipients.Items(2).Selected = True
+                     Answer(DialogResult.Yes)
+                     v.btnDelete.PerformClick()
                      v.lvRecipients.Items(0).Selected = True
                      Answer(DialogResult.No)
                      v.btnDelete.PerformClick()
@@ -102,10 +124,14 @@ Public Class RecipientTests
                      Check(v)
                  End Sub)
 
-        Dim both As String = "Alice,222,a@mail;Bob,111,b@mail"
-        Assert.Equal({both & " | " & both, "Bob,111,b@mail | Bob,111,b@mail"}, Steps)
-        Assert.Equal({"Are you sure you want to delete all the information of Alice?", "Are you sure you want to delete all the information of Alice?"}, Messages)
-        Assert.Equal({"Bob"}, Forms.frmMain.cboRecipient.Items.Cast(Of String))
+        Dim all As String = "Alice,222,a@mail;Bob,111,b@mail;Carol,333,c@mail", left As String = "Bob,111,b@mail;Carol,333,c@mail"
+        Assert.Equal({all & " | " & all, left & " | " & left}, Steps)
+        Assert.Equal("Are you sure you want to delete all the information of Carol?", Messages(0))
+        Assert.Contains("refused", Messages(1))
+        Assert.Equal({"Are you sure you want to delete all the information of Alice?", "Are you sure you want to delete all the information of Alice?"}, Messages.Skip(2))
+        Assert.Equal({"Bob", "Carol"}, Forms.frmMain.cboRecipient.Items.Cast(Of String))
+        Reopen()
+        Assert.Equal(2L, Scalar("SELECT COUNT(*) FROM Recipients"))
     End Sub
 
     <Fact>

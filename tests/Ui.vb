@@ -175,4 +175,15 @@ Friend Module Ui
         Dim field As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
         Return If(field Is Nothing, f.Text, CStr(field.GetValue(f)))
     End Function
+
+    ''' <summary>Closes the database and opens it again, as a new start does: work left uncommitted is gone.</summary>
+    Public Sub Reopen()
+        General.ChequeDB.Close()
+        Assert.Equal(1, General.OpenChequeDB())
+    End Sub
+
+    ''' <summary>Makes the test's database refuse the table's inserts, updates or deletes (kind) of rows where test holds.</summary>
+    Public Sub Refuse(ByVal kind As String, ByVal table As String, ByVal test As String)
+        Sql("CREATE TRIGGER refuse" & kind & table & " BEFORE " & kind & " ON " & table & " WHEN " & test & " BEGIN SELECT RAISE(ABORT, 'refused'); END")
+    End Sub
 End Module
