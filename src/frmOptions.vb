@@ -53,8 +53,8 @@ Public Class frmOptions
         Dim rsCoDetails As New ADODB.Recordset
         With rsCoDetails
             .Open("SELECT * FROM UserContact", General.ChequeDB, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockUnspecified)
-            ' With no UserContact row, CompID keeps its default of 0 and the logo paths stay
-            ' empty.
+            ' With no UserContact row, CompID keeps its default of 0, so OK inserts the row, and
+            ' the logo paths stay empty.
             If .EOF Then
                 '' If no data has been entered before and
                 '' if contact record does not exists, no record set.
@@ -80,6 +80,7 @@ Public Class frmOptions
                 ' leaves the logo files alone.
                 Me.strCoLogoDirTemp = Me.strCoLogoDir
             End If
+            .Close()
         End With
 
         '' Load License Info
@@ -160,6 +161,8 @@ Public Class frmOptions
 
         '' Save company details
         General.ChequeDB.BeginTrans()
+        ' A failed save rolls back at L0 and leaves the dialog open.
+        On Error GoTo L0
         Dim cmdUpdate As New ADODB.Command
         cmdUpdate.ActiveConnection = General.ChequeDB
         cmdUpdate.CommandText = "UPDATE UserContact SET " & _
@@ -167,6 +170,8 @@ Public Class frmOptions
                         "CoCity = ?, CoState = ?, CoPostcode = ?, CoCountry = ?, " & _
                         "CoTel = ?, CoFax = ?, CoEmail = ?, LogoDir = ? " & _
                         "WHERE ID = " & Me.CompID
+        ' With no contact row yet (CompID 0) the details are inserted, with the same parameters.
+        If Me.CompID = 0 Then cmdUpdate.CommandText = "INSERT INTO UserContact (FirstName, LastName, CoName, CoAddress1, CoAddress2, CoCity, CoState, CoPostcode, CoCountry, CoTel, CoFax, CoEmail, LogoDir) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)"
         ' Parameters are positional and must follow the order of the "?" placeholders in
         ' CommandText.
         AddTextParameter(cmdUpdate, Me.txtFirstName.Text)
@@ -184,6 +189,7 @@ Public Class frmOptions
         AddTextParameter(cmdUpdate, Me.strCoLogoDir)
         cmdUpdate.Execute()
         General.ChequeDB.CommitTrans()
+        On Error GoTo 0
 
         frmMain.Retrieve_Co_Details()
 
@@ -208,6 +214,11 @@ Public Class frmOptions
 
         Cursor.Current = Cursors.Default
         Me.Close()
+        Exit Sub
+L0:
+        General.ChequeDB.RollbackTrans()
+        Cursor.Current = Cursors.Default
+        MsgBox("Error #: " & Err.Number.ToString & ControlChars.NewLine & "Error Desc: " & Err.Description & ControlChars.NewLine & "Saving Company Details", MsgBoxStyle.Exclamation)
     End Sub
 
     Private Sub AddTextParameter(ByVal cmd As ADODB.Command, ByVal value As String)
@@ -272,6 +283,7 @@ Public Class frmOptions
                 End If
             End If
         End If
+        If regsAppStore IsNot Nothing Then regsAppStore.Close()
         regsAppStore = Nothing
     End Sub
 
@@ -334,12 +346,15 @@ Public Class frmOptions
     End Sub
 
     ''' <summary>
-    ''' Returns 1 on success and 0 on any error. General.pID changes only after the commit succeeds.
+    ''' Returns 1 on success and 0 on any error, which rolls the change back. General.pID changes
+    ''' only after the commit succeeds.
     ''' </summary>
     Private Function ChangeNewPass(ByVal newPass As String) As Integer
         On Error GoTo L0
+        Dim blnTrans As Boolean
 
         ChequeDB.BeginTrans()
+        blnTrans = True
         Dim cmdUpdate As New ADODB.Command
         cmdUpdate.ActiveConnection = General.ChequeDB
         ' Only the user row with ID 1 is updated.
@@ -347,6 +362,7 @@ Public Class frmOptions
         AddTextParameter(cmdUpdate, newPass)
         cmdUpdate.Execute()
         ChequeDB.CommitTrans()
+        blnTrans = False
 
         General.pID = newPass
 
@@ -354,6 +370,7 @@ Public Class frmOptions
         Exit Function
 
 L0:
+        If blnTrans Then ChequeDB.RollbackTrans()
         ChangeNewPass = 0
     End Function
 

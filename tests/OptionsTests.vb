@@ -2,10 +2,10 @@
 ''' The options dialog opened from the main window: settings, company details and logo, password.
 ''' </summary>
 Public Class OptionsTests
-    ''' <summary>A database with the wizard's rows, and the main window shown on it.</summary>
-    Private Shared Sub ShowMain()
+    ''' <summary>A database with the wizard's rows (the contact row only if contact), and the main window shown on it.</summary>
+    Private Shared Sub ShowMain(Optional ByVal contact As Boolean = True)
         FreshDb()
-        Sql("INSERT INTO UserContact (FirstName, LastName, CoName, CoAddress1, CoAddress2, CoCity, CoState, CoPostcode, CoCountry, CoTel, CoFax, CoEmail, LogoDir) VALUES ('Ann', 'Lee', 'Old Co', '1 Road', '', 'Town', '', '', '', '555', '', '', '')")
+        If contact Then Sql("INSERT INTO UserContact (FirstName, LastName, CoName, CoAddress1, CoAddress2, CoCity, CoState, CoPostcode, CoCountry, CoTel, CoFax, CoEmail, LogoDir) VALUES ('Ann', 'Lee', 'Old Co', '1 Road', '', 'Town', '', '', '', '555', '', '', '')")
         Sql("INSERT INTO Register (Name, Code) VALUES ('Old Co', 'x')")
         Sql("INSERT INTO usersinfo (pID) VALUES ('old')")
         General.FirstTime = True
@@ -76,12 +76,26 @@ Public Class OptionsTests
     End Sub
 
     <Fact>
+    Public Sub OkSavesTheCompanyDetailsWhenNoneWereSavedBefore()
+        ShowMain(False)
+        WithOptions(Sub(o)
+                        o.txtCoName.Text = "First Co"
+                        o.btnOK.PerformClick()
+                    End Sub)
+
+        Assert.Equal("First Co", Scalar("SELECT CoName FROM UserContact"))
+        Assert.Equal("First Co", Forms.frmMain.lblCoName.Text)
+    End Sub
+
+    <Fact>
     Public Sub PasswordNeedsTheOldOneAndTwoMatchingNewOnes()
         ShowMain()
+        ' The database refuses the password "bad"; the change after it lasts past a new start.
+        Refuse("UPDATE", "usersinfo", "NEW.pID = 'bad'")
         Dim tries As New List(Of String)
         WithOptions(Sub(o)
                         o.LBNav.SelectedItem = "Password"
-                        For Each t As String() In {({"wrong", "new", "new"}), ({"old", "new", "New"}), ({"old", "", ""}), ({"old", "new", "new"})}
+                        For Each t As String() In {({"wrong", "new", "new"}), ({"old", "new", "New"}), ({"old", "", ""}), ({"old", "bad", "bad"}), ({"old", "new", "new"})}
                             If t(1) = "" Then Answer(DialogResult.No)
                             o.txtOldPass.Text = t(0)
                             o.txtNewPass1.Text = t(1)
@@ -92,9 +106,11 @@ Public Class OptionsTests
                         o.btnCancel.PerformClick()
                     End Sub)
 
-        Assert.Equal({"old old", "old old", "old old", "new new"}, tries)
+        Assert.Equal({"old old", "old old", "old old", "old old", "new new"}, tries)
         Assert.Equal({"Invalid user ID or password.", "New passwords are not match. Re-enter new password.",
-                      "Are you sure you want to save a blank password?", "Password change successful."}, Messages)
+                      "Are you sure you want to save a blank password?", "Password change fail.", "Password change successful."}, Messages)
+        Reopen()
+        Assert.Equal("new", Scalar("SELECT pID FROM usersinfo"))
     End Sub
 
     <Fact>
