@@ -62,6 +62,7 @@ Partial Public Class frmStart
             txtCoPostcode.Text = rsData.Fields.Item("CoPostcode").Value
             cboCoCountry.Text = rsData.Fields.Item("CoCountry").Value
             txtCoTel.Text = rsData.Fields.Item("CoTel").Value
+            txtCoFax.Text = rsData.Fields.Item("CoFax").Value
             txtCoEmail.Text = rsData.Fields.Item("CoEmail").Value
 
             CompID = rsData.Fields.Item("ID").Value
@@ -92,6 +93,7 @@ Partial Public Class frmStart
             GotBankData = True
 
         End If
+        rsBank.Close()
         rsBank = Nothing
 
         LoadPrivacyPolicy()

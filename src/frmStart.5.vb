@@ -19,14 +19,15 @@ Partial Public Class frmStart
 
     ''' <summary>
     ''' Imports the old database into ChequeDB only if the old file exists and the user answers Yes.
-    ''' Any error jumps to the handler, which skips the remaining steps. Blocks already committed
-    ''' stay committed.
+    ''' Any error jumps to the handler, which rolls back the block in progress, closes the old
+    ''' database and skips the remaining steps. Blocks already committed stay committed.
     ''' </summary>
     Private Sub CheckOldVersion()
         Dim rst As ADODB.Recordset
         Dim vcn As ADODB.Connection
         Dim strTmp, strReport As String
         Dim loi, lmaxBanks As Integer
+        Dim blnTrans As Boolean
         On Error GoTo CheckOldVersion_Error
         strTmp = My.Computer.FileSystem.SpecialDirectories.ProgramFiles & "\ezyCheque Lite\chequedb.mdb"
         If My.Computer.FileSystem.FileExists(strTmp) = True Then
@@ -45,6 +46,7 @@ Partial Public Class frmStart
                     .Open("SELECT * FROM Company", vcn, CursorTypeEnum.adOpenStatic)
                     ' All recipient inserts commit together after the loop.
                     ChequeDB.BeginTrans()
+                    blnTrans = True
                     Do Until .EOF
                         ' Only the company name is carried over; every other recipient column is
                         ' set to an empty string.
@@ -52,6 +54,7 @@ Partial Public Class frmStart
                         .MoveNext()
                     Loop
                     ChequeDB.CommitTrans()
+                    blnTrans = False
                     .Close()
                 End With
                 'Get settings
@@ -81,6 +84,7 @@ Partial Public Class frmStart
                 With rst
                     .Open("SELECT * FROM BankCheque", vcn, CursorTypeEnum.adOpenStatic)
                     ChequeDB.BeginTrans()
+                    blnTrans = True
                     ' Stops after 11 rows, so lmaxBanks is never more than 11.
                     Do Until .EOF Or lmaxBanks >= 11
                         ' An Orientation of "L" maps to 1 and any other value maps to 0.
@@ -99,6 +103,7 @@ Partial Public Class frmStart
                         lmaxBanks = lmaxBanks + 1
                     Loop
                     ChequeDB.CommitTrans()
+                    blnTrans = False
                     ' The trial note appears only when more than 2 banks were imported.
                     If lmaxBanks > 2 Then
                         strReport = vbCrLf & "- Please note that Trial Version can only view 2 banks' record." & vbCrLf & "Please purchase the Full Version to enable all."
@@ -118,7 +123,10 @@ Partial Public Class frmStart
         End If
         Exit Sub
 CheckOldVersion_Error:
-        MsgBox("Error")
+        If blnTrans Then ChequeDB.RollbackTrans()
+        If vcn IsNot Nothing AndAlso vcn.State = ObjectStateEnum.adStateOpen Then vcn.Close()
+        System.Windows.Forms.Cursor.Current = Cursors.Default
+        MsgBox("Error #: " & Err.Number.ToString & vbCrLf & "Error Desc: " & Err.Description & vbCrLf & "Importing the previous version.", MsgBoxStyle.Exclamation)
     End Sub
 
     Private Sub SaveUserContact()

@@ -113,10 +113,11 @@ Public Class StartWizardTests
         Forms.frmMain.Close()
     End Sub
 
-    <Fact>
-    Public Sub AnOldVersionIsImportedAndItsBankPrintsFromTheMainWindow()
-        FreshDb()
-        ' The old version's database, at the path the wizard reads, holds a company, settings and two banks.
+    ''' <summary>
+    ''' Writes the old version's database, at the path the wizard reads, with a company, settings
+    ''' and two banks, runs change on it, and opens the wizard on it answering Yes to the import.
+    ''' </summary>
+    Private Sub ImportOldVersion(ByVal change As String)
         Dim oldDir As String = Path.Combine(FileIO.SpecialDirectories.ProgramFiles, "ezyCheque Lite")
         Directory.CreateDirectory(oldDir)
         Try
@@ -140,12 +141,19 @@ Public Class StartWizardTests
             For Each bank As String In {"'Old Bank', 'OB'", "'Other Bank', 'OT'"}
                 old.Execute("INSERT INTO BankCheque VALUES (" & bank & ", '1', '', '', " & String.Join(", ", pairs.Select(Function(p) p(1))) & ")")
             Next
+            If change <> "" Then old.Execute(change)
             old.Close()
             Answer(DialogResult.Yes)
             Forms.frmStart.Show()
         Finally
             Directory.Delete(oldDir, True)
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub AnOldVersionIsImportedAndItsBankPrintsFromTheMainWindow()
+        FreshDb()
+        ImportOldVersion("")
 
         Assert.Equal("Total banks record(s) imported: 2", Messages.Last())
         Assert.Equal("Old Co", Forms.frmStart.txtCoName.Text)
@@ -167,5 +175,18 @@ Public Class StartWizardTests
         Assert.Contains("10.00", shown(5))
         Assert.Contains("OLD PAYEE", text.ToUpper())
         main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AnImportThatFailsIsRolledBackAndTheWizardGoesOn()
+        FreshDb()
+        ' An old bank with an empty width fails the bank import; the wizard's own contact row lasts past a new start.
+        ImportOldVersion("UPDATE BankCheque SET ChequeWidth = NULL WHERE BankCode = 'OT'")
+        Forms.frmStart.Close()
+        Reopen()
+
+        Assert.Equal("Old Payee", Scalar("SELECT Name FROM Recipients"))
+        Assert.Equal(0L, Scalar("SELECT COUNT(*) FROM BankDetails"))
+        Assert.Equal(1L, Scalar("SELECT COUNT(*) FROM UserContact"))
     End Sub
 End Class
