@@ -136,13 +136,15 @@ Partial Public Class frmBankSetupWizard
     ''' Builds one INSERT. The column list and the value list are matched only by their order, so a
     ''' column added or moved must be changed in both places.
     ''' </summary>
-    Private Sub AddNewBank()
+    Private Function AddNewBank() As Boolean
+        On Error GoTo ErrorLine
         ' Runs before the statement is built, so ImagePath is read only after this call.
         CheckSaveImage()
         Dim qCommand As String
         ' Text fields are placed inside double-quoted literals with each quote doubled. For
         ' example, a"b is stored as "a""b". BankAdd and Notes are always saved as empty strings.
-        ' Label positions go from pixels to twips, with 0 for Left and Width and 1 for Top. All
+        ' Label positions go from pixels to twips, with 0 for Left and Width and 1 for Top. Font
+        ' sizes go through Str, so 8.25 is written with a point whatever the culture. All
         ' SDate fields use the font of Labels(5). Labels(14) is not saved. DateType and
         ' SecureStyle get SelectedIndex, which is -1 when nothing is selected.
         qCommand = "INSERT INTO BankDetails (BankName, BankCode, AccNo, Branch, BankAdd, ChequeRunNo, Notes, " & _
@@ -158,13 +160,13 @@ Partial Public Class frmBankSetupWizard
         "SecureStyle, SecureChar, PrinterPaperSource, PrinterPaperSize) VALUES (""" & Replace(txtBankName.Text, """", """""") & """, """ & Replace(txtBankCode.Text, """", """""") & """, """ & Replace(txtAccNo.Text, """", """""") & """, """ & Replace(txtBranch.Text, """", """""") & """, """", """ & Replace(txtChequeNo.Text, """", """""") & """, """", """ & Replace(cboLanguage.Text, """", """""") & """, """ & Replace(ImagePath, """", """""") & """, """ & Replace(cboPrinterName.Text, """", """""") & """, " & ChequeOrientation & ", " & ChequeWidth & ", " & ChequeHeight & ", " & _
         ChequeTop & ", " & ChequeLeft & ", " & cboDateType.SelectedIndex & ", " & _
         mGraphic.fPixelsToTwips(Labels(0).Left, 0, Me) & ", " & mGraphic.fPixelsToTwips(Labels(0).Top, 1, Me) & ", " & mGraphic.fPixelsToTwips(Labels(0).Width, 0, Me) & _
-        ", """ & Labels(0).Font.Name & """, " & Labels(0).Font.Size & ", " & Labels(0).Font.Style & ", " & mGraphic.fPixelsToTwips(Labels(1).Left, 0, Me) & _
+        ", """ & Labels(0).Font.Name & """, " & Str(Labels(0).Font.Size) & ", " & Labels(0).Font.Style & ", " & mGraphic.fPixelsToTwips(Labels(1).Left, 0, Me) & _
         ", " & mGraphic.fPixelsToTwips(Labels(1).Top, 1, Me) & ", " & mGraphic.fPixelsToTwips(Labels(1).Width, 0, Me) & ", """ & Labels(1).Font.Name & _
-        """, " & Labels(1).Font.Size & ", " & Labels(1).Font.Style & ", " & mGraphic.fPixelsToTwips(Labels(2).Left, 0, Me) & ", " & mGraphic.fPixelsToTwips(Labels(2).Top, 1, Me) & _
-        ", " & mGraphic.fPixelsToTwips(Labels(2).Width, 0, Me) & ", """ & Labels(2).Font.Name & """, " & Labels(2).Font.Size & ", " & Labels(2).Font.Style & ", " & _
+        """, " & Str(Labels(1).Font.Size) & ", " & Labels(1).Font.Style & ", " & mGraphic.fPixelsToTwips(Labels(2).Left, 0, Me) & ", " & mGraphic.fPixelsToTwips(Labels(2).Top, 1, Me) & _
+        ", " & mGraphic.fPixelsToTwips(Labels(2).Width, 0, Me) & ", """ & Labels(2).Font.Name & """, " & Str(Labels(2).Font.Size) & ", " & Labels(2).Font.Style & ", " & _
         mGraphic.fPixelsToTwips(Labels(3).Left, 0, Me) & ", " & mGraphic.fPixelsToTwips(Labels(3).Top, 1, Me) & ", " & mGraphic.fPixelsToTwips(Labels(3).Width, 0, Me) & _
-        ", """ & Labels(3).Font.Name & """, " & Labels(3).Font.Size & ", " & Labels(3).Font.Style & ", " & mGraphic.fPixelsToTwips(Labels(4).Left, 0, Me) & ", " & _
-        mGraphic.fPixelsToTwips(Labels(4).Top, 1, Me) & ", " & mGraphic.fPixelsToTwips(Labels(4).Width, 0, Me) & ", """ & Labels(4).Font.Name & """, " & Labels(4).Font.Size & _
+        ", """ & Labels(3).Font.Name & """, " & Str(Labels(3).Font.Size) & ", " & Labels(3).Font.Style & ", " & mGraphic.fPixelsToTwips(Labels(4).Left, 0, Me) & ", " & _
+        mGraphic.fPixelsToTwips(Labels(4).Top, 1, Me) & ", " & mGraphic.fPixelsToTwips(Labels(4).Width, 0, Me) & ", """ & Labels(4).Font.Name & """, " & Str(Labels(4).Font.Size) & _
         ", " & Labels(4).Font.Style & ", " & mGraphic.fPixelsToTwips(Labels(5).Left, 0, Me) & ", " & mGraphic.fPixelsToTwips(Labels(5).Top, 1, Me) & ", " & _
         mGraphic.fPixelsToTwips(Labels(5).Width, 0, Me) & ", " & mGraphic.fPixelsToTwips(Labels(6).Left, 0, Me) & ", " & mGraphic.fPixelsToTwips(Labels(6).Top, 1, Me) & ", " & _
         mGraphic.fPixelsToTwips(Labels(6).Width, 0, Me) & ", " & mGraphic.fPixelsToTwips(Labels(7).Left, 0, Me) & ", " & mGraphic.fPixelsToTwips(Labels(7).Top, 1, Me) & ", " & _
@@ -173,18 +175,24 @@ Partial Public Class frmBankSetupWizard
         mGraphic.fPixelsToTwips(Labels(9).Width, 0, Me) & ", " & mGraphic.fPixelsToTwips(Labels(10).Left, 0, Me) & ", " & mGraphic.fPixelsToTwips(Labels(10).Top, 1, Me) & ", " & _
         mGraphic.fPixelsToTwips(Labels(10).Width, 0, Me) & ", " & mGraphic.fPixelsToTwips(Labels(11).Left, 0, Me) & ", " & mGraphic.fPixelsToTwips(Labels(11).Top, 1, Me) & ", " & _
         mGraphic.fPixelsToTwips(Labels(11).Width, 0, Me) & ", " & mGraphic.fPixelsToTwips(Labels(12).Left, 0, Me) & ", " & mGraphic.fPixelsToTwips(Labels(12).Top, 1, Me) & ", " & _
-        mGraphic.fPixelsToTwips(Labels(12).Width, 0, Me) & ", """ & Labels(5).Font.Name & """, " & Labels(5).Font.Size & ", " & Labels(5).Font.Style & ", " & _
+        mGraphic.fPixelsToTwips(Labels(12).Width, 0, Me) & ", """ & Labels(5).Font.Name & """, " & Str(Labels(5).Font.Size) & ", " & Labels(5).Font.Style & ", " & _
         CStr(chkPrintMemo.Checked) & ", " & mGraphic.fPixelsToTwips(Labels(13).Left, 0, Me) & ", " & mGraphic.fPixelsToTwips(Labels(13).Top, 1, Me) & ", " & _
-        mGraphic.fPixelsToTwips(Labels(13).Width, 0, Me) & ", """ & Labels(13).Font.Name & """, " & Labels(13).Font.Size & ", " & Labels(13).Font.Style & ", " & _
+        mGraphic.fPixelsToTwips(Labels(13).Width, 0, Me) & ", """ & Labels(13).Font.Name & """, " & Str(Labels(13).Font.Size) & ", " & Labels(13).Font.Style & ", " & _
         cboSecureStyle.SelectedIndex & ", """ & Replace(txtSecureChar.Text, """", """""") & """, """ & Replace(cbo1PaperSource.Text, """", """""") & """, """ & Replace(cbo4PaperSize.Text, """", """""") & """)"
 
         ' The single statement runs inside a transaction on the shared General.ChequeDB
-        ' connection.
+        ' connection; a failed insert rolls it back, shows the error and returns False.
         General.ChequeDB.BeginTrans()
+        On Error GoTo RollbackLine
         General.ChequeDB.Execute(qCommand)
         General.ChequeDB.CommitTrans()
         qCommand = Nothing
-    End Sub
+        Return True
+RollbackLine:
+        General.ChequeDB.RollbackTrans()
+ErrorLine:
+        MsgBox("Error #: " & Err.Number.ToString & vbNewLine & "Error Desc: " & Err.Description & vbNewLine & "Add Bank", MsgBoxStyle.Exclamation)
+    End Function
 
 
 End Class

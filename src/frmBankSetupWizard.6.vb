@@ -11,7 +11,7 @@ Partial Public Class frmBankSetupWizard
         Return Replace(Value, """", """""")
     End Function
 
-    Private Sub SaveBank()
+    Private Function SaveBank() As Boolean
         Dim strSQL As String
 
         On Error GoTo ErrorLine
@@ -22,19 +22,20 @@ Partial Public Class frmBankSetupWizard
         CheckSaveImage()
 
         ' Left and Width are converted with argument 0 and Top with argument 1. Label heights are
-        ' not stored. All eight SDate boxes share one font, which is read from SDateD1. PrintMemo
-        ' is concatenated as the Boolean text True or False.
+        ' not stored. All eight SDate boxes share one font, which is read from SDateD1. Font sizes
+        ' go through Str, so 8.25 is written with a point whatever the culture. PrintMemo is
+        ' concatenated as the Boolean text True or False.
         strSQL = "UPDATE BankDetails SET BankName = """ & SqlText(txtBankName.Text) & """, BankCode = """ & SqlText(txtBankCode.Text) & """, " & _
         "AccNo = """ & SqlText(txtAccNo.Text) & """, Branch = """ & SqlText(txtBranch.Text) & """, BankAdd = """", " & _
         "ChequeRunNo = """ & SqlText(txtChequeNo.Text) & """, Notes = """", " & _
         "AmountLanguage = """ & SqlText(cboLanguage.Text) & """, ChequeImgPath = """ & SqlText(ImagePath) & """, PrinterName = """ & SqlText(cboPrinterName.Text) & """, Orientation = " & ChequeOrientation & ", " & _
         "ChequeWidth = " & ChequeWidth & ", ChequeHeight = " & ChequeHeight & ", ChequeTop = " & ChequeTop & ", " & _
         "ChequeLeft = " & ChequeLeft & ", DateType = " & cboDateType.SelectedIndex & ", " & _
-        "DateLeft = " & fPixelsToTwips(Labels(enuObj.Date).Left, 0, Me) & ", DateTop = " & fPixelsToTwips(Labels(enuObj.Date).Top, 1, Me) & ", DateWidth = " & fPixelsToTwips(Labels(enuObj.Date).Width, 0, Me) & ", DateFont = """ & SqlText(Labels(enuObj.Date).Font.Name) & """, DateFontSize = " & Labels(enuObj.Date).Font.Size & ", DateFontStyle = " & Labels(enuObj.Date).Font.Style & ", " & _
-        "RecipientLeft = " & fPixelsToTwips(Labels(enuObj.Recipent).Left, 0, Me) & ", RecipientTop = " & fPixelsToTwips(Labels(enuObj.Recipent).Top, 1, Me) & ", RecipientWidth = " & fPixelsToTwips(Labels(enuObj.Recipent).Width, 0, Me) & ", RecipientFont = """ & SqlText(Labels(enuObj.Recipent).Font.Name) & """, RecipientFontSize = " & Labels(enuObj.Recipent).Font.Size & ", RecipientFontStyle = " & Labels(enuObj.Recipent).Font.Style & ", " & _
-        "AmountLeft = " & fPixelsToTwips(Labels(enuObj.Amount).Left, 0, Me) & ", AmountTop = " & fPixelsToTwips(Labels(enuObj.Amount).Top, 1, Me) & ", AmountWidth = " & fPixelsToTwips(Labels(enuObj.Amount).Width, 0, Me) & ", AmountFont = """ & SqlText(Labels(enuObj.Amount).Font.Name) & """, AmountFontsize = " & Labels(enuObj.Amount).Font.Size & ", AmountFontStyle = " & Labels(enuObj.Amount).Font.Style & ", " & _
-        "Word1Left = " & fPixelsToTwips(Labels(enuObj.Word1).Left, 0, Me) & ", Word1Top = " & fPixelsToTwips(Labels(enuObj.Word1).Top, 1, Me) & ", Word1Width = " & fPixelsToTwips(Labels(enuObj.Word1).Width, 0, Me) & ", Word1Font = """ & SqlText(Labels(enuObj.Word1).Font.Name) & """, Word1FontSize = " & Labels(enuObj.Word1).Font.Size & ", Word1FontStyle = " & Labels(enuObj.Word1).Font.Style & ", " & _
-        "Word2Left = " & fPixelsToTwips(Labels(enuObj.Word2).Left, 0, Me) & ", Word2Top = " & fPixelsToTwips(Labels(enuObj.Word2).Top, 1, Me) & ", Word2Width = " & fPixelsToTwips(Labels(enuObj.Word2).Width, 0, Me) & ", Word2Font = """ & SqlText(Labels(enuObj.Word2).Font.Name) & """, Word2FontSize = " & Labels(enuObj.Word2).Font.Size & ", Word2FontStyle = " & Labels(enuObj.Word2).Font.Style & ", " & _
+        "DateLeft = " & fPixelsToTwips(Labels(enuObj.Date).Left, 0, Me) & ", DateTop = " & fPixelsToTwips(Labels(enuObj.Date).Top, 1, Me) & ", DateWidth = " & fPixelsToTwips(Labels(enuObj.Date).Width, 0, Me) & ", DateFont = """ & SqlText(Labels(enuObj.Date).Font.Name) & """, DateFontSize = " & Str(Labels(enuObj.Date).Font.Size) & ", DateFontStyle = " & Labels(enuObj.Date).Font.Style & ", " & _
+        "RecipientLeft = " & fPixelsToTwips(Labels(enuObj.Recipent).Left, 0, Me) & ", RecipientTop = " & fPixelsToTwips(Labels(enuObj.Recipent).Top, 1, Me) & ", RecipientWidth = " & fPixelsToTwips(Labels(enuObj.Recipent).Width, 0, Me) & ", RecipientFont = """ & SqlText(Labels(enuObj.Recipent).Font.Name) & """, RecipientFontSize = " & Str(Labels(enuObj.Recipent).Font.Size) & ", RecipientFontStyle = " & Labels(enuObj.Recipent).Font.Style & ", " & _
+        "AmountLeft = " & fPixelsToTwips(Labels(enuObj.Amount).Left, 0, Me) & ", AmountTop = " & fPixelsToTwips(Labels(enuObj.Amount).Top, 1, Me) & ", AmountWidth = " & fPixelsToTwips(Labels(enuObj.Amount).Width, 0, Me) & ", AmountFont = """ & SqlText(Labels(enuObj.Amount).Font.Name) & """, AmountFontsize = " & Str(Labels(enuObj.Amount).Font.Size) & ", AmountFontStyle = " & Labels(enuObj.Amount).Font.Style & ", " & _
+        "Word1Left = " & fPixelsToTwips(Labels(enuObj.Word1).Left, 0, Me) & ", Word1Top = " & fPixelsToTwips(Labels(enuObj.Word1).Top, 1, Me) & ", Word1Width = " & fPixelsToTwips(Labels(enuObj.Word1).Width, 0, Me) & ", Word1Font = """ & SqlText(Labels(enuObj.Word1).Font.Name) & """, Word1FontSize = " & Str(Labels(enuObj.Word1).Font.Size) & ", Word1FontStyle = " & Labels(enuObj.Word1).Font.Style & ", " & _
+        "Word2Left = " & fPixelsToTwips(Labels(enuObj.Word2).Left, 0, Me) & ", Word2Top = " & fPixelsToTwips(Labels(enuObj.Word2).Top, 1, Me) & ", Word2Width = " & fPixelsToTwips(Labels(enuObj.Word2).Width, 0, Me) & ", Word2Font = """ & SqlText(Labels(enuObj.Word2).Font.Name) & """, Word2FontSize = " & Str(Labels(enuObj.Word2).Font.Size) & ", Word2FontStyle = " & Labels(enuObj.Word2).Font.Style & ", " & _
         "SDateD1Left = " & fPixelsToTwips(Labels(enuObj.SDateD1).Left, 0, Me) & ", SDateD1Top = " & fPixelsToTwips(Labels(enuObj.SDateD1).Top, 1, Me) & ", SDateD1Width = " & fPixelsToTwips(Labels(enuObj.SDateD1).Width, 0, Me) & ", " & _
         "SDateD2Left = " & fPixelsToTwips(Labels(enuObj.SDateD2).Left, 0, Me) & ", SDateD2Top = " & fPixelsToTwips(Labels(enuObj.SDateD2).Top, 1, Me) & ", SDateD2Width = " & fPixelsToTwips(Labels(enuObj.SDateD2).Width, 0, Me) & ", " & _
         "SDateM1Left = " & fPixelsToTwips(Labels(enuObj.SDateM1).Left, 0, Me) & ", SDateM1Top = " & fPixelsToTwips(Labels(enuObj.SDateM1).Top, 1, Me) & ", SDateM1Width = " & fPixelsToTwips(Labels(enuObj.SDateM1).Width, 0, Me) & ", " & _
@@ -42,20 +43,24 @@ Partial Public Class frmBankSetupWizard
         "SDateY1Left = " & fPixelsToTwips(Labels(enuObj.SDateY1).Left, 0, Me) & ", SDateY1Top = " & fPixelsToTwips(Labels(enuObj.SDateY1).Top, 1, Me) & ", SDateY1Width = " & fPixelsToTwips(Labels(enuObj.SDateY1).Width, 0, Me) & ", " & _
         "SDateY2Left = " & fPixelsToTwips(Labels(enuObj.SDateY2).Left, 0, Me) & ", SDateY2Top = " & fPixelsToTwips(Labels(enuObj.SDateY2).Top, 1, Me) & ", SDateY2Width = " & fPixelsToTwips(Labels(enuObj.SDateY2).Width, 0, Me) & ", " & _
         "SDateY3Left = " & fPixelsToTwips(Labels(enuObj.SDateY3).Left, 0, Me) & ", SDateY3Top = " & fPixelsToTwips(Labels(enuObj.SDateY3).Top, 1, Me) & ", SDateY3Width = " & fPixelsToTwips(Labels(enuObj.SDateY3).Width, 0, Me) & ", " & _
-        "SDateY4Left = " & fPixelsToTwips(Labels(enuObj.SDateY4).Left, 0, Me) & ", SDateY4Top = " & fPixelsToTwips(Labels(enuObj.SDateY4).Top, 1, Me) & ", SDateY4Width = " & fPixelsToTwips(Labels(enuObj.SDateY4).Width, 0, Me) & ", SDateFont = """ & SqlText(Labels(enuObj.SDateD1).Font.Name) & """, SDateFontSize = " & Labels(enuObj.SDateD1).Font.Size & ", SDateFontStyle = " & Labels(enuObj.SDateD1).Font.Style & ", " & _
-        "PrintMemo = " & chkPrintMemo.Checked & ", MemoLeft = " & fPixelsToTwips(Labels(enuObj.Memo).Left, 0, Me) & ", MemoTop = " & fPixelsToTwips(Labels(enuObj.Memo).Top, 1, Me) & ", MemoWidth = " & fPixelsToTwips(Labels(enuObj.Memo).Width, 0, Me) & ", MemoFont = """ & SqlText(Labels(enuObj.Memo).Font.Name) & """, MemoFontSize = " & Labels(enuObj.Memo).Font.Size & ", MemoFontStyle = " & Labels(enuObj.Memo).Font.Style & ", " & _
+        "SDateY4Left = " & fPixelsToTwips(Labels(enuObj.SDateY4).Left, 0, Me) & ", SDateY4Top = " & fPixelsToTwips(Labels(enuObj.SDateY4).Top, 1, Me) & ", SDateY4Width = " & fPixelsToTwips(Labels(enuObj.SDateY4).Width, 0, Me) & ", SDateFont = """ & SqlText(Labels(enuObj.SDateD1).Font.Name) & """, SDateFontSize = " & Str(Labels(enuObj.SDateD1).Font.Size) & ", SDateFontStyle = " & Labels(enuObj.SDateD1).Font.Style & ", " & _
+        "PrintMemo = " & chkPrintMemo.Checked & ", MemoLeft = " & fPixelsToTwips(Labels(enuObj.Memo).Left, 0, Me) & ", MemoTop = " & fPixelsToTwips(Labels(enuObj.Memo).Top, 1, Me) & ", MemoWidth = " & fPixelsToTwips(Labels(enuObj.Memo).Width, 0, Me) & ", MemoFont = """ & SqlText(Labels(enuObj.Memo).Font.Name) & """, MemoFontSize = " & Str(Labels(enuObj.Memo).Font.Size) & ", MemoFontStyle = " & Labels(enuObj.Memo).Font.Style & ", " & _
         "SecureStyle = " & cboSecureStyle.SelectedIndex & ", SecureChar = """ & SqlText(txtSecureChar.Text) & """, PrinterPaperSource = """ & SqlText(cbo1PaperSource.Text) & """, PrinterPaperSize = """ & SqlText(cbo4PaperSize.Text) & """ WHERE ID = " & BankID
-        ' On any error, On Error jumps to ErrorLine, which only shows a message box tagged "Save
-        ' Bank".
+        ' A failed update is rolled back. On any error the cursor is reset, a message box tagged
+        ' "Save Bank" is shown and False is returned.
         ChequeDB.BeginTrans()
+        On Error GoTo RollbackLine
         ChequeDB.Execute(strSQL)
         ChequeDB.CommitTrans()
         strSQL = Nothing
         System.Windows.Forms.Cursor.Current = Cursors.Default
-        Exit Sub
+        Return True
+RollbackLine:
+        ChequeDB.RollbackTrans()
 ErrorLine:
+        System.Windows.Forms.Cursor.Current = Cursors.Default
         MsgBox("Error #: " & Err.Number.ToString & vbNewLine & "Error Desc: " & Err.Description & vbNewLine & "Save Bank", MsgBoxStyle.Exclamation)
-    End Sub
+    End Function
 
     Private Function SavingBank() As Boolean
         Dim rsA As Recordset
@@ -69,10 +74,11 @@ ErrorLine:
             ' BankCode.
             rsA.Open("SELECT * FROM BankDetails WHERE BankCode = """ & SqlText(txtBankCode.Text) & """", ChequeDB, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockUnspecified)
             If rsA.EOF = True Then
-                AddNewBank()
-                frmBankSetup.RefreshBanksCombo(frmBankSetup.cboBanks.Items.Count)
-                SavingBank = True
-                frmBankSetup.MakeChanges = True
+                If AddNewBank() Then
+                    frmBankSetup.RefreshBanksCombo(frmBankSetup.cboBanks.Items.Count)
+                    SavingBank = True
+                    frmBankSetup.MakeChanges = True
+                End If
             Else
                 ' On a duplicate code, the wizard goes back to page 1 and focuses the code box so
                 ' the user can retype it.
@@ -82,12 +88,14 @@ ErrorLine:
                 txtBankCode.Focus()
                 SavingBank = False
             End If
+            rsA.Close()
             rsA = Nothing
         ElseIf BankID > 0 Then
-            SaveBank()
-            frmBankSetup.RefreshBanksCombo(frmBankSetup.cboBanks.SelectedIndex)
-            SavingBank = True
-            frmBankSetup.MakeChanges = True
+            If SaveBank() Then
+                frmBankSetup.RefreshBanksCombo(frmBankSetup.cboBanks.SelectedIndex)
+                SavingBank = True
+                frmBankSetup.MakeChanges = True
+            End If
         End If
         Me.Cursor = Cursors.Default
     End Function
@@ -124,14 +132,15 @@ ErrorLine:
                 ' The copy is named after the bank code and keeps the source extension. For
                 ' example, code ABC with source C:\pics\a.jpg gives DataDir\CheqImg\ABC.jpg.
                 ImagePath = DatabasePath & "\CheqImg\" & txtBankCode.Text & Path.GetExtension(ImagePathTemp)
-                ' A file that already sits in CheqImg is not copied again.
-                If Path.GetDirectoryName(ImagePathTemp) <> DatabasePath & "\CheqImg" Then
+                ' The chosen file is copied unless it is already the bank's own copy.
+                If StrComp(ImagePathTemp, ImagePath, CompareMethod.Text) <> 0 Then
                     File.Copy(ImagePathTemp, ImagePath, True)
                 End If
             Else
-                ' An empty selection means the image was cleared. ImagePath is non-empty here,
-                ' because the two paths differ.
+                ' An empty selection means the image was cleared, so ImagePath is cleared too and the
+                ' bank stores no path.
                 File.Delete(ImagePath)
+                ImagePath = ""
             End If
         End If
     End Sub

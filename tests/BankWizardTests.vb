@@ -2,9 +2,9 @@ Imports System.Reflection
 
 ''' <summary>The bank setup wizard as frmBankSetup opens it: Add (template, by hand) and Edit Wizard.</summary>
 Public Class BankWizardTests
-    ''' <summary>Opens frmBankSetup on a fresh database; with a bank, adds it from the template first.</summary>
-    Private Shared Sub Start(Optional ByVal code As String = Nothing)
-        FreshDb()
+    ''' <summary>Opens frmBankSetup on a fresh database, whose folder it returns; with a bank, adds it from the template first.</summary>
+    Private Shared Function Start(Optional ByVal code As String = Nothing) As String
+        Dim dir As String = FreshDb()
         mGraphic.MScale = 567
         Forms.frmMain.chequeMeasurement = 1
         Forms.frmMain.DateFormat = "d/M/yyyy"
@@ -15,7 +15,8 @@ Public Class BankWizardTests
                                               w.btnNext.PerformClick()
                                               NextToFinish(w)
                                           End Sub, Forms.frmBankSetup.btnAdd)
-    End Sub
+        Return dir
+    End Function
 
     Private Shared Sub Wizard(act As Action(Of frmBankSetupWizard), opener As Button)
         Later("frmBankSetupWizard", Sub(f)
@@ -38,6 +39,28 @@ Public Class BankWizardTests
         Next
         w.btnFinish.PerformClick()
     End Sub
+
+    ''' <summary>
+    ''' Finishes while the bank table refuses the save (as a constraint does), then once it takes
+    ''' it again; True when the wizard stayed open after the refusal.
+    ''' </summary>
+    Private Shared Function FinishAfterARefusal(w As frmBankSetupWizard, statement As String) As Boolean
+        Sql("CREATE TRIGGER Refuse BEFORE " & statement & " ON BankDetails BEGIN SELECT RAISE(ABORT, 'refused'); END")
+        NextToFinish(w)
+        FinishAfterARefusal = w.Visible
+        Sql("DROP TRIGGER Refuse")
+        If w.Visible Then w.btnFinish.PerformClick()
+    End Function
+
+    ''' <summary>A column of the bank as a connection of its own reads it, so only what was committed.</summary>
+    Private Shared Function Committed(dir As String, column As String, code As String) As Object
+        Dim db As New ADODB.Connection With {.ConnectionString = "data source=" & dir & "\chequedb.mdb"}
+        db.Open()
+        Dim rs As New ADODB.Recordset
+        rs.Open("SELECT " & column & " FROM BankDetails WHERE BankCode = '" & code & "'", db)
+        Committed = If(rs.EOF, Nothing, rs.Fields(0).Value)
+        db.Close()
+    End Function
 
     <Fact>
     Public Sub AddFromTheTemplatePrintsAMockChequeAndASample()
@@ -70,26 +93,36 @@ Public Class BankWizardTests
 
     <Fact>
     Public Sub AddByHandWithItsOwnSizeAndAMovedFieldAfterARepeatedCodeIsRefused()
-        Start("FB")
-        Dim since = Date.Now, backToPage1 As Boolean
-        Wizard(Sub(w)
-                   Page1(w, "Second Bank", "FB")
-                   w.radio2SelectManual.Checked = True
-                   w.txtChequeWidth.Value = 18
-                   w.txtChequeHeight.Value = 8
-                   w.btnNext.PerformClick()
-                   Dim recipient = w.Labels(1)
-                   Drag(recipient, 5, 5, 35, 15)
-                   w.GetType().GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(w, {New KeyEventArgs(Keys.Right)})
-                   w.btnPrintFieldsSample.PerformClick()
-                   w.btnPrintRuler.PerformClick()
-                   NextToFinish(w)
-                   backToPage1 = w.txtBankName.Visible
-                   w.txtBankCode.Text = "SB"
-                   NextToFinish(w)
-               End Sub, Forms.frmBankSetup.btnAdd)
+        Dim dir = Start("FB")
+        Dim since = Date.Now, backToPage1, openAfterRefusal As Boolean, culture = Threading.Thread.CurrentThread.CurrentCulture
+        ' A culture with a decimal comma, and a font size with a fraction.
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Wizard(Sub(w)
+                       Page1(w, "Second Bank", "FB")
+                       w.radio2SelectManual.Checked = True
+                       w.txtChequeWidth.Value = 18
+                       w.txtChequeHeight.Value = 8
+                       w.btnNext.PerformClick()
+                       Dim recipient = w.Labels(1)
+                       recipient.Font = New Drawing.Font("Arial", 8.25F)
+                       Drag(recipient, 5, 5, 35, 15)
+                       w.GetType().GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(w, {New KeyEventArgs(Keys.Right)})
+                       w.btnPrintFieldsSample.PerformClick()
+                       w.btnPrintRuler.PerformClick()
+                       NextToFinish(w)
+                       backToPage1 = w.txtBankName.Visible
+                       w.txtBankCode.Text = "SB"
+                       openAfterRefusal = FinishAfterARefusal(w, "INSERT")
+                   End Sub, Forms.frmBankSetup.btnAdd)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
 
         Assert.True(backToPage1)
+        Assert.True(openAfterRefusal)
+        Assert.Contains(Messages, Function(m) m.EndsWith("Add Bank"))
+        Assert.Equal("Second Bank", Committed(dir, "BankName", "SB"))
         Assert.Contains("Bank Code already exist. Please re-type again.", Messages)
         Assert.Equal("SB - Second Bank", Forms.frmBankSetup.cboBanks.Text)
         Assert.Equal({10206L, 4536L, 1065L, 1590L}, {"ChequeWidth", "ChequeHeight", "RecipientLeft", "RecipientTop"}.Select(Function(c) CLng(Scalar("SELECT " & c & " FROM BankDetails WHERE BankCode = 'SB'"))))
@@ -100,28 +133,42 @@ Public Class BankWizardTests
 
     <Fact>
     Public Sub EditWizardUpdatesTheBank()
-        Start("FB")
-        Dim png = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".png"), shown As Boolean
+        Dim dir = Start("FB")
+        Dim png = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".png"), shown, openAfterRefusal As Boolean
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
         Using b As New Drawing.Bitmap(8, 4)
             b.Save(png)
         End Using
         Forms.frmBankSetup.ImagePath = png
-        Wizard(Sub(w)
-                   w.txtBankName.Text = "Renamed Bank"
-                   w.btnNext.PerformClick()
-                   w.btnNext.PerformClick()
-                   w.chkShowChequeImage.Checked = False
-                   shown = w.picCheque.Image Is Nothing
-                   w.chkShowChequeImage.Checked = True
-                   shown = shown AndAlso w.picCheque.Image IsNot Nothing
-                   w.btnNext.PerformClick()
-                   w.btn4Down.PerformClick()
-                   w.btnNext.PerformClick()
-                   w.cboSecureStyle.SelectedIndex = 2
-                   NextToFinish(w)
-               End Sub, Forms.frmBankSetup.btnEditWizard)
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Wizard(Sub(w)
+                       w.txtBankName.Text = "Renamed Bank"
+                       w.btnNext.PerformClick()
+                       w.btnNext.PerformClick()
+                       w.chkShowChequeImage.Checked = False
+                       shown = w.picCheque.Image Is Nothing
+                       w.chkShowChequeImage.Checked = True
+                       shown = shown AndAlso w.picCheque.Image IsNot Nothing
+                       Answer(DialogResult.Yes)
+                       w.btnDeleteImage.PerformClick()
+                       w.Labels(1).Font = New Drawing.Font("Arial", 8.25F)
+                       w.btnNext.PerformClick()
+                       w.btn4Down.PerformClick()
+                       w.btnNext.PerformClick()
+                       w.cboSecureStyle.SelectedIndex = 2
+                       openAfterRefusal = FinishAfterARefusal(w, "UPDATE")
+                   End Sub, Forms.frmBankSetup.btnEditWizard)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
 
         Assert.True(shown)
+        Assert.True(openAfterRefusal)
+        Assert.Contains(Messages, Function(m) m.EndsWith("Save Bank"))
+        Assert.Equal("Renamed Bank", Committed(dir, "BankName", "FB"))
+        Assert.Equal("", Scalar("SELECT ChequeImgPath FROM BankDetails"))
+        Assert.False(File.Exists(png))
         Assert.Equal("FB - Renamed Bank", Forms.frmBankSetup.cboBanks.Text)
         Assert.Equal(1L, Scalar("SELECT COUNT(*) FROM BankDetails"))
         Assert.Equal({11520L, 57L, 2L, 600L}, {"ChequeWidth", "ChequeTop", "SecureStyle", "RecipientLeft"}.Select(Function(c) CLng(Scalar("SELECT " & c & " FROM BankDetails"))))
