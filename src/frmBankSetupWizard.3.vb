@@ -402,9 +402,10 @@ Partial Public Class frmBankSetupWizard
         PrintFieldsSample.DefaultPageSettings.PaperSize = New Printing.PaperSize("A4", 827, 1169)
         PrintFieldsSample.DefaultPageSettings.Landscape = True
         ' Print raises PrintPage on this thread and returns only after the page is done, so the
-        ' restore loop below must stay after this call.
+        ' restore loop below must stay after this call. A failed print also ends there.
         PrintFieldsSample.Print()
 
+RestoreLabels:
         For i = 0 To 13
             Labels(i).Text = sLabelText(i)
             Labels(i).Left = lLabelLeft(i)
@@ -415,6 +416,7 @@ Partial Public Class frmBankSetupWizard
         Exit Sub
 L0:
         MsgBox("Error #: " & Err.Number.ToString & vbCrLf & "Error Desc: " & Err.Description & vbCrLf & "Printing Design Sample", vbExclamation)
+        Resume RestoreLabels
     End Sub
 
     Private Sub PrintFieldsSample_PrintPage(ByVal sender As Object, _

@@ -226,7 +226,8 @@ eh:
         'load the preview page or we can use pd.print()
         PrintSample.Print()
 
-        'retain back all value back
+        'retain back all value back, also after a failed print
+RestoreLabels:
         For i = 0 To 12
             ' PrintPage rewrote Top and Left in printer units and the text was replaced with
             ' sample data, so the on-screen layout is put back only after Print returns.
@@ -242,6 +243,7 @@ eh:
         Exit Sub
 eh:
         MsgBox("Error #: " & Err.Number.ToString & ControlChars.NewLine & "Error Desc: " & Err.Description & ControlChars.NewLine & "Print Sample", MsgBoxStyle.Exclamation)
+        Resume RestoreLabels
     End Sub
 
     ''' <summary>
