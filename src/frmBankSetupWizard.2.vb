@@ -215,9 +215,11 @@ Partial Public Class frmBankSetupWizard
             End If
         End If
 
+        If RegKey IsNot Nothing Then RegKey.Close()
         RegKey = Nothing
         Exit Sub
 ErrHandler:
+        If RegKey IsNot Nothing Then RegKey.Close()
         MsgBox("Error #: " & Err.Number.ToString & vbNewLine & "Error Desc: " & Err.Description & vbNewLine & "Import Bank", MsgBoxStyle.Exclamation)
     End Sub
 
@@ -297,6 +299,7 @@ ErrHandler:
             Next
             iCount = iCount + 1
         Loop
+        rFont.Dispose()
 
     End Sub
 
@@ -351,6 +354,7 @@ ErrHandler:
             Next
             iCount = iCount + 1
         Loop
+        rFont.Dispose()
 
     End Sub
 

@@ -266,7 +266,7 @@ Partial Public Class frmBankSetupWizard
         ' lblCheque is a one-tenth-scale cheque on the position diagram, the same scale as
         ' picPaper and the offset handlers below.
         lblCheque.Width = mGraphic.fTwipsToPixels(ChequeWidth, e_Horizontal, Me) / 10
-        lblCheque.Height = mGraphic.fTwipsToPixels(ChequeHeight, e_Horizontal, Me) / 10
+        lblCheque.Height = mGraphic.fTwipsToPixels(ChequeHeight, e_Vertical, Me) / 10
     End Sub
     Private Sub chkDrawGrid_CheckedChanged(ByVal sender As System.Object, _
                                            ByVal e As System.EventArgs) _
@@ -324,6 +324,7 @@ Partial Public Class frmBankSetupWizard
             End If
         End If
 
+        If RegThisUser IsNot Nothing Then RegThisUser.Close()
         RegThisUser = Nothing
         System.Windows.Forms.Cursor.Current = Cursors.Default
     End Sub
@@ -727,7 +728,7 @@ L0:
         ' ChequeTop is stored as the entered value times MScale; InsertTop divides by MScale to go
         ' the other way.
         ChequeTop = txtTop.Value * MScale
-        lblCheque.Top = mGraphic.fTwipsToPixels(txtTop.Value * MScale, e_Horizontal, Me) / 10
+        lblCheque.Top = mGraphic.fTwipsToPixels(txtTop.Value * MScale, e_Vertical, Me) / 10
     End Sub
 
     Private Sub txtLeft_ValueChanged(ByVal sender As Object, _

@@ -115,7 +115,7 @@ eh:
             objGraphic.DrawLine(Pens.Gray, BackMarginLeft + Labels(2).Left, BackMarginTop + Labels(2).Top, BackMarginLeft + Labels(2).Left, BackMarginTop + Labels(2).Top + Labels(2).Height) 'left
             objGraphic.DrawLine(Pens.Gray, BackMarginLeft + Labels(2).Left, BackMarginTop + Labels(2).Top, BackMarginLeft + Labels(2).Left + Labels(2).Width, BackMarginTop + Labels(2).Top) 'top
             objGraphic.DrawLine(Pens.Gray, BackMarginLeft + Labels(2).Left + Labels(2).Width, BackMarginTop + Labels(2).Top, BackMarginLeft + Labels(2).Left + Labels(2).Width, BackMarginTop + Labels(2).Top + Labels(2).Height) 'right
-            objGraphic.DrawLine(Pens.Gray, BackMarginLeft + Labels(2).Left, BackMarginTop + Labels(2).Top + Labels(3).Height, BackMarginLeft + Labels(2).Left + Labels(2).Width, BackMarginTop + Labels(2).Top + Labels(2).Height) 'bottom
+            objGraphic.DrawLine(Pens.Gray, BackMarginLeft + Labels(2).Left, BackMarginTop + Labels(2).Top + Labels(2).Height, BackMarginLeft + Labels(2).Left + Labels(2).Width, BackMarginTop + Labels(2).Top + Labels(2).Height) 'bottom
 
             ' '''draw a legal draw line -----
             Dim DrawLine As Long
@@ -133,7 +133,7 @@ eh:
             objGraphic.DrawLine(Pens.Black, BackMarginLeft + Labels(2).Left + Labels(2).Width + DrawLine, BackMarginTop + Labels(2).Top - DrawLine, BackMarginLeft + Labels(2).Left + Labels(2).Width + DrawLine, BackMarginTop + Labels(2).Top + Labels(2).Height + DrawLine)
 
             '''draw bottom horizontal draw line -----
-            objGraphic.DrawLine(Pens.Black, BackMarginLeft + Labels(2).Left - DrawLine, BackMarginTop + Labels(2).Top + Labels(3).Height + DrawLine, BackMarginLeft + Labels(2).Left + Labels(2).Width + DrawLine, BackMarginTop + Labels(2).Top + Labels(2).Height + DrawLine)
+            objGraphic.DrawLine(Pens.Black, BackMarginLeft + Labels(2).Left - DrawLine, BackMarginTop + Labels(2).Top + Labels(2).Height + DrawLine, BackMarginLeft + Labels(2).Left + Labels(2).Width + DrawLine, BackMarginTop + Labels(2).Top + Labels(2).Height + DrawLine)
 
             lblTemp.Text = "$$ :"
             lblTemp.Font = New Font("Arial", 11, FontStyle.Bold)

@@ -34,9 +34,8 @@ Partial Public Class frmBankSetupWizard
             Labels(0).Top = fTwipsToPixels(CLng(GetFileAsText(8)), 1, Me)
             Labels(0).Width = fTwipsToPixels(CLng(GetFileAsText(9)), 0, Me)
             Dim TmpFontName As String = GetFileAsText(10)
-            ' The size goes through a Long, so only whole sizes survive. For example, "10.5"
-            ' becomes 10.
-            Dim TmpFontSize As Long = GetFileAsText(11)
+            ' The size is kept as a Single, so fractional sizes such as 8.25 survive.
+            Dim TmpFontSize As Single = GetFileAsText(11)
             ' The style is stored as the integer value of the FontStyle flags. For example, 3 is
             ' Bold plus Italic.
             Dim TmpFontStyle As FontStyle = GetFileAsText(12)
