@@ -34,8 +34,9 @@ Partial Public Class frmBankSetupWizard
             Labels(0).Top = fTwipsToPixels(CLng(GetFileAsText(8)), 1, Me)
             Labels(0).Width = fTwipsToPixels(CLng(GetFileAsText(9)), 0, Me)
             Dim TmpFontName As String = GetFileAsText(10)
-            ' The size is kept as a Single, so fractional sizes such as 8.25 survive.
-            Dim TmpFontSize As Single = GetFileAsText(11)
+            ' The size is kept as a Single and read with Val, so fractional sizes such as 8.25
+            ' survive whatever the culture.
+            Dim TmpFontSize As Single = Val(GetFileAsText(11))
             ' The style is stored as the integer value of the FontStyle flags. For example, 3 is
             ' Bold plus Italic.
             Dim TmpFontStyle As FontStyle = GetFileAsText(12)
@@ -45,7 +46,7 @@ Partial Public Class frmBankSetupWizard
             Labels(1).Top = fTwipsToPixels(CLng(GetFileAsText(14)), 1, Me)
             Labels(1).Width = fTwipsToPixels(CLng(GetFileAsText(15)), 0, Me)
             TmpFontName = GetFileAsText(16)
-            TmpFontSize = GetFileAsText(17)
+            TmpFontSize = Val(GetFileAsText(17))
             TmpFontStyle = GetFileAsText(18)
             Labels(1).Font = New Font(TmpFontName, CSng(TmpFontSize), TmpFontStyle)
 
@@ -53,7 +54,7 @@ Partial Public Class frmBankSetupWizard
             Labels(2).Top = fTwipsToPixels(CLng(GetFileAsText(20)), 1, Me)
             Labels(2).Width = fTwipsToPixels(CLng(GetFileAsText(21)), 0, Me)
             TmpFontName = GetFileAsText(22)
-            TmpFontSize = GetFileAsText(23)
+            TmpFontSize = Val(GetFileAsText(23))
             TmpFontStyle = GetFileAsText(24)
             Labels(2).Font = New Font(TmpFontName, CSng(TmpFontSize), TmpFontStyle)
 
@@ -61,7 +62,7 @@ Partial Public Class frmBankSetupWizard
             Labels(3).Top = fTwipsToPixels(CLng(GetFileAsText(26)), 1, Me)
             Labels(3).Width = fTwipsToPixels(CLng(GetFileAsText(27)), 0, Me)
             TmpFontName = GetFileAsText(28)
-            TmpFontSize = GetFileAsText(29)
+            TmpFontSize = Val(GetFileAsText(29))
             TmpFontStyle = GetFileAsText(30)
             Labels(3).Font = New Font(TmpFontName, CSng(TmpFontSize), TmpFontStyle)
 
@@ -69,7 +70,7 @@ Partial Public Class frmBankSetupWizard
             Labels(4).Top = fTwipsToPixels(CLng(GetFileAsText(32)), 1, Me)
             Labels(4).Width = fTwipsToPixels(CLng(GetFileAsText(33)), 0, Me)
             TmpFontName = GetFileAsText(34)
-            TmpFontSize = GetFileAsText(35)
+            TmpFontSize = Val(GetFileAsText(35))
             TmpFontStyle = GetFileAsText(36)
             Labels(4).Font = New Font(TmpFontName, CSng(TmpFontSize), TmpFontStyle)
 
@@ -108,7 +109,7 @@ Partial Public Class frmBankSetupWizard
             Labels(12).Width = fTwipsToPixels(CLng(GetFileAsText(60)), 0, Me)
 
             TmpFontName = GetFileAsText(61)
-            TmpFontSize = GetFileAsText(62)
+            TmpFontSize = Val(GetFileAsText(62))
             TmpFontStyle = GetFileAsText(63)
             For i As Integer = 5 To 12
                 Labels(i).Font = New Font(TmpFontName, CSng(TmpFontSize), TmpFontStyle)
@@ -120,7 +121,7 @@ Partial Public Class frmBankSetupWizard
             Labels(13).Top = fTwipsToPixels(CLng(GetFileAsText(66)), 1, Me)
             Labels(13).Width = fTwipsToPixels(CLng(GetFileAsText(67)), 0, Me)
             TmpFontName = GetFileAsText(68)
-            TmpFontSize = GetFileAsText(69)
+            TmpFontSize = Val(GetFileAsText(69))
             TmpFontStyle = GetFileAsText(70)
             Labels(13).Font = New Font(TmpFontName, CSng(TmpFontSize), TmpFontStyle)
 
