@@ -266,7 +266,7 @@ Partial Public Class frmBankSetupWizard
         ' lblCheque is a one-tenth-scale cheque on the position diagram, the same scale as
         ' picPaper and the offset handlers below.
         lblCheque.Width = mGraphic.fTwipsToPixels(ChequeWidth, e_Horizontal, Me) / 10
-        lblCheque.Height = mGraphic.fTwipsToPixels(ChequeHeight, e_Horizontal, Me) / 10
+        lblCheque.Height = mGraphic.fTwipsToPixels(ChequeHeight, e_Vertical, Me) / 10
     End Sub
     Private Sub chkDrawGrid_CheckedChanged(ByVal sender As System.Object, _
                                            ByVal e As System.EventArgs) _
@@ -324,6 +324,7 @@ Partial Public Class frmBankSetupWizard
             End If
         End If
 
+        If RegThisUser IsNot Nothing Then RegThisUser.Close()
         RegThisUser = Nothing
         System.Windows.Forms.Cursor.Current = Cursors.Default
     End Sub
@@ -402,9 +403,10 @@ Partial Public Class frmBankSetupWizard
         PrintFieldsSample.DefaultPageSettings.PaperSize = New Printing.PaperSize("A4", 827, 1169)
         PrintFieldsSample.DefaultPageSettings.Landscape = True
         ' Print raises PrintPage on this thread and returns only after the page is done, so the
-        ' restore loop below must stay after this call.
+        ' restore loop below must stay after this call. A failed print also ends there.
         PrintFieldsSample.Print()
 
+RestoreLabels:
         For i = 0 To 13
             Labels(i).Text = sLabelText(i)
             Labels(i).Left = lLabelLeft(i)
@@ -415,6 +417,7 @@ Partial Public Class frmBankSetupWizard
         Exit Sub
 L0:
         MsgBox("Error #: " & Err.Number.ToString & vbCrLf & "Error Desc: " & Err.Description & vbCrLf & "Printing Design Sample", vbExclamation)
+        Resume RestoreLabels
     End Sub
 
     Private Sub PrintFieldsSample_PrintPage(ByVal sender As Object, _
@@ -725,7 +728,7 @@ L0:
         ' ChequeTop is stored as the entered value times MScale; InsertTop divides by MScale to go
         ' the other way.
         ChequeTop = txtTop.Value * MScale
-        lblCheque.Top = mGraphic.fTwipsToPixels(txtTop.Value * MScale, e_Horizontal, Me) / 10
+        lblCheque.Top = mGraphic.fTwipsToPixels(txtTop.Value * MScale, e_Vertical, Me) / 10
     End Sub
 
     Private Sub txtLeft_ValueChanged(ByVal sender As Object, _

@@ -115,7 +115,7 @@ eh:
             objGraphic.DrawLine(Pens.Gray, BackMarginLeft + Labels(2).Left, BackMarginTop + Labels(2).Top, BackMarginLeft + Labels(2).Left, BackMarginTop + Labels(2).Top + Labels(2).Height) 'left
             objGraphic.DrawLine(Pens.Gray, BackMarginLeft + Labels(2).Left, BackMarginTop + Labels(2).Top, BackMarginLeft + Labels(2).Left + Labels(2).Width, BackMarginTop + Labels(2).Top) 'top
             objGraphic.DrawLine(Pens.Gray, BackMarginLeft + Labels(2).Left + Labels(2).Width, BackMarginTop + Labels(2).Top, BackMarginLeft + Labels(2).Left + Labels(2).Width, BackMarginTop + Labels(2).Top + Labels(2).Height) 'right
-            objGraphic.DrawLine(Pens.Gray, BackMarginLeft + Labels(2).Left, BackMarginTop + Labels(2).Top + Labels(3).Height, BackMarginLeft + Labels(2).Left + Labels(2).Width, BackMarginTop + Labels(2).Top + Labels(2).Height) 'bottom
+            objGraphic.DrawLine(Pens.Gray, BackMarginLeft + Labels(2).Left, BackMarginTop + Labels(2).Top + Labels(2).Height, BackMarginLeft + Labels(2).Left + Labels(2).Width, BackMarginTop + Labels(2).Top + Labels(2).Height) 'bottom
 
             ' '''draw a legal draw line -----
             Dim DrawLine As Long
@@ -133,7 +133,7 @@ eh:
             objGraphic.DrawLine(Pens.Black, BackMarginLeft + Labels(2).Left + Labels(2).Width + DrawLine, BackMarginTop + Labels(2).Top - DrawLine, BackMarginLeft + Labels(2).Left + Labels(2).Width + DrawLine, BackMarginTop + Labels(2).Top + Labels(2).Height + DrawLine)
 
             '''draw bottom horizontal draw line -----
-            objGraphic.DrawLine(Pens.Black, BackMarginLeft + Labels(2).Left - DrawLine, BackMarginTop + Labels(2).Top + Labels(3).Height + DrawLine, BackMarginLeft + Labels(2).Left + Labels(2).Width + DrawLine, BackMarginTop + Labels(2).Top + Labels(2).Height + DrawLine)
+            objGraphic.DrawLine(Pens.Black, BackMarginLeft + Labels(2).Left - DrawLine, BackMarginTop + Labels(2).Top + Labels(2).Height + DrawLine, BackMarginLeft + Labels(2).Left + Labels(2).Width + DrawLine, BackMarginTop + Labels(2).Top + Labels(2).Height + DrawLine)
 
             lblTemp.Text = "$$ :"
             lblTemp.Font = New Font("Arial", 11, FontStyle.Bold)
@@ -226,7 +226,8 @@ eh:
         'load the preview page or we can use pd.print()
         PrintSample.Print()
 
-        'retain back all value back
+        'retain back all value back, also after a failed print
+RestoreLabels:
         For i = 0 To 12
             ' PrintPage rewrote Top and Left in printer units and the text was replaced with
             ' sample data, so the on-screen layout is put back only after Print returns.
@@ -242,6 +243,7 @@ eh:
         Exit Sub
 eh:
         MsgBox("Error #: " & Err.Number.ToString & ControlChars.NewLine & "Error Desc: " & Err.Description & ControlChars.NewLine & "Print Sample", MsgBoxStyle.Exclamation)
+        Resume RestoreLabels
     End Sub
 
     ''' <summary>
