@@ -67,6 +67,8 @@ Public Class frmPrintPreview
             ' waits for the dialog's loop: closing inside Load disposes the form under ShowDialog.
             If .EOF Then
                 MsgBox("Error retrieving Bank's cheque data. Try again.", MsgBoxStyle.Exclamation, "Error")
+                .Close()
+                Cursor.Current = Cursors.Default
                 Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
                 Exit Sub
             End If
@@ -77,6 +79,9 @@ Public Class frmPrintPreview
 
             'display label's text
             cboLanguage.Text = .Fields("AmountLanguage").Value
+            ' A stored language that no file in clang has gets the first one listed, as a new bank
+            ' does, so that the words can be written.
+            If cboLanguage.SelectedIndex = -1 Then cboLanguage.SelectedIndex = 0
             cboPrinterName.Text = CheckPrinter(.Fields("PrinterName").Value)
             cboPaperSource.Text = .Fields("PrinterPaperSource").Value
             PaperSize = .Fields("PrinterPaperSize").Value
@@ -406,13 +411,17 @@ L0:     MsgBox("Error #: " & Err.Number.ToString & vbCrLf & "Error Desc: " & Err
     Private Sub PrintCheque_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintCheque.PrintPage
         Dim myGraphics As Graphics
         Dim i As Integer
+        Dim SavedTop(14), SavedLeft(14) As Integer
+        Dim SavedPayee() As String = {Labels(1).Text, Labels(14).Text}
         myGraphics = e.Graphics
 
         With myGraphics
             'convert pixels of Labels array into twips of printer
             For i = 0 To 14
                 ' Top and Left are overwritten in place with printer units, offset by the cheque's
-                ' position on the page. After a print, the labels no longer hold preview pixels.
+                ' position on the page, while the page is drawn. They are put back afterwards.
+                SavedTop(i) = Labels(i).Top
+                SavedLeft(i) = Labels(i).Left
                 Labels(i).Top = fTwipsToPrinter(fPixelsToTwips(Labels(i).Top + ChequeTop, 1, Me))
                 Labels(i).Left = fTwipsToPrinter(fPixelsToTwips(Labels(i).Left + ChequeLeft, 0, Me))
             Next
@@ -421,6 +430,15 @@ L0:     MsgBox("Error #: " & Err.Number.ToString & vbCrLf & "Error Desc: " & Err
             Labels(1).Text = ConvertPayee(Labels(1).Text, True)
             Labels(14).Text = ConvertPayee(Labels(14).Text, True)
             Call mChequePrint.PrintCheque(DateType, frmMain.chkPrintDate.Checked, Labels, ChequeOrientation, fTwipsToPrinter(Me.picCheque.Height), myGraphics, PrintCheque)
+
+            ' The preview keeps its pixel positions and its payee text, so that another print
+            ' converts them the same way.
+            For i = 0 To 14
+                Labels(i).Top = SavedTop(i)
+                Labels(i).Left = SavedLeft(i)
+            Next
+            Labels(1).Text = SavedPayee(0)
+            Labels(14).Text = SavedPayee(1)
         End With
     End Sub
 

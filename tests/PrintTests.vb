@@ -64,6 +64,23 @@ Public Class PrintTests
             Assert.Contains(part, text)
         Next
 
+        ' Print pressed twice in one preview prints the same page twice, and the preview keeps its places.
+        Dim places As New List(Of Drawing.Point())
+        Later("frmPrintPreview", Sub(f)
+                                     Dim p As frmPrintPreview = CType(f, frmPrintPreview)
+                                     For n As Integer = 1 To 2
+                                         places.Add(p.Labels.Select(Function(l) l.Location).ToArray())
+                                         Dim since As Date = Date.Now
+                                         p.cmdPrint.PerformClick()
+                                         text = Printed(since, "Northwind")
+                                     Next
+                                     places.Add(p.Labels.Select(Function(l) l.Location).ToArray())
+                                     p.Close()
+                                 End Sub)
+        Forms.frmMain.btnPrint.PerformClick()
+        Assert.Equal(places(0), places(2))
+        Assert.Contains("Company & Sons of Kuala Lumpur", text)
+
         shown.Clear()
         Forms.frmMain.cboBanks.SelectedIndex = 1
         text = PrintFromMain(shown, "Northwind")
@@ -85,6 +102,16 @@ Public Class PrintTests
         Forms.frmMain.BankCode = "TB"
         Forms.frmPrintPreview.Show()
         Assert.Equal("Invalid amount. Amount can't exceed trillion value.", Messages.Last())
+        Forms.frmPrintPreview.Close()
+
+        ' A bank whose language has no file here gets the first language there is.
+        Sql("UPDATE BankDetails SET AmountLanguage = 'Esperanto'")
+        Messages.Clear()
+        Forms.frmMain.txtAmount.Text = "1,234.56"
+        Forms.frmPrintPreview.Show()
+        Assert.Empty(Messages)
+        Assert.Equal("English", Forms.frmPrintPreview.cboLanguage.Text)
+        Assert.StartsWith(" One Thousand", Forms.frmPrintPreview.Labels(3).Text)
         Forms.frmPrintPreview.Close()
     End Sub
 
