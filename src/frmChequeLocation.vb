@@ -174,11 +174,12 @@ Public Class frmChequeLocation
         End If
 
 
-        ' Printing runs PrintSample_PrintPage. The restore loop below runs only if Print() returns
-        ' without error.
+        ' Printing runs PrintSample_PrintPage. The restore loop below runs after Print() returns,
+        ' and after the error message when the sample fails.
         PrintSample.Print()
 
         'put back saved content of cheque's fields
+Restore:
         For j = 0 To 12
             frmBankSetup.Labels(j).Text = SampleName(j)
             frmBankSetup.Labels(j).Top = SampleTop(j)
@@ -188,6 +189,7 @@ Public Class frmChequeLocation
         Exit Sub
 L0:
         MsgBox("Error #: " & Err.Number.ToString() & vbCrLf & "Error Desc: " & Err.Description & vbCrLf & "Print Sample", MsgBoxStyle.Exclamation, Nothing)
+        Resume Restore
     End Sub
 
     Private Sub PrintSample_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintSample.PrintPage

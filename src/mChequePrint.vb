@@ -68,8 +68,10 @@ Module mChequePrint
         End If
         lblTemp.Font = Labels(3).Font
         lblTemp.Text = strAmt
+        ' Styles 4 to 6 pad the words with three fill characters on each side.
         If SecureStyle > 3 And SecureStyle < 7 Then
             InsertSecureChar(lblTemp, SecureChar, "C", lblTemp, 3)
+            strAmt = lblTemp.Text
         End If
         Labels(3).Text = ""
         Labels(4).Text = ""
@@ -226,7 +228,7 @@ Module mChequePrint
         Do While intTwips < ChequeWidth
             For i = 1 To intCM
                 If i = intCM Then
-                    g.DrawLine(Pens.Black, intTwips, intTop, intTwips, intTop + intRulerLength)
+                    g.DrawLine(Pens.Black, intTwips, intTop - intRulerLength, intTwips, intTop)
                     g.DrawString(intNumber.ToString, fSmall, Brushes.Black, intTwips, intTop + intRulerLeft)
                 ElseIf i = Int(intCM * 0.75) Then
                     intTwipsLeft = intTop - (intRulerLength * 0.4)
@@ -252,7 +254,7 @@ Module mChequePrint
         Do While intTwips < ChequeHeight
             For i = 1 To intCM
                 If i = intCM Then
-                    g.DrawLine(Pens.Black, ChequeWidth, intRulerTop + intTwips, ChequeWidth, intRulerTop + intTwips)
+                    g.DrawLine(Pens.Black, ChequeWidth - intRulerWidth, intRulerTop + intTwips, ChequeWidth, intRulerTop + intTwips)
                     g.DrawString(intNumber.ToString, fSmall, Brushes.Black, ChequeWidth + 20, intRulerTop + intTwips)
                 ElseIf i = Int(intCM * 0.75) Then
                     intTwipsLeft = ChequeWidth - (intRulerWidth * 0.4)

@@ -81,16 +81,30 @@ Public Class BankSetupTests
 
     <Fact>
     Public Sub ChequeLocationIsSavedWithTheBank()
-        Dim f = Open()
+        Dim f = Open("UPDATE BankDetails SET AmountLanguage = 'Esperanto', SecureStyle = 4 WHERE BankCode = 'AAA'")
         f.btnEdit.PerformClick()
         f.TabControl1.SelectTab("TabPage3")
-        OnShown("frmChequeLocation", Sub(l)
-                                         Dim c = DirectCast(l, frmChequeLocation)
-                                         c.radioPortrait.Checked = True
-                                         c.btnBottomRight.PerformClick()
-                                         c.btnOK.PerformClick()
-                                     End Sub)
+        Dim since As Date = Date.Now
+        Dim texts As New List(Of String())
+        Later("frmChequeLocation", Sub(l)
+                                       Dim c = DirectCast(l, frmChequeLocation)
+                                       ' A sample that fails, here for want of a language, leaves the fields as they were.
+                                       texts.Add(f.Labels.Select(Function(x) x.Text).ToArray())
+                                       c.btnPrintSample.PerformClick()
+                                       texts.Add(f.Labels.Select(Function(x) x.Text).ToArray())
+                                       f.cboLanguage.SelectedIndex = 0
+                                       c.btnPrintSample.PerformClick()
+                                       c.radioPortrait.Checked = True
+                                       c.btnBottomRight.PerformClick()
+                                       c.btnOK.PerformClick()
+                                   End Sub)
         f.btnChangeChequeLocation.PerformClick()
+        Assert.Equal(texts(0), texts(1))
+        Assert.StartsWith("Error #", Messages.Single())
+        ' Secure style 4 pads the words with three fill characters on each side.
+        Dim sample As String = Printed(since, "CHEQUE WRITER")
+        Assert.Contains("*** ONE HUNDRED", sample)
+        Assert.Contains("ONLY. ***", sample)
         Assert.Equal("Portrait", f.lblOrientation.Text)
         f.btnSave.PerformClick()
         Assert.Equal(2L, CLng(Col("AAA", "Orientation")))
