@@ -11,7 +11,7 @@ Public Class cZip
         Dim totalCount As Integer = 0
         Dim bytesRead As Integer
         Do While (True)
-            bytesRead = stream.Read(buffer, offset, 100)
+            bytesRead = stream.Read(buffer, offset, Math.Min(100, buffer.Length - offset))
             If (bytesRead = 0) Then
                 Exit Do
             End If
@@ -35,7 +35,7 @@ Public Class cZip
         If (numBytes <> data.Length) Then
             fs.Close()
             msg = "Test Failed: Unable to read data from file"
-            CompressFile = False
+            Return False
         End If
         fs.Close()
         ' Create a memory stream to accept the zipped bytes
@@ -146,7 +146,7 @@ Public Class cZip
         If (numBytes <> data.Length) Then
             fs.Close()
             msg = "Test Failed: Unable to read data from file"
-            Return False
+            Return ""
         Else
             fs.Close()
             Dim i As Integer

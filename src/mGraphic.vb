@@ -53,6 +53,7 @@ Module mGraphic
         Else
             lngPixels = (lngTwips / 1440) * g.DpiY
         End If
+        g.Dispose()
 
         'Return the number of pixels
         Return lngPixels
@@ -71,6 +72,7 @@ Module mGraphic
         Else
             lngTwips = (lngPixels / g.DpiY) * 1440
         End If
+        g.Dispose()
 
         'Return the number of twips
         Return lngTwips
@@ -127,10 +129,12 @@ Module mGraphic
     Public Function GetImage(ByVal ImgPath As String) As Image
         If ImgPath <> "" Then
             If File.Exists(ImgPath) Then
-                Dim FS As New FileStream(ImgPath, FileMode.Open, FileAccess.Read, FileShare.Read)
+                ' GDI+ reads an image from its stream for as long as the image lives, so the image
+                ' gets a copy of the file in memory, which stays open, and the file itself is closed
+                ' once read, also when it holds no image.
+                Dim FS As New MemoryStream(File.ReadAllBytes(ImgPath))
                 Dim tImage As Image = Image.FromStream(FS)
                 tImage.Tag = tImage.RawFormat
-                FS.Close()
                 Return tImage
             Else
                 Return Nothing
