@@ -301,7 +301,8 @@ Module mChequePrint
     End Sub
 
     ''' <summary>
-    ''' The field is changed only when it is not empty and its text still fits. The width checks
+    ''' The field is changed only when it is not empty, its text still fits and there is a fill
+    ''' character, which an empty SecureChar is not: it would never widen the text. The width checks
     ''' only mean anything if TempLabel auto-sizes. A SecureCharLength of 0 fills to the field
     ''' width. A positive value adds that many characters, less whatever the trimming below removes.
     ''' </summary>
@@ -310,7 +311,7 @@ Module mChequePrint
         Dim ctr As Integer
         TempLabel.Text = LabelField.Text
         TempLabel.Font = LabelField.Font
-        If TempLabel.Width <= LabelField.Width And LabelField.Text <> "" Then
+        If TempLabel.Width <= LabelField.Width And LabelField.Text <> "" And SecureChar <> "" Then
             Select Case LabelAlign
             Case "L"
                 TempLabel.Text = TempLabel.Text & " "

@@ -104,14 +104,16 @@ Public Class PrintTests
         Assert.Equal("Invalid amount. Amount can't exceed trillion value.", Messages.Last())
         Forms.frmPrintPreview.Close()
 
-        ' A bank whose language has no file here gets the first language there is.
-        Sql("UPDATE BankDetails SET AmountLanguage = 'Esperanto'")
+        ' A bank whose language has no file here gets the first language there is, and one with no
+        ' fill character gets no fill.
+        Sql("UPDATE BankDetails SET AmountLanguage = 'Esperanto', SecureChar = ''")
         Messages.Clear()
         Forms.frmMain.txtAmount.Text = "1,234.56"
         Forms.frmPrintPreview.Show()
         Assert.Empty(Messages)
         Assert.Equal("English", Forms.frmPrintPreview.cboLanguage.Text)
         Assert.StartsWith(" One Thousand", Forms.frmPrintPreview.Labels(3).Text)
+        Assert.Equal("1,234.56", Forms.frmPrintPreview.Labels(2).Text)
         Forms.frmPrintPreview.Close()
     End Sub
 
