@@ -146,6 +146,7 @@ Module mGraphic
     Public Function SaveImage(ByVal ImgPath As String, ByVal ImgSave As Image) As Boolean
         If ImgPath <> "" Then
             Dim txTemp As New FileStream(ImgPath, FileMode.Create, FileAccess.Write, FileShare.Write)
+            ImgSave.Save(txTemp, ImgSave.RawFormat)
             txTemp.Close()
             Return True
         Else
