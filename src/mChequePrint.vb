@@ -68,8 +68,10 @@ Module mChequePrint
         End If
         lblTemp.Font = Labels(3).Font
         lblTemp.Text = strAmt
+        ' Styles 4 to 6 pad the words with three fill characters on each side.
         If SecureStyle > 3 And SecureStyle < 7 Then
             InsertSecureChar(lblTemp, SecureChar, "C", lblTemp, 3)
+            strAmt = lblTemp.Text
         End If
         Labels(3).Text = ""
         Labels(4).Text = ""
@@ -226,7 +228,7 @@ Module mChequePrint
         Do While intTwips < ChequeWidth
             For i = 1 To intCM
                 If i = intCM Then
-                    g.DrawLine(Pens.Black, intTwips, intTop, intTwips, intTop + intRulerLength)
+                    g.DrawLine(Pens.Black, intTwips, intTop - intRulerLength, intTwips, intTop)
                     g.DrawString(intNumber.ToString, fSmall, Brushes.Black, intTwips, intTop + intRulerLeft)
                 ElseIf i = Int(intCM * 0.75) Then
                     intTwipsLeft = intTop - (intRulerLength * 0.4)
@@ -252,7 +254,7 @@ Module mChequePrint
         Do While intTwips < ChequeHeight
             For i = 1 To intCM
                 If i = intCM Then
-                    g.DrawLine(Pens.Black, ChequeWidth, intRulerTop + intTwips, ChequeWidth, intRulerTop + intTwips)
+                    g.DrawLine(Pens.Black, ChequeWidth - intRulerWidth, intRulerTop + intTwips, ChequeWidth, intRulerTop + intTwips)
                     g.DrawString(intNumber.ToString, fSmall, Brushes.Black, ChequeWidth + 20, intRulerTop + intTwips)
                 ElseIf i = Int(intCM * 0.75) Then
                     intTwipsLeft = ChequeWidth - (intRulerWidth * 0.4)
@@ -299,7 +301,8 @@ Module mChequePrint
     End Sub
 
     ''' <summary>
-    ''' The field is changed only when it is not empty and its text still fits. The width checks
+    ''' The field is changed only when it is not empty, its text still fits and there is a fill
+    ''' character, which an empty SecureChar is not: it would never widen the text. The width checks
     ''' only mean anything if TempLabel auto-sizes. A SecureCharLength of 0 fills to the field
     ''' width. A positive value adds that many characters, less whatever the trimming below removes.
     ''' </summary>
@@ -308,7 +311,7 @@ Module mChequePrint
         Dim ctr As Integer
         TempLabel.Text = LabelField.Text
         TempLabel.Font = LabelField.Font
-        If TempLabel.Width <= LabelField.Width And LabelField.Text <> "" Then
+        If TempLabel.Width <= LabelField.Width And LabelField.Text <> "" And SecureChar <> "" Then
             Select Case LabelAlign
             Case "L"
                 TempLabel.Text = TempLabel.Text & " "
