@@ -151,9 +151,14 @@ Partial Public Class frmBankSetup
 
         With General.ChequeDB
             ' The single insert runs inside a transaction. If Execute raises an error, CommitTrans
-            ' is not reached.
+            ' is not reached: the transaction is rolled back and the error goes on to the caller.
             .BeginTrans()
-            .Execute(SQLstring)
+            Try
+                .Execute(SQLstring)
+            Catch
+                .RollbackTrans()
+                Throw
+            End Try
             .CommitTrans()
         End With
 

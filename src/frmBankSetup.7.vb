@@ -15,9 +15,9 @@ Partial Public Class frmBankSetup
 
     ''' <summary>
     ''' Overwrites every column of the row whose ID is BankID. BankAdd and Notes are always saved as
-    ''' empty strings.
+    ''' empty strings. Returns False when the save failed, after its message.
     ''' </summary>
-    Private Sub SaveBank()
+    Private Function SaveBank() As Boolean
         On Error GoTo ErrorHandle
         Dim MySQL As String
 
@@ -117,20 +117,27 @@ Partial Public Class frmBankSetup
                 " WHERE ID = " & BankID
 
         ChequeDB.BeginTrans()
+        ' A failed update rolls back the transaction begun here, so no later statement runs in it.
+        On Error GoTo RollBack
         ChequeDB.Execute(MySQL)
         ChequeDB.CommitTrans()
+        On Error GoTo ErrorHandle
 
         MySQL = Nothing
         Me.Cursor = Cursors.Default
-        Exit Sub
+        SaveBank = True
+        Exit Function
 
+RollBack:
+        ChequeDB.RollbackTrans()
 ErrorHandle:
         MsgBox("Error #: " & Err.Number.ToString & ControlChars.CrLf & "Error Desc: " & Err.Description & ControlChars.CrLf & "Save Bank", MsgBoxStyle.Exclamation)
-    End Sub
+    End Function
 
     ''' <summary>
-    ''' Returns False on the first empty required field, on a duplicate code, or when neither add
-    ''' nor edit mode is active. The add or edit mode is read from which cancel button is visible.
+    ''' Returns False on the first empty required field, on a duplicate code, on a failed edit save,
+    ''' or when neither add nor edit mode is active. The add or edit mode is read from which cancel
+    ''' button is visible.
     ''' </summary>
     Private Function SavingBank() As Boolean
         'Function uses to save or add new bank
@@ -185,8 +192,7 @@ ErrorHandle:
                 End If
             End With
             rs = Nothing
-        ElseIf btnEditCancel.Visible = True Then
-            SaveBank() 'Save the bank
+        ElseIf btnEditCancel.Visible = True AndAlso SaveBank() Then 'Save the bank; a failed save stays in edit mode
 
             btnAdd.Enabled = True
             btnEdit.Visible = True

@@ -31,15 +31,25 @@ Public Class BankSetupTests
     <Fact>
     Public Sub EditSavesAccountNumberAndDraggedAmount()
         Dim f = Open()
+        StartTicker()
+        ' The database refuses an account number wider than 20 characters, as Jet refuses text wider than its field.
+        Ui.Sql("CREATE TRIGGER AccNoWidth BEFORE UPDATE ON BankDetails WHEN length(new.AccNo) > 20 BEGIN SELECT RAISE(ABORT, 'The field is too small'); END")
         f.btnEdit.PerformClick()
-        f.txtAccNo.Text = "12-345"
+        f.txtAccNo.Text = New String("9"c, 30)
         Drag(f.Labels(2), 5, 5, 45, 25)
         f.btnSave.PerformClick()
+        ' The failed save keeps the edits on screen in edit mode; the next save is kept once the database is reopened.
+        Assert.Contains("Save Bank", Assert.Single(Messages))
+        Assert.True(f.btnEditCancel.Visible)
+        f.txtAccNo.Text = "12-345"
+        f.btnSave.PerformClick()
+        General.ChequeDB.Close()
+        General.OpenChequeDB()
         Assert.Equal("12-345", Col("AAA", "AccNo"))
         Assert.Equal(6240L + 600, CLng(Col("AAA", "AmountLeft")))
         Assert.Equal(1800L + 300, CLng(Col("AAA", "AmountTop")))
         Assert.Equal("1", Col("BBB", "AccNo"))
-        Assert.Empty(Messages)
+        Assert.Single(Messages)
     End Sub
 
     <Fact>
