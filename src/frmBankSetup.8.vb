@@ -178,10 +178,13 @@ errHandler:
             Case MsgBoxResult.Yes
                 Cursor.Current = Cursors.WaitCursor
                 ChequeDB.BeginTrans()
+                ' A failed delete rolls back the transaction begun here before its message.
+                On Error GoTo RollBack
                 ' BankID is the ID loaded by the last RetrieveBank, so this deletes the bank on
                 ' screen, not necessarily the one named by the combo text.
                 ChequeDB.Execute("DELETE * FROM BankDetails WHERE ID = " & BankID & "")
                 ChequeDB.CommitTrans()
+                On Error GoTo errHandler
                 ' Reloading with index 0 selects the first remaining bank; if none remain, the
                 ' empty branch resets the form to defaults.
                 RefreshBanksCombo(0)
@@ -191,6 +194,8 @@ errHandler:
                 Exit Sub
         End Select
         Exit Sub
+RollBack:
+        ChequeDB.RollbackTrans()
 errHandler:
         MsgBox("Error #: " & Err.Number.ToString & vbCrLf & "Error Desc: " & Err.Description & vbCrLf & "Delete Bank", MsgBoxStyle.Exclamation)
     End Sub

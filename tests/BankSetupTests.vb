@@ -81,12 +81,21 @@ Public Class BankSetupTests
         Answer(DialogResult.No)
         f.btnDelete.PerformClick()
         Assert.Equal(2L, Scalar("SELECT COUNT(*) FROM BankDetails"))
+        ' While the row is locked the delete fails with a message; once it is free, the delete is kept.
+        Ui.Sql("CREATE TRIGGER Locked BEFORE DELETE ON BankDetails BEGIN SELECT RAISE(ABORT, 'Could not delete; currently locked.'); END")
+        Answer(DialogResult.Yes)
+        f.btnDelete.PerformClick()
+        Assert.Contains("Delete Bank", Messages.Last())
+        Ui.Sql("DROP TRIGGER Locked")
         Answer(DialogResult.Yes)
         f.btnDelete.PerformClick()
         Assert.Null(Col("AAA", "ID"))
         Assert.Equal("BBB - Second", f.cboBanks.Text)
         f.cmdExit.PerformClick()
         Assert.Equal({"BBB - Second"}, Forms.frmMain.cboBanks.Items.Cast(Of String))
+        General.ChequeDB.Close()
+        General.OpenChequeDB()
+        Assert.Equal(1L, Scalar("SELECT COUNT(*) FROM BankDetails"))
     End Sub
 
     <Fact>
