@@ -245,13 +245,16 @@ ErrorHandle:
                 ' The copy is named after the bank code plus the chosen file's extension. For
                 ' example, code ABC and C:\scans\chq.png give StorePath\CheqImg\ABC.png.
                 ImagePath = StorePath & "\CheqImg\" & txtBankCode.Text & Path.GetExtension(ImagePathTemp)
-                ' A chosen file that is already in CheqImg is not copied onto itself.
-                If Path.GetDirectoryName(ImagePathTemp) <> StorePath & "\CheqImg" Then
+                ' A chosen file that is already this bank's copy is not copied onto itself; another
+                ' file in CheqImg, such as another bank's image, is copied.
+                If ImagePathTemp <> ImagePath Then
                     ' Overwrite is on, so an existing file with the same name is replaced.
                     File.Copy(ImagePathTemp, ImagePath, True)
                 End If
             Else
                 File.Delete(ImagePath)
+                ' The cleared image's copy is gone, so the bank keeps no path to it.
+                ImagePath = ""
             End If
         End If
     End Sub

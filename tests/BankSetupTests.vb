@@ -30,16 +30,20 @@ Public Class BankSetupTests
 
     <Fact>
     Public Sub EditSavesAccountNumberAndDraggedAmount()
-        Dim f = Open()
-        StartTicker()
+        Dim img As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".png")
+        Call New Drawing.Bitmap(8, 4).Save(img, Drawing.Imaging.ImageFormat.Png)
+        Dim f = Open("UPDATE BankDetails SET ChequeImgPath = '" & img & "' WHERE BankCode = 'AAA'")
         ' The database refuses an account number wider than 20 characters, as Jet refuses text wider than its field.
         Ui.Sql("CREATE TRIGGER AccNoWidth BEFORE UPDATE ON BankDetails WHEN length(new.AccNo) > 20 BEGIN SELECT RAISE(ABORT, 'The field is too small'); END")
         f.btnEdit.PerformClick()
         f.txtAccNo.Text = New String("9"c, 30)
         Drag(f.Labels(2), 5, 5, 45, 25)
+        f.TabControl1.SelectTab("TabPage4")
+        Answer(DialogResult.Yes)
+        f.btnDeleteImage.PerformClick()
         f.btnSave.PerformClick()
         ' The failed save keeps the edits on screen in edit mode; the next save is kept once the database is reopened.
-        Assert.Contains("Save Bank", Assert.Single(Messages))
+        Assert.Contains("Save Bank", Messages.Last())
         Assert.True(f.btnEditCancel.Visible)
         f.txtAccNo.Text = "12-345"
         f.btnSave.PerformClick()
@@ -49,7 +53,9 @@ Public Class BankSetupTests
         Assert.Equal(6240L + 600, CLng(Col("AAA", "AmountLeft")))
         Assert.Equal(1800L + 300, CLng(Col("AAA", "AmountTop")))
         Assert.Equal("1", Col("BBB", "AccNo"))
-        Assert.Single(Messages)
+        Assert.Equal("", Col("AAA", "ChequeImgPath"))
+        Assert.False(File.Exists(img))
+        Assert.Equal(2, Messages.Count)
     End Sub
 
     <Fact>
