@@ -240,6 +240,7 @@ Partial Public Class frmBankSetup
         ' the page is drawn.
         PrintSample.Print()
 
+Restore:
         For i = 0 To 13
             Labels(i).Text = sCaption(i)
             Labels(i).Left = iLeft(i)
@@ -249,6 +250,8 @@ Partial Public Class frmBankSetup
         Exit Sub
 ErrorHandler:
         MsgBox("Error #: " & Err.Number.ToString & vbNewLine & "Error Desc: " & Err.Description & vbNewLine & "Printing Design Sample", MsgBoxStyle.Exclamation)
+        ' A failed print also puts the fields' texts and places back.
+        Resume Restore
     End Sub
 
     Private Sub PrintSample_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintSample.PrintPage
@@ -263,7 +266,7 @@ ErrorHandler:
         MaxI = fTwipsToPrinter(ChequeHeight)
 
         ' Labels move down by the header offset so they print inside the frame that starts at GGI.
-        ' The loop after PrintCheque moves them back.
+        ' The loop after PrintCheque moves them back, after an error too.
         For i = 0 To 13
             Labels(i).Top += fTwipsToPrinter(500)
         Next i
@@ -294,6 +297,7 @@ ErrorHandler:
 
         PrintCheque(cboDateType.SelectedIndex, True, Labels, 2, MaxI, e.Graphics, PrintSample)
 
+Restore:
         For i = 0 To 13
             Labels(i).Top -= fTwipsToPrinter(500)
         Next i
@@ -301,6 +305,8 @@ ErrorHandler:
         Exit Sub
 ErrorHandler:
         MsgBox("Error #: " & Err.Number.ToString & vbNewLine & "Error Desc: " & Err.Description & vbNewLine & "Print Sample - Printing", MsgBoxStyle.Exclamation)
+        ' A failed page also moves the labels back up.
+        Resume Restore
     End Sub
 
     Private Sub btnPrintRuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrintRuler.Click

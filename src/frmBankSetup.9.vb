@@ -51,7 +51,7 @@ Partial Public Class frmBankSetup
         Dim strLabelText() As String
         ReDim strLabelText(13)
         ' Each label's text is saved and its position shifted by the offsets, so the loop after
-        ' printing can put both back.
+        ' printing, or after an error, can put both back.
         For intTempLoop = 0 To 13
             strLabelText(intTempLoop) = Labels(intTempLoop).Text
             Labels(intTempLoop).Top = Labels(intTempLoop).Top + intTopTemp
@@ -81,7 +81,7 @@ Partial Public Class frmBankSetup
             PrintSample.DefaultPageSettings.Landscape = True
         End If
         PrintSample.Print()
-        For intTempLoop = 0 To 13
+L1:     For intTempLoop = 0 To 13
             Labels(intTempLoop).Text = strLabelText(intTempLoop)
             Labels(intTempLoop).Top = Labels(intTempLoop).Top - intTopTemp
             Labels(intTempLoop).Left = Labels(intTempLoop).Left - intLeftTemp
@@ -89,6 +89,8 @@ Partial Public Class frmBankSetup
         Exit Sub
 L0:     MsgBox("Error #: " & Err.Number.ToString & vbNewLine & "Error Desc: " & Err.Description & vbNewLine & _
         "Printing Design Sample", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly)
+        ' A failed print also puts the texts and places back.
+        Resume L1
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick

@@ -135,5 +135,15 @@ Public Class BankSetupTests
         Assert.Empty(Messages)
         Assert.Contains("123,456,789.00", Printed(since, "AAA - Ledger Bank - Sample Output"))
         Assert.Contains("AAA - Ledger Bank", Printed(since, "Measure the words accordingly"))
+        ' With no language file for the bank the sample fails, and the fields keep their texts and places.
+        f = Open("UPDATE BankDetails SET AmountLanguage = ""Latin"" WHERE BankCode = 'AAA'")
+        f.btnEdit.PerformClick()
+        f.TabControl1.SelectTab("TabPage3")
+        Dim left As Integer = f.Labels(1).Left
+        Answer(DialogResult.OK)
+        f.btnPrintSample.PerformClick()
+        Assert.Contains("Printing Design Sample", Assert.Single(Messages))
+        Assert.Equal("- Recipient -", f.Labels(1).Text)
+        Assert.Equal(left, f.Labels(1).Left)
     End Sub
 End Class
