@@ -169,6 +169,8 @@ Partial Public Class frmBankSetup
         Exit Sub
 errHandler:
         MsgBox("Error #: " & Err.Number.ToString & vbCrLf & "Error Desc: " & Err.Description & vbCrLf & "Retrieve Bank", MsgBoxStyle.Exclamation)
+        RefreshInProgress = False
+        Cursor.Current = Cursors.Default
     End Sub
 
     Private Sub DeleteBank()
@@ -245,6 +247,8 @@ Leave:
         Exit Sub
 errHandler:
         MsgBox("Error #: " & Err.Number.ToString & vbCrLf & "Error Desc: " & Err.Description & vbCrLf & "Refresh Bank", MsgBoxStyle.Exclamation)
+        RefreshInProgress = False
+        Cursor.Current = Cursors.Default
     End Sub
 
     Private Sub ChangeMeasurement()

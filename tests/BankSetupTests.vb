@@ -105,6 +105,16 @@ Public Class BankSetupTests
     End Sub
 
     <Fact>
+    Public Sub ChoosingABankAfterOneFailedToLoadLoadsIt()
+        Dim f = Open("UPDATE BankDetails SET AccNo = NULL WHERE BankCode = 'BBB'")
+        StartTicker()
+        f.cboBanks.SelectedIndex = 1
+        Assert.Contains("Retrieve Bank", Assert.Single(Messages))
+        f.cboBanks.SelectedIndex = 0
+        Assert.Equal("Ledger Bank", f.txtBankName.Text)
+    End Sub
+
+    <Fact>
     Public Sub ChequeLocationIsSavedWithTheBank()
         Dim f = Open()
         f.btnEdit.PerformClick()
