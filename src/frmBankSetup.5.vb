@@ -21,7 +21,8 @@ Partial Public Class frmBankSetup
             ' btnImport_Click reads the image path at index 0 and orientation at index 1, so these
             ' fields must stay in this order. Values are joined by commas with no quoting, so a
             ' comma inside any value, a font name included, would shift every later index on
-            ' import. Left and Width pass 0 and Top passes 1, matching the import.
+            ' import; font sizes are written with a point whatever the system's culture. Left and
+            ' Width pass 0 and Top passes 1, matching the import.
             strExportFileName = ChequeOrientation & "," & _
                                 ChequeWidth & "," & _
                                 ChequeHeight & "," & _
@@ -32,31 +33,31 @@ Partial Public Class frmBankSetup
                         fPixelsToTwips(Labels(0).Top, 1, Me) & "," & _
                         fPixelsToTwips(Labels(0).Width, 0, Me) & "," & _
                                      Labels(0).Font.Name & "," & _
-                                     Labels(0).Font.Size & "," & _
+                                     Trim(Str(Labels(0).Font.Size)) & "," & _
                                      Labels(0).Font.Style & "," & _
                         fPixelsToTwips(Labels(1).Left, 0, Me) & "," & _
                         fPixelsToTwips(Labels(1).Top, 1, Me) & "," & _
                         fPixelsToTwips(Labels(1).Width, 0, Me) & "," & _
                                      Labels(1).Font.Name & "," & _
-                                     Labels(1).Font.Size & "," & _
+                                     Trim(Str(Labels(1).Font.Size)) & "," & _
                                      Labels(1).Font.Style & "," & _
                         fPixelsToTwips(Labels(2).Left, 0, Me) & "," & _
                         fPixelsToTwips(Labels(2).Top, 1, Me) & "," & _
                         fPixelsToTwips(Labels(2).Width, 0, Me) & "," & _
                                      Labels(2).Font.Name & "," & _
-                                     Labels(2).Font.Size & "," & _
+                                     Trim(Str(Labels(2).Font.Size)) & "," & _
                                      Labels(2).Font.Style & "," & _
                         fPixelsToTwips(Labels(3).Left, 0, Me) & "," & _
                         fPixelsToTwips(Labels(3).Top, 1, Me) & "," & _
                         fPixelsToTwips(Labels(3).Width, 0, Me) & "," & _
                                          Labels(3).Font.Name & "," & _
-                                         Labels(3).Font.Size & "," & _
+                                         Trim(Str(Labels(3).Font.Size)) & "," & _
                                          Labels(3).Font.Style & "," & _
                         fPixelsToTwips(Labels(4).Left, 0, Me) & "," & _
                         fPixelsToTwips(Labels(4).Top, 1, Me) & "," & _
                         fPixelsToTwips(Labels(4).Width, 0, Me) & "," & _
                                    Labels(4).Font.Name & "," & _
-                                   Labels(4).Font.Size & "," & _
+                                   Trim(Str(Labels(4).Font.Size)) & "," & _
                                    Labels(4).Font.Style & "," & _
                         fPixelsToTwips(Labels(5).Left, 0, Me) & "," & _
                         fPixelsToTwips(Labels(5).Top, 1, Me) & "," & _
@@ -83,14 +84,14 @@ Partial Public Class frmBankSetup
                         fPixelsToTwips(Labels(12).Top, 1, Me) & "," & _
                         fPixelsToTwips(Labels(12).Width, 0, Me) & "," & _
                                   Labels(5).Font.Name & "," & _
-                                  Labels(5).Font.Size & "," & _
+                                  Trim(Str(Labels(5).Font.Size)) & "," & _
                                   Labels(5).Font.Style & "," & _
                                   chkPrintMemo.Checked & "," & _
                         fPixelsToTwips(Labels(13).Left, 0, Me) & "," & _
                         fPixelsToTwips(Labels(13).Top, 1, Me) & "," & _
                         fPixelsToTwips(Labels(13).Width, 0, Me) & "," & _
                                   Labels(13).Font.Name & "," & _
-                                  Labels(13).Font.Size & "," & _
+                                  Trim(Str(Labels(13).Font.Size)) & "," & _
                                   Labels(13).Font.Style
 
             If cZip.SaveEzyFile(strExportFileName, ImagePathTemp, SaveFile.FileName) = True Then
@@ -117,7 +118,7 @@ LocalError:
         Dim strImportArray() As String
 
         Dim strFontName As String
-        Dim sngFontSize As Long
+        Dim sngFontSize As Single
         Dim FontStyle As FontStyle
         Dim i As Integer
 
@@ -153,10 +154,10 @@ LocalError:
                     Labels(0).Top = fTwipsToPixels(CLng(strImportArray(8)), 1, Me)
                     Labels(0).Width = fTwipsToPixels(CLng(strImportArray(9)), 0, Me)
                     strFontName = strImportArray(10)
-                    ' CLng rounds the stored size to a whole number, e.g. 9.75 becomes 10, and
-                    ' rounds halves to even, so 10.5 becomes 10. The Font constructor rejects a
+                    ' Val reads the size as export wrote it, with a point whatever the system's
+                    ' culture, and keeps its fraction, e.g. 8.25. The Font constructor rejects a
                     ' size of zero or less.
-                    sngFontSize = CLng(strImportArray(11))
+                    sngFontSize = Val(strImportArray(11))
                     ' Export wrote the style as its numeric flags, e.g. Bold plus Italic is 3.
                     FontStyle = CInt(strImportArray(12))
                     ' GDI+ substitutes a default font for a name that is not installed rather than
@@ -166,28 +167,28 @@ LocalError:
                     Labels(1).Top = fTwipsToPixels(CLng(strImportArray(14)), 1, Me)
                     Labels(1).Width = fTwipsToPixels(CLng(strImportArray(15)), 0, Me)
                     strFontName = strImportArray(16)
-                    sngFontSize = CLng(strImportArray(17))
+                    sngFontSize = Val(strImportArray(17))
                     FontStyle = CInt(strImportArray(18))
                     Labels(1).Font = New Drawing.Font(strFontName, sngFontSize, FontStyle)
                     Labels(2).Left = fTwipsToPixels(CLng(strImportArray(19)), 0, Me)
                     Labels(2).Top = fTwipsToPixels(CLng(strImportArray(20)), 1, Me)
                     Labels(2).Width = fTwipsToPixels(CLng(strImportArray(21)), 0, Me)
                     strFontName = strImportArray(22)
-                    sngFontSize = CLng(strImportArray(23))
+                    sngFontSize = Val(strImportArray(23))
                     FontStyle = CInt(strImportArray(24))
                     Labels(2).Font = New Drawing.Font(strFontName, sngFontSize, FontStyle)
                     Labels(3).Left = fTwipsToPixels(CLng(strImportArray(25)), 0, Me)
                     Labels(3).Top = fTwipsToPixels(CLng(strImportArray(26)), 1, Me)
                     Labels(3).Width = fTwipsToPixels(CLng(strImportArray(27)), 0, Me)
                     strFontName = strImportArray(28)
-                    sngFontSize = CLng(strImportArray(29))
+                    sngFontSize = Val(strImportArray(29))
                     FontStyle = CInt(strImportArray(30))
                     Labels(3).Font = New Drawing.Font(strFontName, sngFontSize, FontStyle)
                     Labels(4).Left = fTwipsToPixels(CLng(strImportArray(31)), 0, Me)
                     Labels(4).Top = fTwipsToPixels(CLng(strImportArray(32)), 1, Me)
                     Labels(4).Width = fTwipsToPixels(CLng(strImportArray(33)), 0, Me)
                     strFontName = strImportArray(34)
-                    sngFontSize = CLng(strImportArray(35))
+                    sngFontSize = Val(strImportArray(35))
                     FontStyle = CInt(strImportArray(36))
                     Labels(4).Font = New Drawing.Font(strFontName, sngFontSize, FontStyle)
                     Labels(5).Left = fTwipsToPixels(CLng(strImportArray(37)), 0, Me)
@@ -223,7 +224,7 @@ LocalError:
                     Labels(12).Width = fTwipsToPixels(CLng(strImportArray(60)), 0, Me)
 
                     strFontName = strImportArray(61)
-                    sngFontSize = CLng(strImportArray(62))
+                    sngFontSize = Val(strImportArray(62))
                     FontStyle = CInt(strImportArray(63))
                     ' Labels 5 to 12 share one font. Only Labels(5)'s font is exported, and it is
                     ' applied to all eight here.
@@ -238,7 +239,7 @@ LocalError:
                     Labels(13).Top = fTwipsToPixels(CLng(strImportArray(66)), 1, Me)
                     Labels(13).Width = fTwipsToPixels(CLng(strImportArray(67)), 0, Me)
                     strFontName = strImportArray(68)
-                    sngFontSize = CLng(strImportArray(69))
+                    sngFontSize = Val(strImportArray(69))
                     FontStyle = CInt(strImportArray(70))
                     Labels(13).Font = New Drawing.Font(strFontName, sngFontSize, FontStyle)
 

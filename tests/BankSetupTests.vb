@@ -62,19 +62,29 @@ Public Class BankSetupTests
     Public Sub ExportedBankImportsIntoTheOtherBank()
         Dim f = Open("UPDATE BankDetails SET AmountLeft = 6840, AmountTop = 2100, ChequeWidth = 12000, DateType = 2, SDateFontSize = 12 WHERE BankCode = 'AAA'")
         Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".ebf")
-        f.btnEdit.PerformClick()
-        f.TabControl1.SelectTab("TabPage4")
-        ChooseFile(file)
-        f.btnExport.PerformClick()
-        Assert.Equal({"Export file successed."}, Messages)
-        f.btnEditCancel.PerformClick()
-        f.cboBanks.SelectedIndex = 1
-        f.btnEdit.PerformClick()
-        f.TabControl1.SelectTab("TabPage4")
-        Answer(DialogResult.Yes)
-        ChooseFile(file)
-        f.btnImport.PerformClick()
-        f.btnSave.PerformClick()
+        ' On a system whose decimal separator is a comma, a font of 10.5 points goes through export, import and save.
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            f.btnEdit.PerformClick()
+            f.Labels(3).Font = New Drawing.Font("Arial", 10.5!) ' as the font dialog sets it
+            f.TabControl1.SelectTab("TabPage4")
+            ChooseFile(file)
+            f.btnExport.PerformClick()
+            Assert.Equal({"Export file successed."}, Messages)
+            f.btnEditCancel.PerformClick()
+            f.cboBanks.SelectedIndex = 1
+            f.btnEdit.PerformClick()
+            f.TabControl1.SelectTab("TabPage4")
+            Answer(DialogResult.Yes)
+            ChooseFile(file)
+            f.btnImport.PerformClick()
+            Assert.Equal(10.5!, f.Labels(3).Font.Size)
+            f.btnSave.PerformClick()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+        Assert.Equal(2, Messages.Count)
         For Each name As String In {"AmountLeft", "AmountTop", "ChequeWidth", "DateType", "SDateFontSize", "SDateY4Left", "MemoTop"}
             Assert.Equal(Col("AAA", name), Col("BBB", name))
         Next
