@@ -484,11 +484,14 @@ Partial Public Class frmBankSetup
     End Sub
     ''' <summary>
     ''' Setting SelectedIndex runs LBFields_SelectedIndexChanged, which makes this label CurrLabel
-    ''' and syncs the drag box and handles.
+    ''' and syncs the drag box and handles. The drag box is synced here too, because that handler
+    ''' does not run when the label is already selected, for example after the position boxes
+    ''' moved it.
     ''' </summary>
     Public Sub LabelMouseDownEventProc(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         Dim lbl As Label = CType(sender, Label)
         LBFields.SelectedIndex = CInt(lbl.Tag)
+        RefreshDragBox(lbl)
         TabControl1.SelectTab("TabPage2")
         lbl.Focus()
     End Sub
@@ -536,8 +539,8 @@ Partial Public Class frmBankSetup
         End If
     End Sub
     ''' <summary>
-    ''' On a click with no drag, the drag box still matches the label, because the MouseDown
-    ''' selection ran RefreshDragBox, so the label does not move.
+    ''' On a click with no drag, the drag box still matches the label, because MouseDown ran
+    ''' RefreshDragBox, so the label does not move.
     ''' </summary>
     Private Sub LabelMouseUpEventProc(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         Dim lbl As Label = CType(sender, Label)

@@ -38,6 +38,17 @@ Public Class BankSetupTests
         f.btnEdit.PerformClick()
         f.txtAccNo.Text = New String("9"c, 30)
         Drag(f.Labels(2), 5, 5, 45, 25)
+        ' Moved with its position box and then clicked without a drag, the recipient stays where the box put it.
+        Dim raise = Sub(c As Control, name As String, e As EventArgs) GetType(Control).GetMethod("On" & name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
+        f.TabControl1.SelectTab("TabPage2")
+        f.LBFields.SelectedIndex = 1
+        raise(f.txtFieldLeft, "GotFocus", EventArgs.Empty)
+        f.txtFieldLeft.Value += 1
+        Dim moved As Integer = f.Labels(1).Left
+        For Each name As String In {"MouseDown", "MouseUp"}
+            raise(f.Labels(1), name, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+        Next
+        Assert.Equal(moved, f.Labels(1).Left)
         f.TabControl1.SelectTab("TabPage4")
         Answer(DialogResult.Yes)
         f.btnDeleteImage.PerformClick()
