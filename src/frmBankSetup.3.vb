@@ -294,6 +294,7 @@ Partial Public Class frmBankSetup
             Next i
             Num += 1
         Loop
+        cf.Dispose()
     End Sub
     Private Sub picHRuler_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picHRuler.Paint
         Dim i As Integer
@@ -339,6 +340,7 @@ Partial Public Class frmBankSetup
             Next i
             Num += 1
         Loop
+        cf.Dispose()
 
     End Sub
     Private Sub picCheque_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picCheque.Paint
@@ -359,7 +361,7 @@ Partial Public Class frmBankSetup
             v509 = CInt(v5090 / 5)
 
             w = CSng((s / v509))
-            Do While w < picVRuler.Height
+            Do While w < picCheque.Height
                 For i = 1 To v509
                     e.Graphics.DrawLine(System.Drawing.Pens.DarkGray, 0, w, picCheque.Width, w)
                     w += s / v509

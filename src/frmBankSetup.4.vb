@@ -489,6 +489,7 @@ ErrorHandler:
             End If
         End If
 
+        If Not regKey Is Nothing Then regKey.Close()
         regKey = Nothing
         Cursor.Current = Cursors.Default
     End Sub

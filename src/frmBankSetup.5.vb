@@ -103,10 +103,12 @@ Partial Public Class frmBankSetup
             ' failure.
             If Not regEBF Is Nothing Then regEBF.SetValue("EBF", Path.GetDirectoryName(SaveFile.FileName))
         End If
+        If Not regEBF Is Nothing Then regEBF.Close()
         regEBF = Nothing
         Exit Sub
 LocalError:
         MsgBox("Error #: " & Err.Number.ToString & ControlChars.CrLf & "Error Desc: " & Err.Description & ControlChars.CrLf & "Export Bank", MsgBoxStyle.Exclamation)
+        If Not regEBF Is Nothing Then regEBF.Close()
         Exit Sub
     End Sub
 
@@ -263,11 +265,13 @@ LocalError:
                 End If
 
             End If
+            If Not regEBF Is Nothing Then regEBF.Close()
             regEBF = Nothing
         End If
         Exit Sub
 LocalError:
         MsgBox("Error #: " & Err.Number.ToString & ControlChars.CrLf & "Error Desc: " & Err.Description & ControlChars.CrLf & "Import Bank", MsgBoxStyle.Exclamation)
+        If Not regEBF Is Nothing Then regEBF.Close()
         Exit Sub
     End Sub
 

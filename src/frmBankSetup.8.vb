@@ -162,6 +162,7 @@ Partial Public Class frmBankSetup
                 ChangePic = False
             End If
         End With
+        rsCheque.Close()
         rsCheque = Nothing
 
         RefreshInProgress = False
@@ -169,6 +170,7 @@ Partial Public Class frmBankSetup
         Exit Sub
 errHandler:
         MsgBox("Error #: " & Err.Number.ToString & vbCrLf & "Error Desc: " & Err.Description & vbCrLf & "Retrieve Bank", MsgBoxStyle.Exclamation)
+        If rsCheque.State = ObjectStateEnum.adStateOpen Then rsCheque.Close()
         RefreshInProgress = False
         Cursor.Current = Cursors.Default
     End Sub
@@ -240,6 +242,7 @@ errHandler:
             End If
         End With
 Leave:
+        rsBank.Close()
         rsBank = Nothing
 
         RefreshInProgress = False
@@ -247,6 +250,7 @@ Leave:
         Exit Sub
 errHandler:
         MsgBox("Error #: " & Err.Number.ToString & vbCrLf & "Error Desc: " & Err.Description & vbCrLf & "Refresh Bank", MsgBoxStyle.Exclamation)
+        If rsBank.State = ObjectStateEnum.adStateOpen Then rsBank.Close()
         RefreshInProgress = False
         Cursor.Current = Cursors.Default
     End Sub

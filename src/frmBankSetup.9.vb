@@ -6,7 +6,7 @@ Partial Public Class frmBankSetup
             ' Sizes are in twips scaled by MScale, and the converted value is divided by 15 to
             ' give the preview size; 0 is passed for horizontal values and 1 for vertical ones.
             .Width = fTwipsToPixels(txtChequeWidth.Value * MScale, 0, Me) / 15
-            .Height = fTwipsToPixels(txtChequeHeight.Value * MScale, 0, Me) / 15
+            .Height = fTwipsToPixels(txtChequeHeight.Value * MScale, 1, Me) / 15
 
             If ChequeOrientation = 1 Then
                 ' Paper sizes other than "A4" and "Cheque Size" leave the paper panel at its
