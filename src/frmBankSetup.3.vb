@@ -608,5 +608,7 @@ Partial Public Class frmBankSetup
     End Sub
     Public Sub PictureMouseDownEventProc(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         OffPicHandle()
+        ' A resize starts from the field as it is now, also after the position boxes moved it.
+        RefreshDragBox(CurrLabel)
     End Sub
 End Class

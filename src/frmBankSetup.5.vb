@@ -289,9 +289,10 @@ LocalError:
         Else
             Labels(13).Visible = False
             ' CurrLabel must be set before the memo box is cleared. The hidden memo label must not
-            ' stay selected, so the selection moves to tag 1.
+            ' stay selected, so the selection moves to the recipient, row 1 of the field list; the
+            ' memo keeps its tag 13.
             If CurrLabel.Tag = 13 Then
-                CurrLabel.Tag = 1
+                LBFields.SelectedIndex = 1
                 OffPicHandle()
             End If
         End If

@@ -190,6 +190,7 @@ ErrorHandle:
                     txtBankCode.Focus()
                     SavingBank = False 'Action return value
                 End If
+                .Close()
             End With
             rs = Nothing
         ElseIf btnEditCancel.Visible = True AndAlso SaveBank() Then 'Save the bank; a failed save stays in edit mode
@@ -225,6 +226,7 @@ ErrorHandle:
             StorePath = System.Windows.Forms.Application.StartupPath
         Else
             StorePath = RegKey.GetValue("DataDir", System.Windows.Forms.Application.StartupPath)
+            RegKey.Close()
         End If
 
         ' ImagePath is the copy kept in the data folder and ImagePathTemp is the image now chosen.

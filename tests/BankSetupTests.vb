@@ -45,10 +45,21 @@ Public Class BankSetupTests
         raise(f.txtFieldLeft, "GotFocus", EventArgs.Empty)
         f.txtFieldLeft.Value += 1
         Dim moved As Integer = f.Labels(1).Left
-        For Each name As String In {"MouseDown", "MouseUp"}
-            raise(f.Labels(1), name, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
-        Next
+        Dim click = Sub(c As Control) Array.ForEach({"MouseDown", "MouseUp"}, Sub(name) raise(c, name, New MouseEventArgs(MouseButtons.Left, 1, 3, 3, 0)))
+        click(f.Labels(1))
         Assert.Equal(moved, f.Labels(1).Left)
+        ' So does a resize handle clicked without a drag after another move.
+        f.txtFieldLeft.Value += 1
+        moved = f.Labels(1).Left
+        click(f.Pictures(4))
+        Assert.Equal(moved, f.Labels(1).Left)
+        ' The memo, hidden while selected and shown again, is the memo when clicked.
+        f.chkPrintMemo.Checked = True
+        click(f.Labels(13))
+        f.chkPrintMemo.Checked = False
+        f.chkPrintMemo.Checked = True
+        click(f.Labels(13))
+        Assert.Equal(13, f.LBFields.SelectedIndex)
         f.TabControl1.SelectTab("TabPage4")
         Answer(DialogResult.Yes)
         f.btnDeleteImage.PerformClick()
