@@ -294,6 +294,7 @@ Partial Public Class frmBankSetup
             Next i
             Num += 1
         Loop
+        cf.Dispose()
     End Sub
     Private Sub picHRuler_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picHRuler.Paint
         Dim i As Integer
@@ -339,6 +340,7 @@ Partial Public Class frmBankSetup
             Next i
             Num += 1
         Loop
+        cf.Dispose()
 
     End Sub
     Private Sub picCheque_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picCheque.Paint
@@ -359,7 +361,7 @@ Partial Public Class frmBankSetup
             v509 = CInt(v5090 / 5)
 
             w = CSng((s / v509))
-            Do While w < picVRuler.Height
+            Do While w < picCheque.Height
                 For i = 1 To v509
                     e.Graphics.DrawLine(System.Drawing.Pens.DarkGray, 0, w, picCheque.Width, w)
                     w += s / v509
@@ -484,11 +486,14 @@ Partial Public Class frmBankSetup
     End Sub
     ''' <summary>
     ''' Setting SelectedIndex runs LBFields_SelectedIndexChanged, which makes this label CurrLabel
-    ''' and syncs the drag box and handles.
+    ''' and syncs the drag box and handles. The drag box is synced here too, because that handler
+    ''' does not run when the label is already selected, for example after the position boxes
+    ''' moved it.
     ''' </summary>
     Public Sub LabelMouseDownEventProc(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         Dim lbl As Label = CType(sender, Label)
         LBFields.SelectedIndex = CInt(lbl.Tag)
+        RefreshDragBox(lbl)
         TabControl1.SelectTab("TabPage2")
         lbl.Focus()
     End Sub
@@ -536,8 +541,8 @@ Partial Public Class frmBankSetup
         End If
     End Sub
     ''' <summary>
-    ''' On a click with no drag, the drag box still matches the label, because the MouseDown
-    ''' selection ran RefreshDragBox, so the label does not move.
+    ''' On a click with no drag, the drag box still matches the label, because MouseDown ran
+    ''' RefreshDragBox, so the label does not move.
     ''' </summary>
     Private Sub LabelMouseUpEventProc(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         Dim lbl As Label = CType(sender, Label)
@@ -603,5 +608,7 @@ Partial Public Class frmBankSetup
     End Sub
     Public Sub PictureMouseDownEventProc(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         OffPicHandle()
+        ' A resize starts from the field as it is now, also after the position boxes moved it.
+        RefreshDragBox(CurrLabel)
     End Sub
 End Class

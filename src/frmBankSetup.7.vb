@@ -15,9 +15,9 @@ Partial Public Class frmBankSetup
 
     ''' <summary>
     ''' Overwrites every column of the row whose ID is BankID. BankAdd and Notes are always saved as
-    ''' empty strings.
+    ''' empty strings. Returns False when the save failed, after its message.
     ''' </summary>
-    Private Sub SaveBank()
+    Private Function SaveBank() As Boolean
         On Error GoTo ErrorHandle
         Dim MySQL As String
 
@@ -50,31 +50,31 @@ Partial Public Class frmBankSetup
                 ", DateTop = " & fPixelsToTwips(Labels(0).Top, 1, Me) & _
                 ", DateWidth = " & fPixelsToTwips(Labels(0).Width, 0, Me) & _
                 ", DateFont = " & Chr(34) & Labels(0).Font.Name & Chr(34) & _
-                ", DateFontSize = " & Labels(0).Font.Size & _
+                ", DateFontSize = " & Str(Labels(0).Font.Size) & _
                 ", DateFontStyle = " & Labels(0).Font.Style & _
                 ", RecipientLeft = " & fPixelsToTwips(Labels(1).Left, 0, Me) & _
                 ", RecipientTop = " & fPixelsToTwips(Labels(1).Top, 1, Me) & _
                 ", RecipientWidth = " & fPixelsToTwips(Labels(1).Width, 0, Me) & _
                 ", RecipientFont = " & Chr(34) & Labels(1).Font.Name & Chr(34) & _
-                ", RecipientFontSize = " & Labels(1).Font.Size & _
+                ", RecipientFontSize = " & Str(Labels(1).Font.Size) & _
                 ", RecipientFontStyle = " & Labels(1).Font.Style & _
                 ", AmountLeft = " & fPixelsToTwips(Labels(2).Left, 0, Me) & _
                 ", AmountTop = " & fPixelsToTwips(Labels(2).Top, 1, Me) & _
                 ", AmountWidth = " & fPixelsToTwips(Labels(2).Width, 0, Me) & _
                 ", AmountFont = " & Chr(34) & Labels(2).Font.Name & Chr(34) & _
-                ", AmountFontsize = " & Labels(2).Font.Size & _
+                ", AmountFontsize = " & Str(Labels(2).Font.Size) & _
                 ", AmountFontStyle = " & Labels(2).Font.Style & _
                 ", Word1Left = " & fPixelsToTwips(Labels(3).Left, 0, Me) & _
                 ", Word1Top = " & fPixelsToTwips(Labels(3).Top, 1, Me) & _
                 ", Word1Width = " & fPixelsToTwips(Labels(3).Width, 0, Me) & _
                 ", Word1Font = " & Chr(34) & Labels(3).Font.Name & Chr(34) & _
-                ", Word1FontSize = " & Labels(3).Font.Size & _
+                ", Word1FontSize = " & Str(Labels(3).Font.Size) & _
                 ", Word1FontStyle = " & Labels(3).Font.Style & _
                 ", Word2Left = " & fPixelsToTwips(Labels(4).Left, 0, Me) & _
                 ", Word2Top = " & fPixelsToTwips(Labels(4).Top, 1, Me) & _
                 ", Word2Width = " & fPixelsToTwips(Labels(4).Width, 0, Me) & _
                 ", Word2Font = " & Chr(34) & Labels(4).Font.Name & Chr(34) & _
-                ", Word2FontSize = " & Labels(4).Font.Size & _
+                ", Word2FontSize = " & Str(Labels(4).Font.Size) & _
                 ", Word2FontStyle = " & Labels(4).Font.Style & _
                 ", SDateD1Left = " & fPixelsToTwips(Labels(5).Left, 0, Me) & _
                 ", SDateD1Top = " & fPixelsToTwips(Labels(5).Top, 1, Me) & _
@@ -101,14 +101,14 @@ Partial Public Class frmBankSetup
                 ", SDateY4Top = " & fPixelsToTwips(Labels(12).Top, 1, Me) & _
                 ", SDateY4Width = " & fPixelsToTwips(Labels(12).Width, 0, Me) & _
                 ", SDateFont = " & Chr(34) & Labels(5).Font.Name & Chr(34) & _
-                ", SDateFontSize = " & Labels(5).Font.Size & _
+                ", SDateFontSize = " & Str(Labels(5).Font.Size) & _
                 ", SDateFontStyle = " & Labels(5).Font.Style & _
                 ", PrintMemo = " & chkPrintMemo.Checked & _
                 ", MemoLeft = " & fPixelsToTwips(Labels(13).Left, 0, Me) & _
                 ", MemoTop = " & fPixelsToTwips(Labels(13).Top, 1, Me) & _
                 ", MemoWidth = " & fPixelsToTwips(Labels(13).Width, 0, Me) & _
                 ", MemoFont = " & Chr(34) & Labels(13).Font.Name & Chr(34) & _
-                ", MemoFontSize = " & Labels(13).Font.Size & _
+                ", MemoFontSize = " & Str(Labels(13).Font.Size) & _
                 ", MemoFontStyle = " & Labels(13).Font.Style & _
                 ", SecureStyle = " & cboSecureStyle.SelectedIndex & _
                 ", SecureChar = " & Chr(34) & SqlText(txtSecureChar.Text) & Chr(34) & _
@@ -117,20 +117,27 @@ Partial Public Class frmBankSetup
                 " WHERE ID = " & BankID
 
         ChequeDB.BeginTrans()
+        ' A failed update rolls back the transaction begun here, so no later statement runs in it.
+        On Error GoTo RollBack
         ChequeDB.Execute(MySQL)
         ChequeDB.CommitTrans()
+        On Error GoTo ErrorHandle
 
         MySQL = Nothing
         Me.Cursor = Cursors.Default
-        Exit Sub
+        SaveBank = True
+        Exit Function
 
+RollBack:
+        ChequeDB.RollbackTrans()
 ErrorHandle:
         MsgBox("Error #: " & Err.Number.ToString & ControlChars.CrLf & "Error Desc: " & Err.Description & ControlChars.CrLf & "Save Bank", MsgBoxStyle.Exclamation)
-    End Sub
+    End Function
 
     ''' <summary>
-    ''' Returns False on the first empty required field, on a duplicate code, or when neither add
-    ''' nor edit mode is active. The add or edit mode is read from which cancel button is visible.
+    ''' Returns False on the first empty required field, on a duplicate code, on a failed edit save,
+    ''' or when neither add nor edit mode is active. The add or edit mode is read from which cancel
+    ''' button is visible.
     ''' </summary>
     Private Function SavingBank() As Boolean
         'Function uses to save or add new bank
@@ -183,10 +190,10 @@ ErrorHandle:
                     txtBankCode.Focus()
                     SavingBank = False 'Action return value
                 End If
+                .Close()
             End With
             rs = Nothing
-        ElseIf btnEditCancel.Visible = True Then
-            SaveBank() 'Save the bank
+        ElseIf btnEditCancel.Visible = True AndAlso SaveBank() Then 'Save the bank; a failed save stays in edit mode
 
             btnAdd.Enabled = True
             btnEdit.Visible = True
@@ -219,6 +226,7 @@ ErrorHandle:
             StorePath = System.Windows.Forms.Application.StartupPath
         Else
             StorePath = RegKey.GetValue("DataDir", System.Windows.Forms.Application.StartupPath)
+            RegKey.Close()
         End If
 
         ' ImagePath is the copy kept in the data folder and ImagePathTemp is the image now chosen.
@@ -239,13 +247,16 @@ ErrorHandle:
                 ' The copy is named after the bank code plus the chosen file's extension. For
                 ' example, code ABC and C:\scans\chq.png give StorePath\CheqImg\ABC.png.
                 ImagePath = StorePath & "\CheqImg\" & txtBankCode.Text & Path.GetExtension(ImagePathTemp)
-                ' A chosen file that is already in CheqImg is not copied onto itself.
-                If Path.GetDirectoryName(ImagePathTemp) <> StorePath & "\CheqImg" Then
+                ' A chosen file that is already this bank's copy is not copied onto itself; another
+                ' file in CheqImg, such as another bank's image, is copied.
+                If ImagePathTemp <> ImagePath Then
                     ' Overwrite is on, so an existing file with the same name is replaced.
                     File.Copy(ImagePathTemp, ImagePath, True)
                 End If
             Else
                 File.Delete(ImagePath)
+                ' The cleared image's copy is gone, so the bank keeps no path to it.
+                ImagePath = ""
             End If
         End If
     End Sub

@@ -162,6 +162,7 @@ Partial Public Class frmBankSetup
                 ChangePic = False
             End If
         End With
+        rsCheque.Close()
         rsCheque = Nothing
 
         RefreshInProgress = False
@@ -169,6 +170,9 @@ Partial Public Class frmBankSetup
         Exit Sub
 errHandler:
         MsgBox("Error #: " & Err.Number.ToString & vbCrLf & "Error Desc: " & Err.Description & vbCrLf & "Retrieve Bank", MsgBoxStyle.Exclamation)
+        If rsCheque.State = ObjectStateEnum.adStateOpen Then rsCheque.Close()
+        RefreshInProgress = False
+        Cursor.Current = Cursors.Default
     End Sub
 
     Private Sub DeleteBank()
@@ -178,10 +182,13 @@ errHandler:
             Case MsgBoxResult.Yes
                 Cursor.Current = Cursors.WaitCursor
                 ChequeDB.BeginTrans()
+                ' A failed delete rolls back the transaction begun here before its message.
+                On Error GoTo RollBack
                 ' BankID is the ID loaded by the last RetrieveBank, so this deletes the bank on
                 ' screen, not necessarily the one named by the combo text.
                 ChequeDB.Execute("DELETE * FROM BankDetails WHERE ID = " & BankID & "")
                 ChequeDB.CommitTrans()
+                On Error GoTo errHandler
                 ' Reloading with index 0 selects the first remaining bank; if none remain, the
                 ' empty branch resets the form to defaults.
                 RefreshBanksCombo(0)
@@ -191,6 +198,8 @@ errHandler:
                 Exit Sub
         End Select
         Exit Sub
+RollBack:
+        ChequeDB.RollbackTrans()
 errHandler:
         MsgBox("Error #: " & Err.Number.ToString & vbCrLf & "Error Desc: " & Err.Description & vbCrLf & "Delete Bank", MsgBoxStyle.Exclamation)
     End Sub
@@ -233,6 +242,7 @@ errHandler:
             End If
         End With
 Leave:
+        rsBank.Close()
         rsBank = Nothing
 
         RefreshInProgress = False
@@ -240,6 +250,9 @@ Leave:
         Exit Sub
 errHandler:
         MsgBox("Error #: " & Err.Number.ToString & vbCrLf & "Error Desc: " & Err.Description & vbCrLf & "Refresh Bank", MsgBoxStyle.Exclamation)
+        If rsBank.State = ObjectStateEnum.adStateOpen Then rsBank.Close()
+        RefreshInProgress = False
+        Cursor.Current = Cursors.Default
     End Sub
 
     Private Sub ChangeMeasurement()

@@ -6,7 +6,7 @@ Partial Public Class frmBankSetup
             ' Sizes are in twips scaled by MScale, and the converted value is divided by 15 to
             ' give the preview size; 0 is passed for horizontal values and 1 for vertical ones.
             .Width = fTwipsToPixels(txtChequeWidth.Value * MScale, 0, Me) / 15
-            .Height = fTwipsToPixels(txtChequeHeight.Value * MScale, 0, Me) / 15
+            .Height = fTwipsToPixels(txtChequeHeight.Value * MScale, 1, Me) / 15
 
             If ChequeOrientation = 1 Then
                 ' Paper sizes other than "A4" and "Cheque Size" leave the paper panel at its
@@ -51,7 +51,7 @@ Partial Public Class frmBankSetup
         Dim strLabelText() As String
         ReDim strLabelText(13)
         ' Each label's text is saved and its position shifted by the offsets, so the loop after
-        ' printing can put both back.
+        ' printing, or after an error, can put both back.
         For intTempLoop = 0 To 13
             strLabelText(intTempLoop) = Labels(intTempLoop).Text
             Labels(intTempLoop).Top = Labels(intTempLoop).Top + intTopTemp
@@ -81,7 +81,7 @@ Partial Public Class frmBankSetup
             PrintSample.DefaultPageSettings.Landscape = True
         End If
         PrintSample.Print()
-        For intTempLoop = 0 To 13
+L1:     For intTempLoop = 0 To 13
             Labels(intTempLoop).Text = strLabelText(intTempLoop)
             Labels(intTempLoop).Top = Labels(intTempLoop).Top - intTopTemp
             Labels(intTempLoop).Left = Labels(intTempLoop).Left - intLeftTemp
@@ -89,6 +89,8 @@ Partial Public Class frmBankSetup
         Exit Sub
 L0:     MsgBox("Error #: " & Err.Number.ToString & vbNewLine & "Error Desc: " & Err.Description & vbNewLine & _
         "Printing Design Sample", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly)
+        ' A failed print also puts the texts and places back.
+        Resume L1
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick

@@ -30,35 +30,83 @@ Public Class BankSetupTests
 
     <Fact>
     Public Sub EditSavesAccountNumberAndDraggedAmount()
-        Dim f = Open()
+        Dim img As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".png")
+        Call New Drawing.Bitmap(8, 4).Save(img, Drawing.Imaging.ImageFormat.Png)
+        Dim f = Open("UPDATE BankDetails SET ChequeImgPath = '" & img & "' WHERE BankCode = 'AAA'")
+        ' The database refuses an account number wider than 20 characters, as Jet refuses text wider than its field.
+        Ui.Sql("CREATE TRIGGER AccNoWidth BEFORE UPDATE ON BankDetails WHEN length(new.AccNo) > 20 BEGIN SELECT RAISE(ABORT, 'The field is too small'); END")
         f.btnEdit.PerformClick()
-        f.txtAccNo.Text = "12-345"
+        f.txtAccNo.Text = New String("9"c, 30)
         Drag(f.Labels(2), 5, 5, 45, 25)
+        ' Moved with its position box and then clicked without a drag, the recipient stays where the box put it.
+        Dim raise = Sub(c As Control, name As String, e As EventArgs) GetType(Control).GetMethod("On" & name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
+        f.TabControl1.SelectTab("TabPage2")
+        f.LBFields.SelectedIndex = 1
+        raise(f.txtFieldLeft, "GotFocus", EventArgs.Empty)
+        f.txtFieldLeft.Value += 1
+        Dim moved As Integer = f.Labels(1).Left
+        Dim click = Sub(c As Control) Array.ForEach({"MouseDown", "MouseUp"}, Sub(name) raise(c, name, New MouseEventArgs(MouseButtons.Left, 1, 3, 3, 0)))
+        click(f.Labels(1))
+        Assert.Equal(moved, f.Labels(1).Left)
+        ' So does a resize handle clicked without a drag after another move.
+        f.txtFieldLeft.Value += 1
+        moved = f.Labels(1).Left
+        click(f.Pictures(4))
+        Assert.Equal(moved, f.Labels(1).Left)
+        ' The memo, hidden while selected and shown again, is the memo when clicked.
+        f.chkPrintMemo.Checked = True
+        click(f.Labels(13))
+        f.chkPrintMemo.Checked = False
+        f.chkPrintMemo.Checked = True
+        click(f.Labels(13))
+        Assert.Equal(13, f.LBFields.SelectedIndex)
+        f.TabControl1.SelectTab("TabPage4")
+        Answer(DialogResult.Yes)
+        f.btnDeleteImage.PerformClick()
         f.btnSave.PerformClick()
+        ' The failed save keeps the edits on screen in edit mode; the next save is kept once the database is reopened.
+        Assert.Contains("Save Bank", Messages.Last())
+        Assert.True(f.btnEditCancel.Visible)
+        f.txtAccNo.Text = "12-345"
+        f.btnSave.PerformClick()
+        General.ChequeDB.Close()
+        General.OpenChequeDB()
         Assert.Equal("12-345", Col("AAA", "AccNo"))
         Assert.Equal(6240L + 600, CLng(Col("AAA", "AmountLeft")))
         Assert.Equal(1800L + 300, CLng(Col("AAA", "AmountTop")))
         Assert.Equal("1", Col("BBB", "AccNo"))
-        Assert.Empty(Messages)
+        Assert.Equal("", Col("AAA", "ChequeImgPath"))
+        Assert.False(File.Exists(img))
+        Assert.Equal(2, Messages.Count)
     End Sub
 
     <Fact>
     Public Sub ExportedBankImportsIntoTheOtherBank()
         Dim f = Open("UPDATE BankDetails SET AmountLeft = 6840, AmountTop = 2100, ChequeWidth = 12000, DateType = 2, SDateFontSize = 12 WHERE BankCode = 'AAA'")
         Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".ebf")
-        f.btnEdit.PerformClick()
-        f.TabControl1.SelectTab("TabPage4")
-        ChooseFile(file)
-        f.btnExport.PerformClick()
-        Assert.Equal({"Export file successed."}, Messages)
-        f.btnEditCancel.PerformClick()
-        f.cboBanks.SelectedIndex = 1
-        f.btnEdit.PerformClick()
-        f.TabControl1.SelectTab("TabPage4")
-        Answer(DialogResult.Yes)
-        ChooseFile(file)
-        f.btnImport.PerformClick()
-        f.btnSave.PerformClick()
+        ' On a system whose decimal separator is a comma, a font of 10.5 points goes through export, import and save.
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            f.btnEdit.PerformClick()
+            f.Labels(3).Font = New Drawing.Font("Arial", 10.5!) ' as the font dialog sets it
+            f.TabControl1.SelectTab("TabPage4")
+            ChooseFile(file)
+            f.btnExport.PerformClick()
+            Assert.Equal({"Export file successed."}, Messages)
+            f.btnEditCancel.PerformClick()
+            f.cboBanks.SelectedIndex = 1
+            f.btnEdit.PerformClick()
+            f.TabControl1.SelectTab("TabPage4")
+            Answer(DialogResult.Yes)
+            ChooseFile(file)
+            f.btnImport.PerformClick()
+            Assert.Equal(10.5!, f.Labels(3).Font.Size)
+            f.btnSave.PerformClick()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+        Assert.Equal(2, Messages.Count)
         For Each name As String In {"AmountLeft", "AmountTop", "ChequeWidth", "DateType", "SDateFontSize", "SDateY4Left", "MemoTop"}
             Assert.Equal(Col("AAA", name), Col("BBB", name))
         Next
@@ -71,12 +119,31 @@ Public Class BankSetupTests
         Answer(DialogResult.No)
         f.btnDelete.PerformClick()
         Assert.Equal(2L, Scalar("SELECT COUNT(*) FROM BankDetails"))
+        ' While the row is locked the delete fails with a message; once it is free, the delete is kept.
+        Ui.Sql("CREATE TRIGGER Locked BEFORE DELETE ON BankDetails BEGIN SELECT RAISE(ABORT, 'Could not delete; currently locked.'); END")
+        Answer(DialogResult.Yes)
+        f.btnDelete.PerformClick()
+        Assert.Contains("Delete Bank", Messages.Last())
+        Ui.Sql("DROP TRIGGER Locked")
         Answer(DialogResult.Yes)
         f.btnDelete.PerformClick()
         Assert.Null(Col("AAA", "ID"))
         Assert.Equal("BBB - Second", f.cboBanks.Text)
         f.cmdExit.PerformClick()
         Assert.Equal({"BBB - Second"}, Forms.frmMain.cboBanks.Items.Cast(Of String))
+        General.ChequeDB.Close()
+        General.OpenChequeDB()
+        Assert.Equal(1L, Scalar("SELECT COUNT(*) FROM BankDetails"))
+    End Sub
+
+    <Fact>
+    Public Sub ChoosingABankAfterOneFailedToLoadLoadsIt()
+        Dim f = Open("UPDATE BankDetails SET AccNo = NULL WHERE BankCode = 'BBB'")
+        StartTicker()
+        f.cboBanks.SelectedIndex = 1
+        Assert.Contains("Retrieve Bank", Assert.Single(Messages))
+        f.cboBanks.SelectedIndex = 0
+        Assert.Equal("Ledger Bank", f.txtBankName.Text)
     End Sub
 
     <Fact>
@@ -124,5 +191,15 @@ Public Class BankSetupTests
         Assert.Empty(Messages)
         Assert.Contains("123,456,789.00", Printed(since, "AAA - Ledger Bank - Sample Output"))
         Assert.Contains("AAA - Ledger Bank", Printed(since, "Measure the words accordingly"))
+        ' With no language file for the bank the sample fails, and the fields keep their texts and places.
+        f = Open("UPDATE BankDetails SET AmountLanguage = ""Latin"" WHERE BankCode = 'AAA'")
+        f.btnEdit.PerformClick()
+        f.TabControl1.SelectTab("TabPage3")
+        Dim left As Integer = f.Labels(1).Left
+        Answer(DialogResult.OK)
+        f.btnPrintSample.PerformClick()
+        Assert.Contains("Printing Design Sample", Assert.Single(Messages))
+        Assert.Equal("- Recipient -", f.Labels(1).Text)
+        Assert.Equal(left, f.Labels(1).Left)
     End Sub
 End Class
