@@ -34,7 +34,7 @@ Public Class BankSetupTests
         Call New Drawing.Bitmap(8, 4).Save(img, Drawing.Imaging.ImageFormat.Png)
         Dim f = Open("UPDATE BankDetails SET ChequeImgPath = '" & img & "' WHERE BankCode = 'AAA'")
         ' The database refuses an account number wider than 20 characters, as Jet refuses text wider than its field.
-        Ui.Sql("CREATE TRIGGER AccNoWidth BEFORE UPDATE ON BankDetails WHEN length(new.AccNo) > 20 BEGIN SELECT RAISE(ABORT, 'The field is too small'); END")
+        Refuse("UPDATE", "BankDetails", "length(new.AccNo) > 20")
         f.btnEdit.PerformClick()
         f.txtAccNo.Text = New String("9"c, 30)
         Drag(f.Labels(2), 5, 5, 45, 25)
@@ -69,8 +69,7 @@ Public Class BankSetupTests
         Assert.True(f.btnEditCancel.Visible)
         f.txtAccNo.Text = "12-345"
         f.btnSave.PerformClick()
-        General.ChequeDB.Close()
-        General.OpenChequeDB()
+        Reopen()
         Assert.Equal("12-345", Col("AAA", "AccNo"))
         Assert.Equal(6240L + 600, CLng(Col("AAA", "AmountLeft")))
         Assert.Equal(1800L + 300, CLng(Col("AAA", "AmountTop")))
@@ -120,19 +119,18 @@ Public Class BankSetupTests
         f.btnDelete.PerformClick()
         Assert.Equal(2L, Scalar("SELECT COUNT(*) FROM BankDetails"))
         ' While the row is locked the delete fails with a message; once it is free, the delete is kept.
-        Ui.Sql("CREATE TRIGGER Locked BEFORE DELETE ON BankDetails BEGIN SELECT RAISE(ABORT, 'Could not delete; currently locked.'); END")
+        Refuse("DELETE", "BankDetails", "1")
         Answer(DialogResult.Yes)
         f.btnDelete.PerformClick()
         Assert.Contains("Delete Bank", Messages.Last())
-        Ui.Sql("DROP TRIGGER Locked")
+        Ui.Sql("DROP TRIGGER refuseDELETEBankDetails")
         Answer(DialogResult.Yes)
         f.btnDelete.PerformClick()
         Assert.Null(Col("AAA", "ID"))
         Assert.Equal("BBB - Second", f.cboBanks.Text)
         f.cmdExit.PerformClick()
         Assert.Equal({"BBB - Second"}, Forms.frmMain.cboBanks.Items.Cast(Of String))
-        General.ChequeDB.Close()
-        General.OpenChequeDB()
+        Reopen()
         Assert.Equal(1L, Scalar("SELECT COUNT(*) FROM BankDetails"))
     End Sub
 

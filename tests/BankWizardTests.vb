@@ -45,10 +45,10 @@ Public Class BankWizardTests
     ''' it again; True when the wizard stayed open after the refusal.
     ''' </summary>
     Private Shared Function FinishAfterARefusal(w As frmBankSetupWizard, statement As String) As Boolean
-        Sql("CREATE TRIGGER Refuse BEFORE " & statement & " ON BankDetails BEGIN SELECT RAISE(ABORT, 'refused'); END")
+        Refuse(statement, "BankDetails", "1")
         NextToFinish(w)
         FinishAfterARefusal = w.Visible
-        Sql("DROP TRIGGER Refuse")
+        Sql("DROP TRIGGER refuse" & statement & "BankDetails")
         If w.Visible Then w.btnFinish.PerformClick()
     End Function
 
