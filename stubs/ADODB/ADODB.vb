@@ -80,23 +80,23 @@ Namespace ADODB
         End Sub
 
         Public Sub CommitTrans()
-            TransDepth -= 1
-            If TransDepth = 0 Then
-                Transaction.Commit()
-                Transaction = Nothing
-            Else
-                Run("RELEASE t" & TransDepth, New List(Of Parameter))
-            End If
+            EndTrans(True)
         End Sub
 
         Public Sub RollbackTrans()
             If TransDepth = 0 Then Throw New InvalidOperationException("No transaction is active.")
+            EndTrans(False)
+        End Sub
+
+        ' Ends the innermost transaction: the outermost one commits or rolls back, an inner one is
+        ' released, after being rolled back to its savepoint when it does not commit.
+        Private Sub EndTrans(ByVal Commit As Boolean)
             TransDepth -= 1
             If TransDepth = 0 Then
-                Transaction.Rollback()
+                If Commit Then Transaction.Commit() Else Transaction.Rollback()
                 Transaction = Nothing
             Else
-                Run("ROLLBACK TO t" & TransDepth, New List(Of Parameter))
+                If Not Commit Then Run("ROLLBACK TO t" & TransDepth, New List(Of Parameter))
                 Run("RELEASE t" & TransDepth, New List(Of Parameter))
             End If
         End Sub
