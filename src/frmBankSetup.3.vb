@@ -114,7 +114,7 @@ Partial Public Class frmBankSetup
 
         ' Setting a radio button here raises CheckedChanged and so runs ChangeMeasurement during
         ' load.
-        If frmMain.chequeMeasurement = 1 Then
+        If frmMain.chequeMeasurement = eMeasure.Centimeter Then
             radioCM.Checked = True
         Else
             radioInches.Checked = True
@@ -223,7 +223,7 @@ Partial Public Class frmBankSetup
         If textFieldClick = True Then
             ' The value is scaled by MScale and rounded by CLng before conversion to pixels.
             ' Horizontal values pass 0 and vertical values pass 1, as in the paint handlers.
-            CurrLabel.Left = fTwipsToPixels(CLng(txtFieldLeft.Value * MScale), 0, Me)
+            CurrLabel.Left = fTwipsToPixels(CLng(txtFieldLeft.Value * MScale), e_Horizontal, Me)
             PictureHandle(CurrLabel)
         End If
     End Sub
@@ -232,7 +232,7 @@ Partial Public Class frmBankSetup
     End Sub
     Private Sub txtFieldTop_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtFieldTop.ValueChanged
         If textFieldClick = True Then
-            CurrLabel.Top = fTwipsToPixels(CLng(txtFieldTop.Value * MScale), 1, Me)
+            CurrLabel.Top = fTwipsToPixels(CLng(txtFieldTop.Value * MScale), e_Vertical, Me)
             PictureHandle(CurrLabel)
         End If
     End Sub
@@ -241,7 +241,7 @@ Partial Public Class frmBankSetup
     End Sub
     Private Sub txtFieldWidth_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtFieldWidth.ValueChanged
         If textFieldClick Then
-            CurrLabel.Width = fTwipsToPixels(CLng(txtFieldWidth.Value * MScale), 0, Me)
+            CurrLabel.Width = fTwipsToPixels(CLng(txtFieldWidth.Value * MScale), e_Horizontal, Me)
             PictureHandle(CurrLabel)
         End If
     End Sub
@@ -253,11 +253,11 @@ Partial Public Class frmBankSetup
         Dim v5090 As Integer
         Dim cf As Font
 
-        If frmMain.chequeMeasurement = 1 Then
-            s = fTwipsToPixels(567, 1, Me)
+        If frmMain.chequeMeasurement = eMeasure.Centimeter Then
+            s = fTwipsToPixels(567, e_Vertical, Me)
             v5090 = 10
         Else
-            s = fTwipsToPixels(1440, 1, Me)
+            s = fTwipsToPixels(1440, e_Vertical, Me)
             v5090 = 20
         End If
         cf = New Font("Tahoma", 8, FontStyle.Regular)
@@ -305,12 +305,12 @@ Partial Public Class frmBankSetup
         Dim cf As Font
         Dim WithInchCM As String
 
-        If frmMain.chequeMeasurement = 1 Then
-            s = fTwipsToPixels(567, 1, Me)
+        If frmMain.chequeMeasurement = eMeasure.Centimeter Then
+            s = fTwipsToPixels(567, e_Vertical, Me)
             WithInchCM = "CM"
             v509 = 10
         Else
-            s = fTwipsToPixels(1440, 1, Me)
+            s = fTwipsToPixels(1440, e_Vertical, Me)
             WithInchCM = "Inch"
             v509 = 20
         End If
@@ -349,11 +349,11 @@ Partial Public Class frmBankSetup
         Dim v509 As Integer
         Dim v5090 As Integer
         If chkDrawGrid.Checked = True Then
-            If frmMain.chequeMeasurement = 1 Then
-                s = fTwipsToPixels(567, 1, Me)
+            If frmMain.chequeMeasurement = eMeasure.Centimeter Then
+                s = fTwipsToPixels(567, e_Vertical, Me)
                 v5090 = 10
             Else
-                s = fTwipsToPixels(1440, 1, Me)
+                s = fTwipsToPixels(1440, e_Vertical, Me)
                 v5090 = 20
             End If
             ' The grid uses one line per five ruler ticks: 10 / 5 = 2 lines per centimetre (every

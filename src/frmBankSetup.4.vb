@@ -215,11 +215,11 @@ Partial Public Class frmBankSetup
             iLeft(i) = Labels(i).Left
             iTop(i) = Labels(i).Top
 
-            ' 0.0694444 is 1/14.4. At 1440 twips per inch this gives hundredths of an inch, the
+            ' Dividing by TwipsMaths (14.4) at 1440 twips per inch gives hundredths of an inch, the
             ' default PrintDocument page unit. For example, 1440 twips becomes 100, which is one
             ' inch.
-            Labels(i).Left = fPixelsToTwips(Labels(i).Left, 0, Me) * 0.06944444444444445
-            Labels(i).Top = fPixelsToTwips(Labels(i).Top, 1, Me) * 0.06944444444444445
+            Labels(i).Left = fPixelsToTwips(Labels(i).Left, e_Horizontal, Me) / TwipsMaths
+            Labels(i).Top = fPixelsToTwips(Labels(i).Top, e_Vertical, Me) / TwipsMaths
         Next i
 
         ' Placeholder values fill the fields so that every position shows on the sheet.
@@ -367,7 +367,7 @@ ErrorHandler:
 
             ' 567 twips is about one centimetre and 1440 twips is one inch. A centimetre is split
             ' into 10 ticks, which are millimetres, and an inch into 20.
-            If frmMain.chequeMeasurement = 1 Then
+            If frmMain.chequeMeasurement = eMeasure.Centimeter Then
                 RulerUnit = fTwipsToPrinter(567) 'cm
                 UnitName = "CM"
                 Unit = 10

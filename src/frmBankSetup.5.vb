@@ -29,67 +29,67 @@ Partial Public Class frmBankSetup
                                 ChequeTop & "," & _
                                 ChequeLeft & "," & _
                                 cboDateType.SelectedIndex & "," & _
-                        fPixelsToTwips(Labels(0).Left, 0, Me) & "," & _
-                        fPixelsToTwips(Labels(0).Top, 1, Me) & "," & _
-                        fPixelsToTwips(Labels(0).Width, 0, Me) & "," & _
+                        fPixelsToTwips(Labels(0).Left, e_Horizontal, Me) & "," & _
+                        fPixelsToTwips(Labels(0).Top, e_Vertical, Me) & "," & _
+                        fPixelsToTwips(Labels(0).Width, e_Horizontal, Me) & "," & _
                                      Labels(0).Font.Name & "," & _
                                      Trim(Str(Labels(0).Font.Size)) & "," & _
                                      Labels(0).Font.Style & "," & _
-                        fPixelsToTwips(Labels(1).Left, 0, Me) & "," & _
-                        fPixelsToTwips(Labels(1).Top, 1, Me) & "," & _
-                        fPixelsToTwips(Labels(1).Width, 0, Me) & "," & _
+                        fPixelsToTwips(Labels(1).Left, e_Horizontal, Me) & "," & _
+                        fPixelsToTwips(Labels(1).Top, e_Vertical, Me) & "," & _
+                        fPixelsToTwips(Labels(1).Width, e_Horizontal, Me) & "," & _
                                      Labels(1).Font.Name & "," & _
                                      Trim(Str(Labels(1).Font.Size)) & "," & _
                                      Labels(1).Font.Style & "," & _
-                        fPixelsToTwips(Labels(2).Left, 0, Me) & "," & _
-                        fPixelsToTwips(Labels(2).Top, 1, Me) & "," & _
-                        fPixelsToTwips(Labels(2).Width, 0, Me) & "," & _
+                        fPixelsToTwips(Labels(2).Left, e_Horizontal, Me) & "," & _
+                        fPixelsToTwips(Labels(2).Top, e_Vertical, Me) & "," & _
+                        fPixelsToTwips(Labels(2).Width, e_Horizontal, Me) & "," & _
                                      Labels(2).Font.Name & "," & _
                                      Trim(Str(Labels(2).Font.Size)) & "," & _
                                      Labels(2).Font.Style & "," & _
-                        fPixelsToTwips(Labels(3).Left, 0, Me) & "," & _
-                        fPixelsToTwips(Labels(3).Top, 1, Me) & "," & _
-                        fPixelsToTwips(Labels(3).Width, 0, Me) & "," & _
+                        fPixelsToTwips(Labels(3).Left, e_Horizontal, Me) & "," & _
+                        fPixelsToTwips(Labels(3).Top, e_Vertical, Me) & "," & _
+                        fPixelsToTwips(Labels(3).Width, e_Horizontal, Me) & "," & _
                                          Labels(3).Font.Name & "," & _
                                          Trim(Str(Labels(3).Font.Size)) & "," & _
                                          Labels(3).Font.Style & "," & _
-                        fPixelsToTwips(Labels(4).Left, 0, Me) & "," & _
-                        fPixelsToTwips(Labels(4).Top, 1, Me) & "," & _
-                        fPixelsToTwips(Labels(4).Width, 0, Me) & "," & _
+                        fPixelsToTwips(Labels(4).Left, e_Horizontal, Me) & "," & _
+                        fPixelsToTwips(Labels(4).Top, e_Vertical, Me) & "," & _
+                        fPixelsToTwips(Labels(4).Width, e_Horizontal, Me) & "," & _
                                    Labels(4).Font.Name & "," & _
                                    Trim(Str(Labels(4).Font.Size)) & "," & _
                                    Labels(4).Font.Style & "," & _
-                        fPixelsToTwips(Labels(5).Left, 0, Me) & "," & _
-                        fPixelsToTwips(Labels(5).Top, 1, Me) & "," & _
-                        fPixelsToTwips(Labels(5).Width, 0, Me) & "," & _
-                        fPixelsToTwips(Labels(6).Left, 0, Me) & "," & _
-                        fPixelsToTwips(Labels(6).Top, 1, Me) & "," & _
-                        fPixelsToTwips(Labels(6).Width, 0, Me) & "," & _
-                        fPixelsToTwips(Labels(7).Left, 0, Me) & "," & _
-                        fPixelsToTwips(Labels(7).Top, 1, Me) & "," & _
-                        fPixelsToTwips(Labels(7).Width, 0, Me) & "," & _
-                        fPixelsToTwips(Labels(8).Left, 0, Me) & "," & _
-                        fPixelsToTwips(Labels(8).Top, 1, Me) & "," & _
-                        fPixelsToTwips(Labels(8).Width, 0, Me) & "," & _
-                        fPixelsToTwips(Labels(9).Left, 0, Me) & "," & _
-                        fPixelsToTwips(Labels(9).Top, 1, Me) & "," & _
-                        fPixelsToTwips(Labels(9).Width, 0, Me) & "," & _
-                        fPixelsToTwips(Labels(10).Left, 0, Me) & "," & _
-                        fPixelsToTwips(Labels(10).Top, 1, Me) & "," & _
-                        fPixelsToTwips(Labels(10).Width, 0, Me) & "," & _
-                        fPixelsToTwips(Labels(11).Left, 0, Me) & "," & _
-                        fPixelsToTwips(Labels(11).Top, 1, Me) & "," & _
-                        fPixelsToTwips(Labels(11).Width, 0, Me) & "," & _
-                        fPixelsToTwips(Labels(12).Left, 0, Me) & "," & _
-                        fPixelsToTwips(Labels(12).Top, 1, Me) & "," & _
-                        fPixelsToTwips(Labels(12).Width, 0, Me) & "," & _
+                        fPixelsToTwips(Labels(5).Left, e_Horizontal, Me) & "," & _
+                        fPixelsToTwips(Labels(5).Top, e_Vertical, Me) & "," & _
+                        fPixelsToTwips(Labels(5).Width, e_Horizontal, Me) & "," & _
+                        fPixelsToTwips(Labels(6).Left, e_Horizontal, Me) & "," & _
+                        fPixelsToTwips(Labels(6).Top, e_Vertical, Me) & "," & _
+                        fPixelsToTwips(Labels(6).Width, e_Horizontal, Me) & "," & _
+                        fPixelsToTwips(Labels(7).Left, e_Horizontal, Me) & "," & _
+                        fPixelsToTwips(Labels(7).Top, e_Vertical, Me) & "," & _
+                        fPixelsToTwips(Labels(7).Width, e_Horizontal, Me) & "," & _
+                        fPixelsToTwips(Labels(8).Left, e_Horizontal, Me) & "," & _
+                        fPixelsToTwips(Labels(8).Top, e_Vertical, Me) & "," & _
+                        fPixelsToTwips(Labels(8).Width, e_Horizontal, Me) & "," & _
+                        fPixelsToTwips(Labels(9).Left, e_Horizontal, Me) & "," & _
+                        fPixelsToTwips(Labels(9).Top, e_Vertical, Me) & "," & _
+                        fPixelsToTwips(Labels(9).Width, e_Horizontal, Me) & "," & _
+                        fPixelsToTwips(Labels(10).Left, e_Horizontal, Me) & "," & _
+                        fPixelsToTwips(Labels(10).Top, e_Vertical, Me) & "," & _
+                        fPixelsToTwips(Labels(10).Width, e_Horizontal, Me) & "," & _
+                        fPixelsToTwips(Labels(11).Left, e_Horizontal, Me) & "," & _
+                        fPixelsToTwips(Labels(11).Top, e_Vertical, Me) & "," & _
+                        fPixelsToTwips(Labels(11).Width, e_Horizontal, Me) & "," & _
+                        fPixelsToTwips(Labels(12).Left, e_Horizontal, Me) & "," & _
+                        fPixelsToTwips(Labels(12).Top, e_Vertical, Me) & "," & _
+                        fPixelsToTwips(Labels(12).Width, e_Horizontal, Me) & "," & _
                                   Labels(5).Font.Name & "," & _
                                   Trim(Str(Labels(5).Font.Size)) & "," & _
                                   Labels(5).Font.Style & "," & _
                                   chkPrintMemo.Checked & "," & _
-                        fPixelsToTwips(Labels(13).Left, 0, Me) & "," & _
-                        fPixelsToTwips(Labels(13).Top, 1, Me) & "," & _
-                        fPixelsToTwips(Labels(13).Width, 0, Me) & "," & _
+                        fPixelsToTwips(Labels(13).Left, e_Horizontal, Me) & "," & _
+                        fPixelsToTwips(Labels(13).Top, e_Vertical, Me) & "," & _
+                        fPixelsToTwips(Labels(13).Width, e_Horizontal, Me) & "," & _
                                   Labels(13).Font.Name & "," & _
                                   Trim(Str(Labels(13).Font.Size)) & "," & _
                                   Labels(13).Font.Style
@@ -152,9 +152,9 @@ LocalError:
                     ChequeLeft = CLng(strImportArray(5))
                     ' An index outside the date list throws here.
                     cboDateType.SelectedIndex = CInt(strImportArray(6))
-                    Labels(0).Left = fTwipsToPixels(CLng(strImportArray(7)), 0, Me)
-                    Labels(0).Top = fTwipsToPixels(CLng(strImportArray(8)), 1, Me)
-                    Labels(0).Width = fTwipsToPixels(CLng(strImportArray(9)), 0, Me)
+                    Labels(0).Left = fTwipsToPixels(CLng(strImportArray(7)), e_Horizontal, Me)
+                    Labels(0).Top = fTwipsToPixels(CLng(strImportArray(8)), e_Vertical, Me)
+                    Labels(0).Width = fTwipsToPixels(CLng(strImportArray(9)), e_Horizontal, Me)
                     strFontName = strImportArray(10)
                     ' Val reads the size as export wrote it, with a point whatever the system's
                     ' culture, and keeps its fraction, e.g. 8.25. The Font constructor rejects a
@@ -165,65 +165,65 @@ LocalError:
                     ' GDI+ substitutes a default font for a name that is not installed rather than
                     ' raising an error.
                     Labels(0).Font = New Drawing.Font(strFontName, sngFontSize, FontStyle)
-                    Labels(1).Left = fTwipsToPixels(CLng(strImportArray(13)), 0, Me)
-                    Labels(1).Top = fTwipsToPixels(CLng(strImportArray(14)), 1, Me)
-                    Labels(1).Width = fTwipsToPixels(CLng(strImportArray(15)), 0, Me)
+                    Labels(1).Left = fTwipsToPixels(CLng(strImportArray(13)), e_Horizontal, Me)
+                    Labels(1).Top = fTwipsToPixels(CLng(strImportArray(14)), e_Vertical, Me)
+                    Labels(1).Width = fTwipsToPixels(CLng(strImportArray(15)), e_Horizontal, Me)
                     strFontName = strImportArray(16)
                     sngFontSize = Val(strImportArray(17))
                     FontStyle = CInt(strImportArray(18))
                     Labels(1).Font = New Drawing.Font(strFontName, sngFontSize, FontStyle)
-                    Labels(2).Left = fTwipsToPixels(CLng(strImportArray(19)), 0, Me)
-                    Labels(2).Top = fTwipsToPixels(CLng(strImportArray(20)), 1, Me)
-                    Labels(2).Width = fTwipsToPixels(CLng(strImportArray(21)), 0, Me)
+                    Labels(2).Left = fTwipsToPixels(CLng(strImportArray(19)), e_Horizontal, Me)
+                    Labels(2).Top = fTwipsToPixels(CLng(strImportArray(20)), e_Vertical, Me)
+                    Labels(2).Width = fTwipsToPixels(CLng(strImportArray(21)), e_Horizontal, Me)
                     strFontName = strImportArray(22)
                     sngFontSize = Val(strImportArray(23))
                     FontStyle = CInt(strImportArray(24))
                     Labels(2).Font = New Drawing.Font(strFontName, sngFontSize, FontStyle)
-                    Labels(3).Left = fTwipsToPixels(CLng(strImportArray(25)), 0, Me)
-                    Labels(3).Top = fTwipsToPixels(CLng(strImportArray(26)), 1, Me)
-                    Labels(3).Width = fTwipsToPixels(CLng(strImportArray(27)), 0, Me)
+                    Labels(3).Left = fTwipsToPixels(CLng(strImportArray(25)), e_Horizontal, Me)
+                    Labels(3).Top = fTwipsToPixels(CLng(strImportArray(26)), e_Vertical, Me)
+                    Labels(3).Width = fTwipsToPixels(CLng(strImportArray(27)), e_Horizontal, Me)
                     strFontName = strImportArray(28)
                     sngFontSize = Val(strImportArray(29))
                     FontStyle = CInt(strImportArray(30))
                     Labels(3).Font = New Drawing.Font(strFontName, sngFontSize, FontStyle)
-                    Labels(4).Left = fTwipsToPixels(CLng(strImportArray(31)), 0, Me)
-                    Labels(4).Top = fTwipsToPixels(CLng(strImportArray(32)), 1, Me)
-                    Labels(4).Width = fTwipsToPixels(CLng(strImportArray(33)), 0, Me)
+                    Labels(4).Left = fTwipsToPixels(CLng(strImportArray(31)), e_Horizontal, Me)
+                    Labels(4).Top = fTwipsToPixels(CLng(strImportArray(32)), e_Vertical, Me)
+                    Labels(4).Width = fTwipsToPixels(CLng(strImportArray(33)), e_Horizontal, Me)
                     strFontName = strImportArray(34)
                     sngFontSize = Val(strImportArray(35))
                     FontStyle = CInt(strImportArray(36))
                     Labels(4).Font = New Drawing.Font(strFontName, sngFontSize, FontStyle)
-                    Labels(5).Left = fTwipsToPixels(CLng(strImportArray(37)), 0, Me)
-                    Labels(5).Top = fTwipsToPixels(CLng(strImportArray(38)), 1, Me)
-                    Labels(5).Width = fTwipsToPixels(CLng(strImportArray(39)), 0, Me)
+                    Labels(5).Left = fTwipsToPixels(CLng(strImportArray(37)), e_Horizontal, Me)
+                    Labels(5).Top = fTwipsToPixels(CLng(strImportArray(38)), e_Vertical, Me)
+                    Labels(5).Width = fTwipsToPixels(CLng(strImportArray(39)), e_Horizontal, Me)
 
-                    Labels(6).Left = fTwipsToPixels(CLng(strImportArray(40)), 0, Me)
-                    Labels(6).Top = fTwipsToPixels(CLng(strImportArray(41)), 1, Me)
-                    Labels(6).Width = fTwipsToPixels(CLng(strImportArray(42)), 0, Me)
+                    Labels(6).Left = fTwipsToPixels(CLng(strImportArray(40)), e_Horizontal, Me)
+                    Labels(6).Top = fTwipsToPixels(CLng(strImportArray(41)), e_Vertical, Me)
+                    Labels(6).Width = fTwipsToPixels(CLng(strImportArray(42)), e_Horizontal, Me)
 
-                    Labels(7).Left = fTwipsToPixels(CLng(strImportArray(43)), 0, Me)
-                    Labels(7).Top = fTwipsToPixels(CLng(strImportArray(44)), 1, Me)
-                    Labels(7).Width = fTwipsToPixels(CLng(strImportArray(45)), 0, Me)
+                    Labels(7).Left = fTwipsToPixels(CLng(strImportArray(43)), e_Horizontal, Me)
+                    Labels(7).Top = fTwipsToPixels(CLng(strImportArray(44)), e_Vertical, Me)
+                    Labels(7).Width = fTwipsToPixels(CLng(strImportArray(45)), e_Horizontal, Me)
 
-                    Labels(8).Left = fTwipsToPixels(CLng(strImportArray(46)), 0, Me)
-                    Labels(8).Top = fTwipsToPixels(CLng(strImportArray(47)), 1, Me)
-                    Labels(8).Width = fTwipsToPixels(CLng(strImportArray(48)), 0, Me)
+                    Labels(8).Left = fTwipsToPixels(CLng(strImportArray(46)), e_Horizontal, Me)
+                    Labels(8).Top = fTwipsToPixels(CLng(strImportArray(47)), e_Vertical, Me)
+                    Labels(8).Width = fTwipsToPixels(CLng(strImportArray(48)), e_Horizontal, Me)
 
-                    Labels(9).Left = fTwipsToPixels(CLng(strImportArray(49)), 0, Me)
-                    Labels(9).Top = fTwipsToPixels(CLng(strImportArray(50)), 1, Me)
-                    Labels(9).Width = fTwipsToPixels(CLng(strImportArray(51)), 0, Me)
+                    Labels(9).Left = fTwipsToPixels(CLng(strImportArray(49)), e_Horizontal, Me)
+                    Labels(9).Top = fTwipsToPixels(CLng(strImportArray(50)), e_Vertical, Me)
+                    Labels(9).Width = fTwipsToPixels(CLng(strImportArray(51)), e_Horizontal, Me)
 
-                    Labels(10).Left = fTwipsToPixels(CLng(strImportArray(52)), 0, Me)
-                    Labels(10).Top = fTwipsToPixels(CLng(strImportArray(53)), 1, Me)
-                    Labels(10).Width = fTwipsToPixels(CLng(strImportArray(54)), 0, Me)
+                    Labels(10).Left = fTwipsToPixels(CLng(strImportArray(52)), e_Horizontal, Me)
+                    Labels(10).Top = fTwipsToPixels(CLng(strImportArray(53)), e_Vertical, Me)
+                    Labels(10).Width = fTwipsToPixels(CLng(strImportArray(54)), e_Horizontal, Me)
 
-                    Labels(11).Left = fTwipsToPixels(CLng(strImportArray(55)), 0, Me)
-                    Labels(11).Top = fTwipsToPixels(CLng(strImportArray(56)), 1, Me)
-                    Labels(11).Width = fTwipsToPixels(CLng(strImportArray(57)), 0, Me)
+                    Labels(11).Left = fTwipsToPixels(CLng(strImportArray(55)), e_Horizontal, Me)
+                    Labels(11).Top = fTwipsToPixels(CLng(strImportArray(56)), e_Vertical, Me)
+                    Labels(11).Width = fTwipsToPixels(CLng(strImportArray(57)), e_Horizontal, Me)
 
-                    Labels(12).Left = fTwipsToPixels(CLng(strImportArray(58)), 0, Me)
-                    Labels(12).Top = fTwipsToPixels(CLng(strImportArray(59)), 1, Me)
-                    Labels(12).Width = fTwipsToPixels(CLng(strImportArray(60)), 0, Me)
+                    Labels(12).Left = fTwipsToPixels(CLng(strImportArray(58)), e_Horizontal, Me)
+                    Labels(12).Top = fTwipsToPixels(CLng(strImportArray(59)), e_Vertical, Me)
+                    Labels(12).Width = fTwipsToPixels(CLng(strImportArray(60)), e_Horizontal, Me)
 
                     strFontName = strImportArray(61)
                     sngFontSize = Val(strImportArray(62))
@@ -237,9 +237,9 @@ LocalError:
                     ' CBool reads back the "True" or "False" text that export wrote for this box.
                     chkPrintMemo.Checked = CBool(strImportArray(64))
 
-                    Labels(13).Left = fTwipsToPixels(CLng(strImportArray(65)), 0, Me)
-                    Labels(13).Top = fTwipsToPixels(CLng(strImportArray(66)), 1, Me)
-                    Labels(13).Width = fTwipsToPixels(CLng(strImportArray(67)), 0, Me)
+                    Labels(13).Left = fTwipsToPixels(CLng(strImportArray(65)), e_Horizontal, Me)
+                    Labels(13).Top = fTwipsToPixels(CLng(strImportArray(66)), e_Vertical, Me)
+                    Labels(13).Width = fTwipsToPixels(CLng(strImportArray(67)), e_Horizontal, Me)
                     strFontName = strImportArray(68)
                     sngFontSize = Val(strImportArray(69))
                     FontStyle = CInt(strImportArray(70))

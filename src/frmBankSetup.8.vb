@@ -58,72 +58,72 @@ Partial Public Class frmBankSetup
                 ' DateType is stored as the combo index (0 to 2), and CheckDate relies on that
                 ' range.
                 cboDateType.SelectedIndex = .Fields("DateType").Value
-                Labels(0).Left = fTwipsToPixels(.Fields("DateLeft").Value, 0, Me)
-                Labels(0).Top = fTwipsToPixels(.Fields("DateTop").Value, 1, Me)
-                Labels(0).Width = fTwipsToPixels(.Fields("DateWidth").Value, 0, Me)
+                Labels(0).Left = fTwipsToPixels(.Fields("DateLeft").Value, e_Horizontal, Me)
+                Labels(0).Top = fTwipsToPixels(.Fields("DateTop").Value, e_Vertical, Me)
+                Labels(0).Width = fTwipsToPixels(.Fields("DateWidth").Value, e_Horizontal, Me)
                 sFontName = .Fields("DateFont").Value
                 lFontSize = .Fields("DateFontSize").Value
                 lFontStyle = .Fields("DateFontStyle").Value
                 Labels(0).Font = New Font(sFontName, CSng(lFontSize), lFontStyle)
 
-                Labels(1).Left = fTwipsToPixels(.Fields("RecipientLeft").Value, 0, Me)
-                Labels(1).Top = fTwipsToPixels(.Fields("RecipientTop").Value, 1, Me)
-                Labels(1).Width = fTwipsToPixels(.Fields("RecipientWidth").Value, 0, Me)
+                Labels(1).Left = fTwipsToPixels(.Fields("RecipientLeft").Value, e_Horizontal, Me)
+                Labels(1).Top = fTwipsToPixels(.Fields("RecipientTop").Value, e_Vertical, Me)
+                Labels(1).Width = fTwipsToPixels(.Fields("RecipientWidth").Value, e_Horizontal, Me)
                 sFontName = .Fields("RecipientFont").Value
                 lFontSize = .Fields("RecipientFontSize").Value
                 lFontStyle = .Fields("RecipientFontStyle").Value
                 Labels(1).Font = New Font(sFontName, CSng(lFontSize), lFontStyle)
 
-                Labels(2).Left = fTwipsToPixels(.Fields("AmountLeft").Value, 0, Me)
-                Labels(2).Top = fTwipsToPixels(.Fields("AmountTop").Value, 1, Me)
-                Labels(2).Width = fTwipsToPixels(.Fields("AmountWidth").Value, 0, Me)
+                Labels(2).Left = fTwipsToPixels(.Fields("AmountLeft").Value, e_Horizontal, Me)
+                Labels(2).Top = fTwipsToPixels(.Fields("AmountTop").Value, e_Vertical, Me)
+                Labels(2).Width = fTwipsToPixels(.Fields("AmountWidth").Value, e_Horizontal, Me)
                 sFontName = .Fields("AmountFont").Value
                 lFontSize = .Fields("AmountFontsize").Value
                 lFontStyle = .Fields("AmountFontStyle").Value
                 Labels(2).Font = New Font(sFontName, CSng(lFontSize), lFontStyle)
 
-                Labels(3).Left = fTwipsToPixels(.Fields("Word1Left").Value, 0, Me)
-                Labels(3).Top = fTwipsToPixels(.Fields("Word1Top").Value, 1, Me)
-                Labels(3).Width = fTwipsToPixels(.Fields("Word1Width").Value, 0, Me)
+                Labels(3).Left = fTwipsToPixels(.Fields("Word1Left").Value, e_Horizontal, Me)
+                Labels(3).Top = fTwipsToPixels(.Fields("Word1Top").Value, e_Vertical, Me)
+                Labels(3).Width = fTwipsToPixels(.Fields("Word1Width").Value, e_Horizontal, Me)
                 sFontName = .Fields("Word1Font").Value
                 lFontSize = .Fields("Word1FontSize").Value
                 lFontStyle = .Fields("Word1FontStyle").Value
                 Labels(3).Font = New Font(sFontName, CSng(lFontSize), lFontStyle)
 
-                Labels(4).Left = fTwipsToPixels(.Fields("Word2Left").Value, 0, Me)
-                Labels(4).Top = fTwipsToPixels(.Fields("Word2Top").Value, 1, Me)
-                Labels(4).Width = fTwipsToPixels(.Fields("Word2Width").Value, 0, Me)
+                Labels(4).Left = fTwipsToPixels(.Fields("Word2Left").Value, e_Horizontal, Me)
+                Labels(4).Top = fTwipsToPixels(.Fields("Word2Top").Value, e_Vertical, Me)
+                Labels(4).Width = fTwipsToPixels(.Fields("Word2Width").Value, e_Horizontal, Me)
                 sFontName = .Fields("Word2Font").Value
                 lFontSize = .Fields("Word2FontSize").Value
                 lFontStyle = .Fields("Word2FontStyle").Value
                 Labels(4).Font = New Font(sFontName, CSng(lFontSize), lFontStyle)
 
-                Labels(5).Left = fTwipsToPixels(.Fields("SDateD1Left").Value, 0, Me)
-                Labels(5).Top = fTwipsToPixels(.Fields("SDateD1Top").Value, 1, Me)
-                Labels(5).Width = fTwipsToPixels(.Fields("SDateD1Width").Value, 0, Me)
-                Labels(6).Left = fTwipsToPixels(.Fields("SDateD2Left").Value, 0, Me)
-                Labels(6).Top = fTwipsToPixels(.Fields("SDateD2Top").Value, 1, Me)
-                Labels(6).Width = fTwipsToPixels(.Fields("SDateD2Width").Value, 0, Me)
+                Labels(5).Left = fTwipsToPixels(.Fields("SDateD1Left").Value, e_Horizontal, Me)
+                Labels(5).Top = fTwipsToPixels(.Fields("SDateD1Top").Value, e_Vertical, Me)
+                Labels(5).Width = fTwipsToPixels(.Fields("SDateD1Width").Value, e_Horizontal, Me)
+                Labels(6).Left = fTwipsToPixels(.Fields("SDateD2Left").Value, e_Horizontal, Me)
+                Labels(6).Top = fTwipsToPixels(.Fields("SDateD2Top").Value, e_Vertical, Me)
+                Labels(6).Width = fTwipsToPixels(.Fields("SDateD2Width").Value, e_Horizontal, Me)
 
-                Labels(7).Left = fTwipsToPixels(.Fields("SDateM1Left").Value, 0, Me)
-                Labels(7).Top = fTwipsToPixels(.Fields("SDateM1Top").Value, 1, Me)
-                Labels(7).Width = fTwipsToPixels(.Fields("SDateM1Width").Value, 0, Me)
-                Labels(8).Left = fTwipsToPixels(.Fields("SDateM2Left").Value, 0, Me)
-                Labels(8).Top = fTwipsToPixels(.Fields("SDateM2Top").Value, 1, Me)
-                Labels(8).Width = fTwipsToPixels(.Fields("SDateM2Width").Value, 0, Me)
+                Labels(7).Left = fTwipsToPixels(.Fields("SDateM1Left").Value, e_Horizontal, Me)
+                Labels(7).Top = fTwipsToPixels(.Fields("SDateM1Top").Value, e_Vertical, Me)
+                Labels(7).Width = fTwipsToPixels(.Fields("SDateM1Width").Value, e_Horizontal, Me)
+                Labels(8).Left = fTwipsToPixels(.Fields("SDateM2Left").Value, e_Horizontal, Me)
+                Labels(8).Top = fTwipsToPixels(.Fields("SDateM2Top").Value, e_Vertical, Me)
+                Labels(8).Width = fTwipsToPixels(.Fields("SDateM2Width").Value, e_Horizontal, Me)
 
-                Labels(9).Left = fTwipsToPixels(.Fields("SDateY1Left").Value, 0, Me)
-                Labels(9).Top = fTwipsToPixels(.Fields("SDateY1Top").Value, 1, Me)
-                Labels(9).Width = fTwipsToPixels(.Fields("SDateY1Width").Value, 0, Me)
-                Labels(10).Left = fTwipsToPixels(.Fields("SDateY2Left").Value, 0, Me)
-                Labels(10).Top = fTwipsToPixels(.Fields("SDateY2Top").Value, 1, Me)
-                Labels(10).Width = fTwipsToPixels(.Fields("SDateY2Width").Value, 0, Me)
-                Labels(11).Left = fTwipsToPixels(.Fields("SDateY3Left").Value, 0, Me)
-                Labels(11).Top = fTwipsToPixels(.Fields("SDateY3Top").Value, 1, Me)
-                Labels(11).Width = fTwipsToPixels(.Fields("SDateY3Width").Value, 0, Me)
-                Labels(12).Left = fTwipsToPixels(.Fields("SDateY4Left").Value, 0, Me)
-                Labels(12).Top = fTwipsToPixels(.Fields("SDateY4Top").Value, 1, Me)
-                Labels(12).Width = fTwipsToPixels(.Fields("SDateY4Width").Value, 0, Me)
+                Labels(9).Left = fTwipsToPixels(.Fields("SDateY1Left").Value, e_Horizontal, Me)
+                Labels(9).Top = fTwipsToPixels(.Fields("SDateY1Top").Value, e_Vertical, Me)
+                Labels(9).Width = fTwipsToPixels(.Fields("SDateY1Width").Value, e_Horizontal, Me)
+                Labels(10).Left = fTwipsToPixels(.Fields("SDateY2Left").Value, e_Horizontal, Me)
+                Labels(10).Top = fTwipsToPixels(.Fields("SDateY2Top").Value, e_Vertical, Me)
+                Labels(10).Width = fTwipsToPixels(.Fields("SDateY2Width").Value, e_Horizontal, Me)
+                Labels(11).Left = fTwipsToPixels(.Fields("SDateY3Left").Value, e_Horizontal, Me)
+                Labels(11).Top = fTwipsToPixels(.Fields("SDateY3Top").Value, e_Vertical, Me)
+                Labels(11).Width = fTwipsToPixels(.Fields("SDateY3Width").Value, e_Horizontal, Me)
+                Labels(12).Left = fTwipsToPixels(.Fields("SDateY4Left").Value, e_Horizontal, Me)
+                Labels(12).Top = fTwipsToPixels(.Fields("SDateY4Top").Value, e_Vertical, Me)
+                Labels(12).Width = fTwipsToPixels(.Fields("SDateY4Width").Value, e_Horizontal, Me)
 
                 sFontName = .Fields("SDateFont").Value
                 lFontSize = .Fields("SDateFontSize").Value
@@ -134,9 +134,9 @@ Partial Public Class frmBankSetup
                 Next
 
                 chkPrintMemo.Checked = .Fields("PrintMemo").Value
-                Labels(13).Left = fTwipsToPixels(.Fields("MemoLeft").Value, 0, Me)
-                Labels(13).Top = fTwipsToPixels(.Fields("MemoTop").Value, 1, Me)
-                Labels(13).Width = fTwipsToPixels(.Fields("MemoWidth").Value, 0, Me)
+                Labels(13).Left = fTwipsToPixels(.Fields("MemoLeft").Value, e_Horizontal, Me)
+                Labels(13).Top = fTwipsToPixels(.Fields("MemoTop").Value, e_Vertical, Me)
+                Labels(13).Width = fTwipsToPixels(.Fields("MemoWidth").Value, e_Horizontal, Me)
                 sFontName = .Fields("MemoFont").Value
                 lFontSize = .Fields("MemoFontSize").Value
                 lFontStyle = .Fields("MemoFontStyle").Value
@@ -260,7 +260,7 @@ errHandler:
         RefreshInProgress = True
 
         If radioCM.Checked = True Then
-            My.Forms.frmMain.chequeMeasurement = 1
+            My.Forms.frmMain.chequeMeasurement = eMeasure.Centimeter
             ' There are 567 twips per centimetre (1440 / 2.54 ≈ 566.9), so a 11664-twip width
             ' shows as about 20.57 CM.
             mGraphic.MScale = 567
@@ -270,7 +270,7 @@ errHandler:
             lblMeasure4.Text = "CM"
             lblMeasure5.Text = "CM"
         Else
-            My.Forms.frmMain.chequeMeasurement = 2
+            My.Forms.frmMain.chequeMeasurement = eMeasure.Inch
             ' There are 1440 twips per inch, so the default 11664 x 5760 twip cheque shows as 8.1
             ' x 4 inches.
             mGraphic.MScale = 1440
@@ -290,9 +290,9 @@ errHandler:
         txtChequeWidth.Value = CDec(ChequeWidth / mGraphic.MScale)
         ' Label positions are held in pixels, so they go back through twips before being divided
         ' by the unit scale.
-        txtFieldLeft.Value = CDec(fPixelsToTwips(CurrLabel.Left, 0, Me) / mGraphic.MScale)
-        txtFieldTop.Value = CDec(fPixelsToTwips(CurrLabel.Top, 1, Me) / mGraphic.MScale)
-        txtFieldWidth.Value = CDec(fPixelsToTwips(CurrLabel.Width, 0, Me) / mGraphic.MScale)
+        txtFieldLeft.Value = CDec(fPixelsToTwips(CurrLabel.Left, e_Horizontal, Me) / mGraphic.MScale)
+        txtFieldTop.Value = CDec(fPixelsToTwips(CurrLabel.Top, e_Vertical, Me) / mGraphic.MScale)
+        txtFieldWidth.Value = CDec(fPixelsToTwips(CurrLabel.Width, e_Horizontal, Me) / mGraphic.MScale)
 
         RefreshInProgress = False
         Cursor.Current = Cursors.Default
@@ -308,10 +308,10 @@ errHandler:
         Dim arrlngHeight() As Long = {305, 305, 305, 305, 305, 305, 305, 305, 305, 305, 305, 305, 305, 305}
         ' All four arrays must hold 14 entries, or this loop fails on the last label.
         For i = 0 To 13
-            Labels(i).Left = fTwipsToPixels(arrlngLeft(i), 0, Me)
-            Labels(i).Top = fTwipsToPixels(arrlngTop(i), 1, Me)
-            Labels(i).Width = fTwipsToPixels(arrlngWidth(i), 0, Me)
-            Labels(i).Height = fTwipsToPixels(arrlngHeight(i), 0, Me)
+            Labels(i).Left = fTwipsToPixels(arrlngLeft(i), e_Horizontal, Me)
+            Labels(i).Top = fTwipsToPixels(arrlngTop(i), e_Vertical, Me)
+            Labels(i).Width = fTwipsToPixels(arrlngWidth(i), e_Horizontal, Me)
+            Labels(i).Height = fTwipsToPixels(arrlngHeight(i), e_Horizontal, Me)
             Labels(i).Font = New Font("Arial", 9, FontStyle.Regular)
         Next
 
@@ -334,7 +334,7 @@ errHandler:
         chkPrintMemo.Checked = False
 
         ' The default cheque is 11664 x 5760 twips at the origin (8.1 x 4 inches).
-        ChequeOrientation = 1
+        ChequeOrientation = PageOrientation.Landscape
         ChequeTop = 0
         ChequeLeft = 0
         ChequeWidth = 11664

@@ -5,29 +5,29 @@ Partial Public Class frmBankSetup
         With lblCheque
             ' Sizes are in twips scaled by MScale, and the converted value is divided by 15 to
             ' give the preview size; 0 is passed for horizontal values and 1 for vertical ones.
-            .Width = fTwipsToPixels(txtChequeWidth.Value * MScale, 0, Me) / 15
-            .Height = fTwipsToPixels(txtChequeHeight.Value * MScale, 1, Me) / 15
+            .Width = fTwipsToPixels(txtChequeWidth.Value * MScale, e_Horizontal, Me) / 15
+            .Height = fTwipsToPixels(txtChequeHeight.Value * MScale, e_Vertical, Me) / 15
 
-            If ChequeOrientation = 1 Then
+            If ChequeOrientation = PageOrientation.Landscape Then
                 ' Paper sizes other than "A4" and "Cheque Size" leave the paper panel at its
                 ' current size.
                 Select Case PaperSize
                     Case "A4"
-                        picPaper.Width = fTwipsToPixels(11909, 0, Me) / 15
-                        picPaper.Height = fTwipsToPixels(16834, 1, Me) / 15
+                        picPaper.Width = fTwipsToPixels(11909, e_Horizontal, Me) / 15
+                        picPaper.Height = fTwipsToPixels(16834, e_Vertical, Me) / 15
                     Case "Cheque Size"
-                        picPaper.Width = fTwipsToPixels(ChequeWidth, 0, Me) / 15
-                        picPaper.Height = fTwipsToPixels(ChequeHeight, 1, Me) / 15
+                        picPaper.Width = fTwipsToPixels(ChequeWidth, e_Horizontal, Me) / 15
+                        picPaper.Height = fTwipsToPixels(ChequeHeight, e_Vertical, Me) / 15
                 End Select
                 lblOrientation.Text = "Landscape"
-            ElseIf ChequeOrientation = 2 Then
+            ElseIf ChequeOrientation = PageOrientation.Portrait Then
                 Select Case PaperSize
                     Case "A4"
-                        picPaper.Width = fTwipsToPixels(16834, 0, Me) / 15
-                        picPaper.Height = fTwipsToPixels(11909, 1, Me) / 15
+                        picPaper.Width = fTwipsToPixels(16834, e_Horizontal, Me) / 15
+                        picPaper.Height = fTwipsToPixels(11909, e_Vertical, Me) / 15
                     Case "Cheque Size"
-                        picPaper.Width = fTwipsToPixels(ChequeWidth, 0, Me) / 15
-                        picPaper.Height = fTwipsToPixels(ChequeHeight, 1, Me) / 15
+                        picPaper.Width = fTwipsToPixels(ChequeWidth, e_Horizontal, Me) / 15
+                        picPaper.Height = fTwipsToPixels(ChequeHeight, e_Vertical, Me) / 15
                 End Select
                 lblOrientation.Text = "Portrait"
             End If
@@ -37,8 +37,8 @@ Partial Public Class frmBankSetup
             picPaper.Top = (panPreview.Height - picPaper.Height) / 2
             picPaper.Left = (panPreview.Width - picPaper.Width) / 2
 
-            .Top = fTwipsToPixels(ChequeTop, 1, Me) / 15
-            .Left = fTwipsToPixels(ChequeLeft, 0, Me) / 15
+            .Top = fTwipsToPixels(ChequeTop, e_Vertical, Me) / 15
+            .Left = fTwipsToPixels(ChequeLeft, e_Horizontal, Me) / 15
         End With
     End Sub
 

@@ -116,7 +116,7 @@ Partial Public Class frmBankSetup
     Public ChequeLeft As Long
     Public ChequeWidth As Long
     Public ChequeHeight As Long
-    Public ChequeOrientation As Int32 '0 = landscape, 1 = portrait
+    Public ChequeOrientation As Int32 '1 = landscape, 2 = portrait
     Public PaperSize As String
     ''' <summary>
     ''' The array has no bounds, so it stays Nothing until something assigns it, and reading Length

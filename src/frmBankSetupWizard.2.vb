@@ -258,10 +258,10 @@ ErrHandler:
         If frmMain.chequeMeasurement = eMeasure.Centimeter Then
             ' 567 twips is about one centimetre and 1440 twips is one inch. Count is the number of
             ' pixels in one unit, with ten marks per centimetre or twenty per inch.
-            Count = mGraphic.fTwipsToPixels(567, 1, Me)
+            Count = mGraphic.fTwipsToPixels(567, e_Vertical, Me)
             maxI = 10
         Else
-            Count = mGraphic.fTwipsToPixels(1440, 1, Me)
+            Count = mGraphic.fTwipsToPixels(1440, e_Vertical, Me)
             maxI = 20
         End If
 
@@ -313,11 +313,11 @@ ErrHandler:
         Dim rPos As Single
 
         If frmMain.chequeMeasurement = eMeasure.Centimeter Then
-            Count = mGraphic.fTwipsToPixels(567, 1, Me)
+            Count = mGraphic.fTwipsToPixels(567, e_Vertical, Me)
             [cType] = "CM"
             maxI = 10
         Else
-            Count = mGraphic.fTwipsToPixels(1440, 1, Me)
+            Count = mGraphic.fTwipsToPixels(1440, e_Vertical, Me)
             [cType] = "Inch"
             maxI = 20
         End If
@@ -365,10 +365,10 @@ ErrHandler:
 
         If chkDrawGrid.Checked = True Then 'Redraw grid
             If frmMain.chequeMeasurement = eMeasure.Centimeter Then
-                Count = mGraphic.fTwipsToPixels(567, 1, Me)
+                Count = mGraphic.fTwipsToPixels(567, e_Vertical, Me)
                 maxI = 10
             Else
-                Count = mGraphic.fTwipsToPixels(1440, 1, Me)
+                Count = mGraphic.fTwipsToPixels(1440, e_Vertical, Me)
                 maxI = 20
             End If
 

@@ -787,7 +787,7 @@ L0:
             End Select
             ' ChequeOrientation is 1 for landscape and 2 for portrait; it is left unchanged when
             ' neither button is checked.
-            ChequeOrientation = 1
+            ChequeOrientation = PageOrientation.Landscape
 
         ElseIf radioPortrait.Checked = True Then
 
@@ -803,7 +803,7 @@ L0:
                     picPaper.Width = mGraphic.fTwipsToPixels(ChequeWidth, e_Horizontal, Me) / 10
                     picPaper.Height = mGraphic.fTwipsToPixels(ChequeHeight, e_Vertical, Me) / 10
             End Select
-            ChequeOrientation = 2
+            ChequeOrientation = PageOrientation.Portrait
         End If
 
 

@@ -257,8 +257,8 @@ eh:
 
         For i = 0 To 12
             '''calculate the adjust top, left value from twips to pixels and from pixels to twips -----
-            Labels(i).Top = fTwipsToPrinter(CLng(fPixelsToTwips(Labels(i).Top, 1, Me) + (txtTop.Value * MScale)))
-            Labels(i).Left = fTwipsToPrinter(CLng(fPixelsToTwips(Labels(i).Left, 0, Me) + (txtLeft.Value * MScale)))
+            Labels(i).Top = fTwipsToPrinter(CLng(fPixelsToTwips(Labels(i).Top, e_Vertical, Me) + (txtTop.Value * MScale)))
+            Labels(i).Left = fTwipsToPrinter(CLng(fPixelsToTwips(Labels(i).Left, e_Horizontal, Me) + (txtLeft.Value * MScale)))
         Next
 
         '''print the Label(0) to (12) - date, amounts, recipient and amount in words -----
@@ -271,7 +271,7 @@ eh:
 
     Private Sub btn4Up_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn4Up.Click
         'align the adjust position by minus the current position of textTop
-        If frmMain.chequeMeasurement = 1 Then
+        If frmMain.chequeMeasurement = eMeasure.Centimeter Then
             ' In centimetres (chequeMeasurement 1) one press moves 0.1, otherwise 0.05.
             ' NumericUpDown raises an error if the result passes its Minimum or Maximum.
             txtTop.Value -= 0.1
@@ -282,7 +282,7 @@ eh:
 
     Private Sub btn4Down_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn4Down.Click
         'align the adjust position by add the current position of textTop
-        If frmMain.chequeMeasurement = 1 Then
+        If frmMain.chequeMeasurement = eMeasure.Centimeter Then
             txtTop.Value += 0.1
         Else
             txtTop.Value += 0.05
@@ -291,7 +291,7 @@ eh:
 
     Private Sub btn4Left_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn4Left.Click
         'align the adjust position by minus the current position of textLeft
-        If frmMain.chequeMeasurement = 1 Then
+        If frmMain.chequeMeasurement = eMeasure.Centimeter Then
             txtLeft.Value -= 0.1
         Else
             txtLeft.Value -= 0.05
@@ -300,7 +300,7 @@ eh:
 
     Private Sub btn4Right_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn4Right.Click
         'align the adjust position by add the current position of textLeft
-        If frmMain.chequeMeasurement = 1 Then
+        If frmMain.chequeMeasurement = eMeasure.Centimeter Then
             txtLeft.Value += 0.1
         Else
             txtLeft.Value += 0.05
@@ -533,7 +533,7 @@ eh:
         cboDateType.Items.Add("Date - ddMMyyyy")
 
         'default measurement
-        If frmMain.chequeMeasurement = 1 Then
+        If frmMain.chequeMeasurement = eMeasure.Centimeter Then
             radioCM.Checked = True
         Else
             radioInches.Checked = True

@@ -66,13 +66,13 @@ Partial Public Class frmBankSetupWizard
         ' apart from edits made by the user.
         RefreshInProgress = True
         If radioCM.Checked Then
-            frmMain.chequeMeasurement = 1
+            frmMain.chequeMeasurement = eMeasure.Centimeter
             mGraphic.MScale = 567&
             lblMeasure1.Text = "CM"
             lblMeasure2.Text = "CM"
             lblMeasure3.Text = "CM"
         Else
-            frmMain.chequeMeasurement = 2
+            frmMain.chequeMeasurement = eMeasure.Inch
             mGraphic.MScale = 1440&
             lblMeasure1.Text = "Inches"
             lblMeasure2.Text = "Inches"
@@ -159,25 +159,25 @@ Partial Public Class frmBankSetupWizard
         "SDateFontStyle, PrintMemo, MemoLeft, MemoTop, MemoWidth, MemoFont, MemoFOntSize, MemoFontStyle, " & _
         "SecureStyle, SecureChar, PrinterPaperSource, PrinterPaperSize) VALUES (""" & Replace(txtBankName.Text, """", """""") & """, """ & Replace(txtBankCode.Text, """", """""") & """, """ & Replace(txtAccNo.Text, """", """""") & """, """ & Replace(txtBranch.Text, """", """""") & """, """", """ & Replace(txtChequeNo.Text, """", """""") & """, """", """ & Replace(cboLanguage.Text, """", """""") & """, """ & Replace(ImagePath, """", """""") & """, """ & Replace(cboPrinterName.Text, """", """""") & """, " & ChequeOrientation & ", " & ChequeWidth & ", " & ChequeHeight & ", " & _
         ChequeTop & ", " & ChequeLeft & ", " & cboDateType.SelectedIndex & ", " & _
-        mGraphic.fPixelsToTwips(Labels(0).Left, 0, Me) & ", " & mGraphic.fPixelsToTwips(Labels(0).Top, 1, Me) & ", " & mGraphic.fPixelsToTwips(Labels(0).Width, 0, Me) & _
-        ", """ & Labels(0).Font.Name & """, " & Str(Labels(0).Font.Size) & ", " & Labels(0).Font.Style & ", " & mGraphic.fPixelsToTwips(Labels(1).Left, 0, Me) & _
-        ", " & mGraphic.fPixelsToTwips(Labels(1).Top, 1, Me) & ", " & mGraphic.fPixelsToTwips(Labels(1).Width, 0, Me) & ", """ & Labels(1).Font.Name & _
-        """, " & Str(Labels(1).Font.Size) & ", " & Labels(1).Font.Style & ", " & mGraphic.fPixelsToTwips(Labels(2).Left, 0, Me) & ", " & mGraphic.fPixelsToTwips(Labels(2).Top, 1, Me) & _
-        ", " & mGraphic.fPixelsToTwips(Labels(2).Width, 0, Me) & ", """ & Labels(2).Font.Name & """, " & Str(Labels(2).Font.Size) & ", " & Labels(2).Font.Style & ", " & _
-        mGraphic.fPixelsToTwips(Labels(3).Left, 0, Me) & ", " & mGraphic.fPixelsToTwips(Labels(3).Top, 1, Me) & ", " & mGraphic.fPixelsToTwips(Labels(3).Width, 0, Me) & _
-        ", """ & Labels(3).Font.Name & """, " & Str(Labels(3).Font.Size) & ", " & Labels(3).Font.Style & ", " & mGraphic.fPixelsToTwips(Labels(4).Left, 0, Me) & ", " & _
-        mGraphic.fPixelsToTwips(Labels(4).Top, 1, Me) & ", " & mGraphic.fPixelsToTwips(Labels(4).Width, 0, Me) & ", """ & Labels(4).Font.Name & """, " & Str(Labels(4).Font.Size) & _
-        ", " & Labels(4).Font.Style & ", " & mGraphic.fPixelsToTwips(Labels(5).Left, 0, Me) & ", " & mGraphic.fPixelsToTwips(Labels(5).Top, 1, Me) & ", " & _
-        mGraphic.fPixelsToTwips(Labels(5).Width, 0, Me) & ", " & mGraphic.fPixelsToTwips(Labels(6).Left, 0, Me) & ", " & mGraphic.fPixelsToTwips(Labels(6).Top, 1, Me) & ", " & _
-        mGraphic.fPixelsToTwips(Labels(6).Width, 0, Me) & ", " & mGraphic.fPixelsToTwips(Labels(7).Left, 0, Me) & ", " & mGraphic.fPixelsToTwips(Labels(7).Top, 1, Me) & ", " & _
-        mGraphic.fPixelsToTwips(Labels(7).Width, 0, Me) & ", " & mGraphic.fPixelsToTwips(Labels(8).Left, 0, Me) & ", " & mGraphic.fPixelsToTwips(Labels(8).Top, 1, Me) & ", " & _
-        mGraphic.fPixelsToTwips(Labels(8).Width, 0, Me) & ", " & mGraphic.fPixelsToTwips(Labels(9).Left, 0, Me) & ", " & mGraphic.fPixelsToTwips(Labels(9).Top, 1, Me) & ", " & _
-        mGraphic.fPixelsToTwips(Labels(9).Width, 0, Me) & ", " & mGraphic.fPixelsToTwips(Labels(10).Left, 0, Me) & ", " & mGraphic.fPixelsToTwips(Labels(10).Top, 1, Me) & ", " & _
-        mGraphic.fPixelsToTwips(Labels(10).Width, 0, Me) & ", " & mGraphic.fPixelsToTwips(Labels(11).Left, 0, Me) & ", " & mGraphic.fPixelsToTwips(Labels(11).Top, 1, Me) & ", " & _
-        mGraphic.fPixelsToTwips(Labels(11).Width, 0, Me) & ", " & mGraphic.fPixelsToTwips(Labels(12).Left, 0, Me) & ", " & mGraphic.fPixelsToTwips(Labels(12).Top, 1, Me) & ", " & _
-        mGraphic.fPixelsToTwips(Labels(12).Width, 0, Me) & ", """ & Labels(5).Font.Name & """, " & Str(Labels(5).Font.Size) & ", " & Labels(5).Font.Style & ", " & _
-        CStr(chkPrintMemo.Checked) & ", " & mGraphic.fPixelsToTwips(Labels(13).Left, 0, Me) & ", " & mGraphic.fPixelsToTwips(Labels(13).Top, 1, Me) & ", " & _
-        mGraphic.fPixelsToTwips(Labels(13).Width, 0, Me) & ", """ & Labels(13).Font.Name & """, " & Str(Labels(13).Font.Size) & ", " & Labels(13).Font.Style & ", " & _
+        mGraphic.fPixelsToTwips(Labels(0).Left, e_Horizontal, Me) & ", " & mGraphic.fPixelsToTwips(Labels(0).Top, e_Vertical, Me) & ", " & mGraphic.fPixelsToTwips(Labels(0).Width, e_Horizontal, Me) & _
+        ", """ & Labels(0).Font.Name & """, " & Str(Labels(0).Font.Size) & ", " & Labels(0).Font.Style & ", " & mGraphic.fPixelsToTwips(Labels(1).Left, e_Horizontal, Me) & _
+        ", " & mGraphic.fPixelsToTwips(Labels(1).Top, e_Vertical, Me) & ", " & mGraphic.fPixelsToTwips(Labels(1).Width, e_Horizontal, Me) & ", """ & Labels(1).Font.Name & _
+        """, " & Str(Labels(1).Font.Size) & ", " & Labels(1).Font.Style & ", " & mGraphic.fPixelsToTwips(Labels(2).Left, e_Horizontal, Me) & ", " & mGraphic.fPixelsToTwips(Labels(2).Top, e_Vertical, Me) & _
+        ", " & mGraphic.fPixelsToTwips(Labels(2).Width, e_Horizontal, Me) & ", """ & Labels(2).Font.Name & """, " & Str(Labels(2).Font.Size) & ", " & Labels(2).Font.Style & ", " & _
+        mGraphic.fPixelsToTwips(Labels(3).Left, e_Horizontal, Me) & ", " & mGraphic.fPixelsToTwips(Labels(3).Top, e_Vertical, Me) & ", " & mGraphic.fPixelsToTwips(Labels(3).Width, e_Horizontal, Me) & _
+        ", """ & Labels(3).Font.Name & """, " & Str(Labels(3).Font.Size) & ", " & Labels(3).Font.Style & ", " & mGraphic.fPixelsToTwips(Labels(4).Left, e_Horizontal, Me) & ", " & _
+        mGraphic.fPixelsToTwips(Labels(4).Top, e_Vertical, Me) & ", " & mGraphic.fPixelsToTwips(Labels(4).Width, e_Horizontal, Me) & ", """ & Labels(4).Font.Name & """, " & Str(Labels(4).Font.Size) & _
+        ", " & Labels(4).Font.Style & ", " & mGraphic.fPixelsToTwips(Labels(5).Left, e_Horizontal, Me) & ", " & mGraphic.fPixelsToTwips(Labels(5).Top, e_Vertical, Me) & ", " & _
+        mGraphic.fPixelsToTwips(Labels(5).Width, e_Horizontal, Me) & ", " & mGraphic.fPixelsToTwips(Labels(6).Left, e_Horizontal, Me) & ", " & mGraphic.fPixelsToTwips(Labels(6).Top, e_Vertical, Me) & ", " & _
+        mGraphic.fPixelsToTwips(Labels(6).Width, e_Horizontal, Me) & ", " & mGraphic.fPixelsToTwips(Labels(7).Left, e_Horizontal, Me) & ", " & mGraphic.fPixelsToTwips(Labels(7).Top, e_Vertical, Me) & ", " & _
+        mGraphic.fPixelsToTwips(Labels(7).Width, e_Horizontal, Me) & ", " & mGraphic.fPixelsToTwips(Labels(8).Left, e_Horizontal, Me) & ", " & mGraphic.fPixelsToTwips(Labels(8).Top, e_Vertical, Me) & ", " & _
+        mGraphic.fPixelsToTwips(Labels(8).Width, e_Horizontal, Me) & ", " & mGraphic.fPixelsToTwips(Labels(9).Left, e_Horizontal, Me) & ", " & mGraphic.fPixelsToTwips(Labels(9).Top, e_Vertical, Me) & ", " & _
+        mGraphic.fPixelsToTwips(Labels(9).Width, e_Horizontal, Me) & ", " & mGraphic.fPixelsToTwips(Labels(10).Left, e_Horizontal, Me) & ", " & mGraphic.fPixelsToTwips(Labels(10).Top, e_Vertical, Me) & ", " & _
+        mGraphic.fPixelsToTwips(Labels(10).Width, e_Horizontal, Me) & ", " & mGraphic.fPixelsToTwips(Labels(11).Left, e_Horizontal, Me) & ", " & mGraphic.fPixelsToTwips(Labels(11).Top, e_Vertical, Me) & ", " & _
+        mGraphic.fPixelsToTwips(Labels(11).Width, e_Horizontal, Me) & ", " & mGraphic.fPixelsToTwips(Labels(12).Left, e_Horizontal, Me) & ", " & mGraphic.fPixelsToTwips(Labels(12).Top, e_Vertical, Me) & ", " & _
+        mGraphic.fPixelsToTwips(Labels(12).Width, e_Horizontal, Me) & ", """ & Labels(5).Font.Name & """, " & Str(Labels(5).Font.Size) & ", " & Labels(5).Font.Style & ", " & _
+        CStr(chkPrintMemo.Checked) & ", " & mGraphic.fPixelsToTwips(Labels(13).Left, e_Horizontal, Me) & ", " & mGraphic.fPixelsToTwips(Labels(13).Top, e_Vertical, Me) & ", " & _
+        mGraphic.fPixelsToTwips(Labels(13).Width, e_Horizontal, Me) & ", """ & Labels(13).Font.Name & """, " & Str(Labels(13).Font.Size) & ", " & Labels(13).Font.Style & ", " & _
         cboSecureStyle.SelectedIndex & ", """ & Replace(txtSecureChar.Text, """", """""") & """, """ & Replace(cbo1PaperSource.Text, """", """""") & """, """ & Replace(cbo4PaperSize.Text, """", """""") & """)"
 
         ' The single statement runs inside a transaction on the shared General.ChequeDB

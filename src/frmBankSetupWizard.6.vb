@@ -31,20 +31,20 @@ Partial Public Class frmBankSetupWizard
         "AmountLanguage = """ & SqlText(cboLanguage.Text) & """, ChequeImgPath = """ & SqlText(ImagePath) & """, PrinterName = """ & SqlText(cboPrinterName.Text) & """, Orientation = " & ChequeOrientation & ", " & _
         "ChequeWidth = " & ChequeWidth & ", ChequeHeight = " & ChequeHeight & ", ChequeTop = " & ChequeTop & ", " & _
         "ChequeLeft = " & ChequeLeft & ", DateType = " & cboDateType.SelectedIndex & ", " & _
-        "DateLeft = " & fPixelsToTwips(Labels(enuObj.Date).Left, 0, Me) & ", DateTop = " & fPixelsToTwips(Labels(enuObj.Date).Top, 1, Me) & ", DateWidth = " & fPixelsToTwips(Labels(enuObj.Date).Width, 0, Me) & ", DateFont = """ & SqlText(Labels(enuObj.Date).Font.Name) & """, DateFontSize = " & Str(Labels(enuObj.Date).Font.Size) & ", DateFontStyle = " & Labels(enuObj.Date).Font.Style & ", " & _
-        "RecipientLeft = " & fPixelsToTwips(Labels(enuObj.Recipent).Left, 0, Me) & ", RecipientTop = " & fPixelsToTwips(Labels(enuObj.Recipent).Top, 1, Me) & ", RecipientWidth = " & fPixelsToTwips(Labels(enuObj.Recipent).Width, 0, Me) & ", RecipientFont = """ & SqlText(Labels(enuObj.Recipent).Font.Name) & """, RecipientFontSize = " & Str(Labels(enuObj.Recipent).Font.Size) & ", RecipientFontStyle = " & Labels(enuObj.Recipent).Font.Style & ", " & _
-        "AmountLeft = " & fPixelsToTwips(Labels(enuObj.Amount).Left, 0, Me) & ", AmountTop = " & fPixelsToTwips(Labels(enuObj.Amount).Top, 1, Me) & ", AmountWidth = " & fPixelsToTwips(Labels(enuObj.Amount).Width, 0, Me) & ", AmountFont = """ & SqlText(Labels(enuObj.Amount).Font.Name) & """, AmountFontsize = " & Str(Labels(enuObj.Amount).Font.Size) & ", AmountFontStyle = " & Labels(enuObj.Amount).Font.Style & ", " & _
-        "Word1Left = " & fPixelsToTwips(Labels(enuObj.Word1).Left, 0, Me) & ", Word1Top = " & fPixelsToTwips(Labels(enuObj.Word1).Top, 1, Me) & ", Word1Width = " & fPixelsToTwips(Labels(enuObj.Word1).Width, 0, Me) & ", Word1Font = """ & SqlText(Labels(enuObj.Word1).Font.Name) & """, Word1FontSize = " & Str(Labels(enuObj.Word1).Font.Size) & ", Word1FontStyle = " & Labels(enuObj.Word1).Font.Style & ", " & _
-        "Word2Left = " & fPixelsToTwips(Labels(enuObj.Word2).Left, 0, Me) & ", Word2Top = " & fPixelsToTwips(Labels(enuObj.Word2).Top, 1, Me) & ", Word2Width = " & fPixelsToTwips(Labels(enuObj.Word2).Width, 0, Me) & ", Word2Font = """ & SqlText(Labels(enuObj.Word2).Font.Name) & """, Word2FontSize = " & Str(Labels(enuObj.Word2).Font.Size) & ", Word2FontStyle = " & Labels(enuObj.Word2).Font.Style & ", " & _
-        "SDateD1Left = " & fPixelsToTwips(Labels(enuObj.SDateD1).Left, 0, Me) & ", SDateD1Top = " & fPixelsToTwips(Labels(enuObj.SDateD1).Top, 1, Me) & ", SDateD1Width = " & fPixelsToTwips(Labels(enuObj.SDateD1).Width, 0, Me) & ", " & _
-        "SDateD2Left = " & fPixelsToTwips(Labels(enuObj.SDateD2).Left, 0, Me) & ", SDateD2Top = " & fPixelsToTwips(Labels(enuObj.SDateD2).Top, 1, Me) & ", SDateD2Width = " & fPixelsToTwips(Labels(enuObj.SDateD2).Width, 0, Me) & ", " & _
-        "SDateM1Left = " & fPixelsToTwips(Labels(enuObj.SDateM1).Left, 0, Me) & ", SDateM1Top = " & fPixelsToTwips(Labels(enuObj.SDateM1).Top, 1, Me) & ", SDateM1Width = " & fPixelsToTwips(Labels(enuObj.SDateM1).Width, 0, Me) & ", " & _
-        "SDateM2Left = " & fPixelsToTwips(Labels(enuObj.SDateM2).Left, 0, Me) & ", SDateM2Top = " & fPixelsToTwips(Labels(enuObj.SDateM2).Top, 1, Me) & ", SDateM2Width = " & fPixelsToTwips(Labels(enuObj.SDateM2).Width, 0, Me) & ", " & _
-        "SDateY1Left = " & fPixelsToTwips(Labels(enuObj.SDateY1).Left, 0, Me) & ", SDateY1Top = " & fPixelsToTwips(Labels(enuObj.SDateY1).Top, 1, Me) & ", SDateY1Width = " & fPixelsToTwips(Labels(enuObj.SDateY1).Width, 0, Me) & ", " & _
-        "SDateY2Left = " & fPixelsToTwips(Labels(enuObj.SDateY2).Left, 0, Me) & ", SDateY2Top = " & fPixelsToTwips(Labels(enuObj.SDateY2).Top, 1, Me) & ", SDateY2Width = " & fPixelsToTwips(Labels(enuObj.SDateY2).Width, 0, Me) & ", " & _
-        "SDateY3Left = " & fPixelsToTwips(Labels(enuObj.SDateY3).Left, 0, Me) & ", SDateY3Top = " & fPixelsToTwips(Labels(enuObj.SDateY3).Top, 1, Me) & ", SDateY3Width = " & fPixelsToTwips(Labels(enuObj.SDateY3).Width, 0, Me) & ", " & _
-        "SDateY4Left = " & fPixelsToTwips(Labels(enuObj.SDateY4).Left, 0, Me) & ", SDateY4Top = " & fPixelsToTwips(Labels(enuObj.SDateY4).Top, 1, Me) & ", SDateY4Width = " & fPixelsToTwips(Labels(enuObj.SDateY4).Width, 0, Me) & ", SDateFont = """ & SqlText(Labels(enuObj.SDateD1).Font.Name) & """, SDateFontSize = " & Str(Labels(enuObj.SDateD1).Font.Size) & ", SDateFontStyle = " & Labels(enuObj.SDateD1).Font.Style & ", " & _
-        "PrintMemo = " & chkPrintMemo.Checked & ", MemoLeft = " & fPixelsToTwips(Labels(enuObj.Memo).Left, 0, Me) & ", MemoTop = " & fPixelsToTwips(Labels(enuObj.Memo).Top, 1, Me) & ", MemoWidth = " & fPixelsToTwips(Labels(enuObj.Memo).Width, 0, Me) & ", MemoFont = """ & SqlText(Labels(enuObj.Memo).Font.Name) & """, MemoFontSize = " & Str(Labels(enuObj.Memo).Font.Size) & ", MemoFontStyle = " & Labels(enuObj.Memo).Font.Style & ", " & _
+        "DateLeft = " & fPixelsToTwips(Labels(enuObj.Date).Left, e_Horizontal, Me) & ", DateTop = " & fPixelsToTwips(Labels(enuObj.Date).Top, e_Vertical, Me) & ", DateWidth = " & fPixelsToTwips(Labels(enuObj.Date).Width, e_Horizontal, Me) & ", DateFont = """ & SqlText(Labels(enuObj.Date).Font.Name) & """, DateFontSize = " & Str(Labels(enuObj.Date).Font.Size) & ", DateFontStyle = " & Labels(enuObj.Date).Font.Style & ", " & _
+        "RecipientLeft = " & fPixelsToTwips(Labels(enuObj.Recipent).Left, e_Horizontal, Me) & ", RecipientTop = " & fPixelsToTwips(Labels(enuObj.Recipent).Top, e_Vertical, Me) & ", RecipientWidth = " & fPixelsToTwips(Labels(enuObj.Recipent).Width, e_Horizontal, Me) & ", RecipientFont = """ & SqlText(Labels(enuObj.Recipent).Font.Name) & """, RecipientFontSize = " & Str(Labels(enuObj.Recipent).Font.Size) & ", RecipientFontStyle = " & Labels(enuObj.Recipent).Font.Style & ", " & _
+        "AmountLeft = " & fPixelsToTwips(Labels(enuObj.Amount).Left, e_Horizontal, Me) & ", AmountTop = " & fPixelsToTwips(Labels(enuObj.Amount).Top, e_Vertical, Me) & ", AmountWidth = " & fPixelsToTwips(Labels(enuObj.Amount).Width, e_Horizontal, Me) & ", AmountFont = """ & SqlText(Labels(enuObj.Amount).Font.Name) & """, AmountFontsize = " & Str(Labels(enuObj.Amount).Font.Size) & ", AmountFontStyle = " & Labels(enuObj.Amount).Font.Style & ", " & _
+        "Word1Left = " & fPixelsToTwips(Labels(enuObj.Word1).Left, e_Horizontal, Me) & ", Word1Top = " & fPixelsToTwips(Labels(enuObj.Word1).Top, e_Vertical, Me) & ", Word1Width = " & fPixelsToTwips(Labels(enuObj.Word1).Width, e_Horizontal, Me) & ", Word1Font = """ & SqlText(Labels(enuObj.Word1).Font.Name) & """, Word1FontSize = " & Str(Labels(enuObj.Word1).Font.Size) & ", Word1FontStyle = " & Labels(enuObj.Word1).Font.Style & ", " & _
+        "Word2Left = " & fPixelsToTwips(Labels(enuObj.Word2).Left, e_Horizontal, Me) & ", Word2Top = " & fPixelsToTwips(Labels(enuObj.Word2).Top, e_Vertical, Me) & ", Word2Width = " & fPixelsToTwips(Labels(enuObj.Word2).Width, e_Horizontal, Me) & ", Word2Font = """ & SqlText(Labels(enuObj.Word2).Font.Name) & """, Word2FontSize = " & Str(Labels(enuObj.Word2).Font.Size) & ", Word2FontStyle = " & Labels(enuObj.Word2).Font.Style & ", " & _
+        "SDateD1Left = " & fPixelsToTwips(Labels(enuObj.SDateD1).Left, e_Horizontal, Me) & ", SDateD1Top = " & fPixelsToTwips(Labels(enuObj.SDateD1).Top, e_Vertical, Me) & ", SDateD1Width = " & fPixelsToTwips(Labels(enuObj.SDateD1).Width, e_Horizontal, Me) & ", " & _
+        "SDateD2Left = " & fPixelsToTwips(Labels(enuObj.SDateD2).Left, e_Horizontal, Me) & ", SDateD2Top = " & fPixelsToTwips(Labels(enuObj.SDateD2).Top, e_Vertical, Me) & ", SDateD2Width = " & fPixelsToTwips(Labels(enuObj.SDateD2).Width, e_Horizontal, Me) & ", " & _
+        "SDateM1Left = " & fPixelsToTwips(Labels(enuObj.SDateM1).Left, e_Horizontal, Me) & ", SDateM1Top = " & fPixelsToTwips(Labels(enuObj.SDateM1).Top, e_Vertical, Me) & ", SDateM1Width = " & fPixelsToTwips(Labels(enuObj.SDateM1).Width, e_Horizontal, Me) & ", " & _
+        "SDateM2Left = " & fPixelsToTwips(Labels(enuObj.SDateM2).Left, e_Horizontal, Me) & ", SDateM2Top = " & fPixelsToTwips(Labels(enuObj.SDateM2).Top, e_Vertical, Me) & ", SDateM2Width = " & fPixelsToTwips(Labels(enuObj.SDateM2).Width, e_Horizontal, Me) & ", " & _
+        "SDateY1Left = " & fPixelsToTwips(Labels(enuObj.SDateY1).Left, e_Horizontal, Me) & ", SDateY1Top = " & fPixelsToTwips(Labels(enuObj.SDateY1).Top, e_Vertical, Me) & ", SDateY1Width = " & fPixelsToTwips(Labels(enuObj.SDateY1).Width, e_Horizontal, Me) & ", " & _
+        "SDateY2Left = " & fPixelsToTwips(Labels(enuObj.SDateY2).Left, e_Horizontal, Me) & ", SDateY2Top = " & fPixelsToTwips(Labels(enuObj.SDateY2).Top, e_Vertical, Me) & ", SDateY2Width = " & fPixelsToTwips(Labels(enuObj.SDateY2).Width, e_Horizontal, Me) & ", " & _
+        "SDateY3Left = " & fPixelsToTwips(Labels(enuObj.SDateY3).Left, e_Horizontal, Me) & ", SDateY3Top = " & fPixelsToTwips(Labels(enuObj.SDateY3).Top, e_Vertical, Me) & ", SDateY3Width = " & fPixelsToTwips(Labels(enuObj.SDateY3).Width, e_Horizontal, Me) & ", " & _
+        "SDateY4Left = " & fPixelsToTwips(Labels(enuObj.SDateY4).Left, e_Horizontal, Me) & ", SDateY4Top = " & fPixelsToTwips(Labels(enuObj.SDateY4).Top, e_Vertical, Me) & ", SDateY4Width = " & fPixelsToTwips(Labels(enuObj.SDateY4).Width, e_Horizontal, Me) & ", SDateFont = """ & SqlText(Labels(enuObj.SDateD1).Font.Name) & """, SDateFontSize = " & Str(Labels(enuObj.SDateD1).Font.Size) & ", SDateFontStyle = " & Labels(enuObj.SDateD1).Font.Style & ", " & _
+        "PrintMemo = " & chkPrintMemo.Checked & ", MemoLeft = " & fPixelsToTwips(Labels(enuObj.Memo).Left, e_Horizontal, Me) & ", MemoTop = " & fPixelsToTwips(Labels(enuObj.Memo).Top, e_Vertical, Me) & ", MemoWidth = " & fPixelsToTwips(Labels(enuObj.Memo).Width, e_Horizontal, Me) & ", MemoFont = """ & SqlText(Labels(enuObj.Memo).Font.Name) & """, MemoFontSize = " & Str(Labels(enuObj.Memo).Font.Size) & ", MemoFontStyle = " & Labels(enuObj.Memo).Font.Style & ", " & _
         "SecureStyle = " & cboSecureStyle.SelectedIndex & ", SecureChar = """ & SqlText(txtSecureChar.Text) & """, PrinterPaperSource = """ & SqlText(cbo1PaperSource.Text) & """, PrinterPaperSize = """ & SqlText(cbo4PaperSize.Text) & """ WHERE ID = " & BankID
         ' A failed update is rolled back. On any error the cursor is reset, a message box tagged
         ' "Save Bank" is shown and False is returned.
@@ -217,10 +217,10 @@ ErrorLine:
         Height(13) = 305
 
         For i = 0 To 13
-            Labels(i).Left = fTwipsToPixels(Left(i), 0, Me)
-            Labels(i).Top = fTwipsToPixels(Top(i), 1, Me)
-            Labels(i).Width = fTwipsToPixels(Width(i), 0, Me)
-            Labels(i).Height = fTwipsToPixels(Height(i), 0, Me)
+            Labels(i).Left = fTwipsToPixels(Left(i), e_Horizontal, Me)
+            Labels(i).Top = fTwipsToPixels(Top(i), e_Vertical, Me)
+            Labels(i).Width = fTwipsToPixels(Width(i), e_Horizontal, Me)
+            Labels(i).Height = fTwipsToPixels(Height(i), e_Horizontal, Me)
             ' Every field starts with Arial 9 regular. Font choices made earlier are discarded.
             Labels(i).Font = New Font("Arial", 9, FontStyle.Regular)
         Next
@@ -245,7 +245,7 @@ ErrorLine:
 
         ' An orientation of 1 selects landscape in SetChequeLocation, and any other value selects
         ' portrait.
-        ChequeOrientation = 1
+        ChequeOrientation = PageOrientation.Landscape
         ChequeTop = 0
         ChequeLeft = 0
         ' The default cheque is 11664 by 5760 twips, which at 1440 twips per inch is 8.1 by 4
@@ -288,7 +288,7 @@ ErrorLine:
     End Sub
 
     Private Sub SetChequeLocation()
-        If ChequeOrientation = 1 Then
+        If ChequeOrientation = PageOrientation.Landscape Then
             radioLandscape.Checked = True
         Else
             radioPortrait.Checked = True
@@ -296,8 +296,8 @@ ErrorLine:
 
         ' ChequeTop uses the vertical conversion (1) and ChequeLeft uses the horizontal conversion
         ' (0).
-        InsertTop(fTwipsToPixels(ChequeTop, 1, Me))
-        InsertLeft(fTwipsToPixels(ChequeLeft, 0, Me))
+        InsertTop(fTwipsToPixels(ChequeTop, e_Vertical, Me))
+        InsertLeft(fTwipsToPixels(ChequeLeft, e_Horizontal, Me))
 
     End Sub
 

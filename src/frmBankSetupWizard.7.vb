@@ -30,9 +30,9 @@ Partial Public Class frmBankSetupWizard
 
             ' Left and Width are passed to fTwipsToPixels with 0, and Top with 1. Each of labels 0
             ' to 4 uses six fields: left, top, width, font name, size and style.
-            Labels(0).Left = fTwipsToPixels(CLng(GetFileAsText(7)), 0, Me)
-            Labels(0).Top = fTwipsToPixels(CLng(GetFileAsText(8)), 1, Me)
-            Labels(0).Width = fTwipsToPixels(CLng(GetFileAsText(9)), 0, Me)
+            Labels(0).Left = fTwipsToPixels(CLng(GetFileAsText(7)), e_Horizontal, Me)
+            Labels(0).Top = fTwipsToPixels(CLng(GetFileAsText(8)), e_Vertical, Me)
+            Labels(0).Width = fTwipsToPixels(CLng(GetFileAsText(9)), e_Horizontal, Me)
             Dim TmpFontName As String = GetFileAsText(10)
             ' The size is kept as a Single and read with Val, so fractional sizes such as 8.25
             ' survive whatever the culture.
@@ -42,33 +42,33 @@ Partial Public Class frmBankSetupWizard
             Dim TmpFontStyle As FontStyle = GetFileAsText(12)
             Labels(0).Font = New Font(TmpFontName, CSng(TmpFontSize), TmpFontStyle)
 
-            Labels(1).Left = fTwipsToPixels(CLng(GetFileAsText(13)), 0, Me)
-            Labels(1).Top = fTwipsToPixels(CLng(GetFileAsText(14)), 1, Me)
-            Labels(1).Width = fTwipsToPixels(CLng(GetFileAsText(15)), 0, Me)
+            Labels(1).Left = fTwipsToPixels(CLng(GetFileAsText(13)), e_Horizontal, Me)
+            Labels(1).Top = fTwipsToPixels(CLng(GetFileAsText(14)), e_Vertical, Me)
+            Labels(1).Width = fTwipsToPixels(CLng(GetFileAsText(15)), e_Horizontal, Me)
             TmpFontName = GetFileAsText(16)
             TmpFontSize = Val(GetFileAsText(17))
             TmpFontStyle = GetFileAsText(18)
             Labels(1).Font = New Font(TmpFontName, CSng(TmpFontSize), TmpFontStyle)
 
-            Labels(2).Left = fTwipsToPixels(CLng(GetFileAsText(19)), 0, Me)
-            Labels(2).Top = fTwipsToPixels(CLng(GetFileAsText(20)), 1, Me)
-            Labels(2).Width = fTwipsToPixels(CLng(GetFileAsText(21)), 0, Me)
+            Labels(2).Left = fTwipsToPixels(CLng(GetFileAsText(19)), e_Horizontal, Me)
+            Labels(2).Top = fTwipsToPixels(CLng(GetFileAsText(20)), e_Vertical, Me)
+            Labels(2).Width = fTwipsToPixels(CLng(GetFileAsText(21)), e_Horizontal, Me)
             TmpFontName = GetFileAsText(22)
             TmpFontSize = Val(GetFileAsText(23))
             TmpFontStyle = GetFileAsText(24)
             Labels(2).Font = New Font(TmpFontName, CSng(TmpFontSize), TmpFontStyle)
 
-            Labels(3).Left = fTwipsToPixels(CLng(GetFileAsText(25)), 0, Me)
-            Labels(3).Top = fTwipsToPixels(CLng(GetFileAsText(26)), 1, Me)
-            Labels(3).Width = fTwipsToPixels(CLng(GetFileAsText(27)), 0, Me)
+            Labels(3).Left = fTwipsToPixels(CLng(GetFileAsText(25)), e_Horizontal, Me)
+            Labels(3).Top = fTwipsToPixels(CLng(GetFileAsText(26)), e_Vertical, Me)
+            Labels(3).Width = fTwipsToPixels(CLng(GetFileAsText(27)), e_Horizontal, Me)
             TmpFontName = GetFileAsText(28)
             TmpFontSize = Val(GetFileAsText(29))
             TmpFontStyle = GetFileAsText(30)
             Labels(3).Font = New Font(TmpFontName, CSng(TmpFontSize), TmpFontStyle)
 
-            Labels(4).Left = fTwipsToPixels(CLng(GetFileAsText(31)), 0, Me)
-            Labels(4).Top = fTwipsToPixels(CLng(GetFileAsText(32)), 1, Me)
-            Labels(4).Width = fTwipsToPixels(CLng(GetFileAsText(33)), 0, Me)
+            Labels(4).Left = fTwipsToPixels(CLng(GetFileAsText(31)), e_Horizontal, Me)
+            Labels(4).Top = fTwipsToPixels(CLng(GetFileAsText(32)), e_Vertical, Me)
+            Labels(4).Width = fTwipsToPixels(CLng(GetFileAsText(33)), e_Horizontal, Me)
             TmpFontName = GetFileAsText(34)
             TmpFontSize = Val(GetFileAsText(35))
             TmpFontStyle = GetFileAsText(36)
@@ -76,37 +76,37 @@ Partial Public Class frmBankSetupWizard
 
             ' Labels 5 to 12 store only left, top and width. Their font is the single set in
             ' fields 61 to 63.
-            Labels(5).Left = fTwipsToPixels(CLng(GetFileAsText(37)), 0, Me)
-            Labels(5).Top = fTwipsToPixels(CLng(GetFileAsText(38)), 1, Me)
-            Labels(5).Width = fTwipsToPixels(CLng(GetFileAsText(39)), 0, Me)
+            Labels(5).Left = fTwipsToPixels(CLng(GetFileAsText(37)), e_Horizontal, Me)
+            Labels(5).Top = fTwipsToPixels(CLng(GetFileAsText(38)), e_Vertical, Me)
+            Labels(5).Width = fTwipsToPixels(CLng(GetFileAsText(39)), e_Horizontal, Me)
 
-            Labels(6).Left = fTwipsToPixels(CLng(GetFileAsText(40)), 0, Me)
-            Labels(6).Top = fTwipsToPixels(CLng(GetFileAsText(41)), 1, Me)
-            Labels(6).Width = fTwipsToPixels(CLng(GetFileAsText(42)), 0, Me)
+            Labels(6).Left = fTwipsToPixels(CLng(GetFileAsText(40)), e_Horizontal, Me)
+            Labels(6).Top = fTwipsToPixels(CLng(GetFileAsText(41)), e_Vertical, Me)
+            Labels(6).Width = fTwipsToPixels(CLng(GetFileAsText(42)), e_Horizontal, Me)
 
-            Labels(7).Left = fTwipsToPixels(CLng(GetFileAsText(43)), 0, Me)
-            Labels(7).Top = fTwipsToPixels(CLng(GetFileAsText(44)), 1, Me)
-            Labels(7).Width = fTwipsToPixels(CLng(GetFileAsText(45)), 0, Me)
+            Labels(7).Left = fTwipsToPixels(CLng(GetFileAsText(43)), e_Horizontal, Me)
+            Labels(7).Top = fTwipsToPixels(CLng(GetFileAsText(44)), e_Vertical, Me)
+            Labels(7).Width = fTwipsToPixels(CLng(GetFileAsText(45)), e_Horizontal, Me)
 
-            Labels(8).Left = fTwipsToPixels(CLng(GetFileAsText(46)), 0, Me)
-            Labels(8).Top = fTwipsToPixels(CLng(GetFileAsText(47)), 1, Me)
-            Labels(8).Width = fTwipsToPixels(CLng(GetFileAsText(48)), 0, Me)
+            Labels(8).Left = fTwipsToPixels(CLng(GetFileAsText(46)), e_Horizontal, Me)
+            Labels(8).Top = fTwipsToPixels(CLng(GetFileAsText(47)), e_Vertical, Me)
+            Labels(8).Width = fTwipsToPixels(CLng(GetFileAsText(48)), e_Horizontal, Me)
 
-            Labels(9).Left = fTwipsToPixels(CLng(GetFileAsText(49)), 0, Me)
-            Labels(9).Top = fTwipsToPixels(CLng(GetFileAsText(50)), 1, Me)
-            Labels(9).Width = fTwipsToPixels(CLng(GetFileAsText(51)), 0, Me)
+            Labels(9).Left = fTwipsToPixels(CLng(GetFileAsText(49)), e_Horizontal, Me)
+            Labels(9).Top = fTwipsToPixels(CLng(GetFileAsText(50)), e_Vertical, Me)
+            Labels(9).Width = fTwipsToPixels(CLng(GetFileAsText(51)), e_Horizontal, Me)
 
-            Labels(10).Left = fTwipsToPixels(CLng(GetFileAsText(52)), 0, Me)
-            Labels(10).Top = fTwipsToPixels(CLng(GetFileAsText(53)), 1, Me)
-            Labels(10).Width = fTwipsToPixels(CLng(GetFileAsText(54)), 0, Me)
+            Labels(10).Left = fTwipsToPixels(CLng(GetFileAsText(52)), e_Horizontal, Me)
+            Labels(10).Top = fTwipsToPixels(CLng(GetFileAsText(53)), e_Vertical, Me)
+            Labels(10).Width = fTwipsToPixels(CLng(GetFileAsText(54)), e_Horizontal, Me)
 
-            Labels(11).Left = fTwipsToPixels(CLng(GetFileAsText(55)), 0, Me)
-            Labels(11).Top = fTwipsToPixels(CLng(GetFileAsText(56)), 1, Me)
-            Labels(11).Width = fTwipsToPixels(CLng(GetFileAsText(57)), 0, Me)
+            Labels(11).Left = fTwipsToPixels(CLng(GetFileAsText(55)), e_Horizontal, Me)
+            Labels(11).Top = fTwipsToPixels(CLng(GetFileAsText(56)), e_Vertical, Me)
+            Labels(11).Width = fTwipsToPixels(CLng(GetFileAsText(57)), e_Horizontal, Me)
 
-            Labels(12).Left = fTwipsToPixels(CLng(GetFileAsText(58)), 0, Me)
-            Labels(12).Top = fTwipsToPixels(CLng(GetFileAsText(59)), 1, Me)
-            Labels(12).Width = fTwipsToPixels(CLng(GetFileAsText(60)), 0, Me)
+            Labels(12).Left = fTwipsToPixels(CLng(GetFileAsText(58)), e_Horizontal, Me)
+            Labels(12).Top = fTwipsToPixels(CLng(GetFileAsText(59)), e_Vertical, Me)
+            Labels(12).Width = fTwipsToPixels(CLng(GetFileAsText(60)), e_Horizontal, Me)
 
             TmpFontName = GetFileAsText(61)
             TmpFontSize = Val(GetFileAsText(62))
@@ -117,9 +117,9 @@ Partial Public Class frmBankSetupWizard
 
             chkPrintMemo.Checked = CBool(GetFileAsText(64))
 
-            Labels(13).Left = fTwipsToPixels(CLng(GetFileAsText(65)), 0, Me)
-            Labels(13).Top = fTwipsToPixels(CLng(GetFileAsText(66)), 1, Me)
-            Labels(13).Width = fTwipsToPixels(CLng(GetFileAsText(67)), 0, Me)
+            Labels(13).Left = fTwipsToPixels(CLng(GetFileAsText(65)), e_Horizontal, Me)
+            Labels(13).Top = fTwipsToPixels(CLng(GetFileAsText(66)), e_Vertical, Me)
+            Labels(13).Width = fTwipsToPixels(CLng(GetFileAsText(67)), e_Horizontal, Me)
             TmpFontName = GetFileAsText(68)
             TmpFontSize = Val(GetFileAsText(69))
             TmpFontStyle = GetFileAsText(70)

@@ -20,13 +20,13 @@ Public Class frmChequeLocation
         If frmMain.chequeMeasurement = eMeasure.Centimeter Then
             ' Both units give the same preview size, because the size comes from twips and only
             ' the labels differ.
-            lblCheque.Width = mGraphic.fTwipsToPixels((frmBankSetup.ChequeWidth), False, Me) / 10
-            lblCheque.Height = mGraphic.fTwipsToPixels((frmBankSetup.ChequeHeight), False, Me) / 10
+            lblCheque.Width = mGraphic.fTwipsToPixels((frmBankSetup.ChequeWidth), e_Horizontal, Me) / 10
+            lblCheque.Height = mGraphic.fTwipsToPixels((frmBankSetup.ChequeHeight), e_Horizontal, Me) / 10
             lblMeasure1.Text = "CM"
             lblMeasure2.Text = "CM"
         Else
-            lblCheque.Width = mGraphic.fTwipsToPixels((frmBankSetup.ChequeWidth), False, Me) / 10
-            lblCheque.Height = mGraphic.fTwipsToPixels((frmBankSetup.ChequeHeight), False, Me) / 10
+            lblCheque.Width = mGraphic.fTwipsToPixels((frmBankSetup.ChequeWidth), e_Horizontal, Me) / 10
+            lblCheque.Height = mGraphic.fTwipsToPixels((frmBankSetup.ChequeHeight), e_Horizontal, Me) / 10
 
             lblMeasure1.Text = "Inches"
             lblMeasure2.Text = "Inches"
@@ -260,17 +260,17 @@ L0:
     ''' </summary>
     Private Sub InsertTop(ByVal lTop As Int64)
         If frmMain.chequeMeasurement = eMeasure.Centimeter Then
-            txtTop.Value = CDec(Format(((mGraphic.fPixelsToTwips(lTop, 1, Me)) / 567), "0.00"))
+            txtTop.Value = CDec(Format(((mGraphic.fPixelsToTwips(lTop, e_Vertical, Me)) / 567), "0.00"))
         Else
-            txtTop.Value = CDec(Format(((mGraphic.fPixelsToTwips(lTop, 1, Me)) / 1440), "0.00"))
+            txtTop.Value = CDec(Format(((mGraphic.fPixelsToTwips(lTop, e_Vertical, Me)) / 1440), "0.00"))
         End If
     End Sub
 
     Private Sub InsertLeft(ByVal lLeft As Int64)
         If frmMain.chequeMeasurement = eMeasure.Centimeter Then
-            txtLeft.Value = CDec(Format(((mGraphic.fPixelsToTwips(lLeft, 0, Me)) / 567), "0.00"))
+            txtLeft.Value = CDec(Format(((mGraphic.fPixelsToTwips(lLeft, e_Horizontal, Me)) / 567), "0.00"))
         Else
-            txtLeft.Value = CDec(Format(((mGraphic.fPixelsToTwips(lLeft, 0, Me)) / 1440), "0.00"))
+            txtLeft.Value = CDec(Format(((mGraphic.fPixelsToTwips(lLeft, e_Horizontal, Me)) / 1440), "0.00"))
         End If
     End Sub
 

@@ -37,7 +37,7 @@ Public Class frmOptions
         cboDateFormat.Text = frmMain.DateFormat
 
         '' Load Cheque Measurement
-        If frmMain.chequeMeasurement = 1 Then
+        If frmMain.chequeMeasurement = eMeasure.Centimeter Then
             Me.radioCM.Checked = True
         Else
             Me.radioInches.Checked = True
@@ -199,13 +199,13 @@ Public Class frmOptions
         If radioCM.Checked Then
             '' assign cheque measurement unit (mScale) as cm
             '' measurement unit : 1
-            frmMain.chequeMeasurement = 1
+            frmMain.chequeMeasurement = eMeasure.Centimeter
             ' 567 and 1440 are the number of twips in one centimetre and in one inch.
             mGraphic.MScale = 567
         Else
             '' assign cheque measurement unit (mScale) as inches
             '' measurement unit : 2
-            frmMain.chequeMeasurement = 2
+            frmMain.chequeMeasurement = eMeasure.Inch
             mGraphic.MScale = 1440
         End If
 

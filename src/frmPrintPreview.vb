@@ -105,9 +105,9 @@ Labels_0_Setting: 'Date
             With Labels(0)
                 ' The second argument is 0 for horizontal values and 1 for vertical ones
                 ' throughout this form.
-                .Left = fTwipsToPixels(RS.Fields("DateLeft").Value, 0, Me)
-                .Top = fTwipsToPixels(RS.Fields("DateTop").Value, 1, Me)
-                .Width = fTwipsToPixels(RS.Fields("DateWidth").Value, 0, Me)
+                .Left = fTwipsToPixels(RS.Fields("DateLeft").Value, e_Horizontal, Me)
+                .Top = fTwipsToPixels(RS.Fields("DateTop").Value, e_Vertical, Me)
+                .Width = fTwipsToPixels(RS.Fields("DateWidth").Value, e_Horizontal, Me)
                 FontName = CStr(RS.Fields("DateFont").Value)
                 FontSize = CLng(RS.Fields("DateFontSize").Value)
                 FontFormat = CInt(RS.Fields("DateFontStyle").Value)
@@ -116,9 +116,9 @@ Labels_0_Setting: 'Date
 
 Labels_1_Setting: 'Recipient Name
             With Labels(1)
-                .Left = fTwipsToPixels(RS.Fields("RecipientLeft").Value, 0, Me)
-                .Top = fTwipsToPixels(RS.Fields("RecipientTop").Value, 1, Me)
-                .Width = fTwipsToPixels(RS.Fields("RecipientWidth").Value, 0, Me)
+                .Left = fTwipsToPixels(RS.Fields("RecipientLeft").Value, e_Horizontal, Me)
+                .Top = fTwipsToPixels(RS.Fields("RecipientTop").Value, e_Vertical, Me)
+                .Width = fTwipsToPixels(RS.Fields("RecipientWidth").Value, e_Horizontal, Me)
                 FontName = CStr(RS.Fields("RecipientFont").Value)
                 FontSize = CLng(RS.Fields("RecipientFontSize").Value)
                 FontFormat = CInt(RS.Fields("RecipientFontStyle").Value)
@@ -137,9 +137,9 @@ Labels_14_Setting: 'second payee
 
 Labels_2_Setting: 'Amount
             With Labels(2)
-                .Left = fTwipsToPixels(RS.Fields("AmountLeft").Value, 0, Me)
-                .Top = fTwipsToPixels(RS.Fields("AmountTop").Value, 1, Me)
-                .Width = fTwipsToPixels(RS.Fields("AmountWidth").Value, 0, Me)
+                .Left = fTwipsToPixels(RS.Fields("AmountLeft").Value, e_Horizontal, Me)
+                .Top = fTwipsToPixels(RS.Fields("AmountTop").Value, e_Vertical, Me)
+                .Width = fTwipsToPixels(RS.Fields("AmountWidth").Value, e_Horizontal, Me)
                 FontName = CStr(RS.Fields("AmountFont").Value)
                 FontSize = CLng(RS.Fields("AmountFontsize").Value)
                 FontFormat = CInt(RS.Fields("AmountFontStyle").Value)
@@ -148,9 +148,9 @@ Labels_2_Setting: 'Amount
 
 Labels_3_Setting: 'AmountWord1
             With Labels(3)
-                .Left = fTwipsToPixels(RS.Fields("Word1Left").Value, 0, Me)
-                .Top = fTwipsToPixels(RS.Fields("Word1Top").Value, 1, Me)
-                .Width = fTwipsToPixels(RS.Fields("Word1Width").Value, 0, Me)
+                .Left = fTwipsToPixels(RS.Fields("Word1Left").Value, e_Horizontal, Me)
+                .Top = fTwipsToPixels(RS.Fields("Word1Top").Value, e_Vertical, Me)
+                .Width = fTwipsToPixels(RS.Fields("Word1Width").Value, e_Horizontal, Me)
                 FontName = CStr(RS.Fields("Word1Font").Value)
                 FontSize = CLng(RS.Fields("Word1FontSize").Value)
                 FontFormat = CInt(RS.Fields("Word1FontStyle").Value)
@@ -159,9 +159,9 @@ Labels_3_Setting: 'AmountWord1
 
 Labels_4_Setting: 'AmountWord2
             With Labels(4)
-                .Left = fTwipsToPixels(RS.Fields("Word2Left").Value, 0, Me)
-                .Top = fTwipsToPixels(RS.Fields("Word2Top").Value, 1, Me)
-                .Width = fTwipsToPixels(RS.Fields("Word2Width").Value, 0, Me)
+                .Left = fTwipsToPixels(RS.Fields("Word2Left").Value, e_Horizontal, Me)
+                .Top = fTwipsToPixels(RS.Fields("Word2Top").Value, e_Vertical, Me)
+                .Width = fTwipsToPixels(RS.Fields("Word2Width").Value, e_Horizontal, Me)
                 FontName = CStr(RS.Fields("Word2Font").Value)
                 FontSize = CLng(RS.Fields("Word2FontSize").Value)
                 FontFormat = CInt(RS.Fields("Word2FontStyle").Value)
@@ -170,58 +170,58 @@ Labels_4_Setting: 'AmountWord2
 
 Labels_5_Setting: 'DateD1
             With Labels(5)
-                .Left = fTwipsToPixels(RS.Fields("SDateD1Left").Value, 0, Me)
-                .Top = fTwipsToPixels(RS.Fields("SDateD1Top").Value, 1, Me)
-                .Width = fTwipsToPixels(RS.Fields("SDateD1Width").Value, 0, Me)
+                .Left = fTwipsToPixels(RS.Fields("SDateD1Left").Value, e_Horizontal, Me)
+                .Top = fTwipsToPixels(RS.Fields("SDateD1Top").Value, e_Vertical, Me)
+                .Width = fTwipsToPixels(RS.Fields("SDateD1Width").Value, e_Horizontal, Me)
             End With
 
 Labels_6_Setting: 'DateD2
             With Labels(6)
-                .Left = fTwipsToPixels(RS.Fields("SDateD2Left").Value, 0, Me)
-                .Top = fTwipsToPixels(RS.Fields("SDateD2Top").Value, 1, Me)
-                .Width = fTwipsToPixels(RS.Fields("SDateD2Width").Value, 0, Me)
+                .Left = fTwipsToPixels(RS.Fields("SDateD2Left").Value, e_Horizontal, Me)
+                .Top = fTwipsToPixels(RS.Fields("SDateD2Top").Value, e_Vertical, Me)
+                .Width = fTwipsToPixels(RS.Fields("SDateD2Width").Value, e_Horizontal, Me)
             End With
 
 Labels_7_Setting: 'DateM1
             With Labels(7)
-                .Left = fTwipsToPixels(RS.Fields("SDateM1Left").Value, 0, Me)
-                .Top = fTwipsToPixels(RS.Fields("SDateM1Top").Value, 1, Me)
-                .Width = fTwipsToPixels(RS.Fields("SDateM1Width").Value, 0, Me)
+                .Left = fTwipsToPixels(RS.Fields("SDateM1Left").Value, e_Horizontal, Me)
+                .Top = fTwipsToPixels(RS.Fields("SDateM1Top").Value, e_Vertical, Me)
+                .Width = fTwipsToPixels(RS.Fields("SDateM1Width").Value, e_Horizontal, Me)
             End With
 
 Labels_8_Setting: 'DateM2
             With Labels(8)
-                .Left = fTwipsToPixels(RS.Fields("SDateM2Left").Value, 0, Me)
-                .Top = fTwipsToPixels(RS.Fields("SDateM2Top").Value, 1, Me)
-                .Width = fTwipsToPixels(RS.Fields("SDateM2Width").Value, 0, Me)
+                .Left = fTwipsToPixels(RS.Fields("SDateM2Left").Value, e_Horizontal, Me)
+                .Top = fTwipsToPixels(RS.Fields("SDateM2Top").Value, e_Vertical, Me)
+                .Width = fTwipsToPixels(RS.Fields("SDateM2Width").Value, e_Horizontal, Me)
             End With
 
 Labels_9_Setting: 'DateY1
             With Labels(9)
-                .Left = fTwipsToPixels(RS.Fields("SDateY1Left").Value, 0, Me)
-                .Top = fTwipsToPixels(RS.Fields("SDateY1Top").Value, 1, Me)
-                .Width = fTwipsToPixels(RS.Fields("SDateY1Width").Value, 0, Me)
+                .Left = fTwipsToPixels(RS.Fields("SDateY1Left").Value, e_Horizontal, Me)
+                .Top = fTwipsToPixels(RS.Fields("SDateY1Top").Value, e_Vertical, Me)
+                .Width = fTwipsToPixels(RS.Fields("SDateY1Width").Value, e_Horizontal, Me)
             End With
 
 Labels_10_Setting: 'DateY2
             With Labels(10)
-                .Left = fTwipsToPixels(RS.Fields("SDateY2Left").Value, 0, Me)
-                .Top = fTwipsToPixels(RS.Fields("SDateY2Top").Value, 1, Me)
-                .Width = fTwipsToPixels(RS.Fields("SDateY2Width").Value, 0, Me)
+                .Left = fTwipsToPixels(RS.Fields("SDateY2Left").Value, e_Horizontal, Me)
+                .Top = fTwipsToPixels(RS.Fields("SDateY2Top").Value, e_Vertical, Me)
+                .Width = fTwipsToPixels(RS.Fields("SDateY2Width").Value, e_Horizontal, Me)
             End With
 
 Labels_11_Setting: 'DateY3
             With Labels(11)
-                .Left = fTwipsToPixels(RS.Fields("SDateY3Left").Value, 0, Me)
-                .Top = fTwipsToPixels(RS.Fields("SDateY3Top").Value, 1, Me)
-                .Width = fTwipsToPixels(RS.Fields("SDateY3Width").Value, 0, Me)
+                .Left = fTwipsToPixels(RS.Fields("SDateY3Left").Value, e_Horizontal, Me)
+                .Top = fTwipsToPixels(RS.Fields("SDateY3Top").Value, e_Vertical, Me)
+                .Width = fTwipsToPixels(RS.Fields("SDateY3Width").Value, e_Horizontal, Me)
             End With
 
 Labels_12_Setting: 'DateY4
             With Labels(12)
-                .Left = fTwipsToPixels(RS.Fields("SDateY4Left").Value, 0, Me)
-                .Top = fTwipsToPixels(RS.Fields("SDateY4Top").Value, 1, Me)
-                .Width = fTwipsToPixels(RS.Fields("SDateY4Width").Value, 0, Me)
+                .Left = fTwipsToPixels(RS.Fields("SDateY4Left").Value, e_Horizontal, Me)
+                .Top = fTwipsToPixels(RS.Fields("SDateY4Top").Value, e_Vertical, Me)
+                .Width = fTwipsToPixels(RS.Fields("SDateY4Width").Value, e_Horizontal, Me)
             End With
 
             'Date security style
@@ -235,9 +235,9 @@ Labels_12_Setting: 'DateY4
 
 Labels_13_Setting: 'Memo
             With Labels(13)
-                .Left = fTwipsToPixels(RS.Fields("MemoLeft").Value, 0, Me)
-                .Top = fTwipsToPixels(RS.Fields("MemoTop").Value, 1, Me)
-                .Width = fTwipsToPixels(RS.Fields("MemoWidth").Value, 0, Me)
+                .Left = fTwipsToPixels(RS.Fields("MemoLeft").Value, e_Horizontal, Me)
+                .Top = fTwipsToPixels(RS.Fields("MemoTop").Value, e_Vertical, Me)
+                .Width = fTwipsToPixels(RS.Fields("MemoWidth").Value, e_Horizontal, Me)
                 FontName = CStr(RS.Fields("MemoFont").Value)
                 FontSize = CLng(RS.Fields("MemoFontSize").Value)
                 FontFormat = CInt(RS.Fields("MemoFontStyle").Value)
@@ -252,10 +252,10 @@ Labels_13_Setting: 'Memo
             picCheque.SizeMode = PictureBoxSizeMode.StretchImage
 
             ' These keep the template widths in pixels even after ShowWord widens Labels(4).
-            Word1Length = fTwipsToPixels(RS.Fields("Word1Width").Value, 0, Me)
-            Word2Length = fTwipsToPixels(RS.Fields("Word2Width").Value, 0, Me)
+            Word1Length = fTwipsToPixels(RS.Fields("Word1Width").Value, e_Horizontal, Me)
+            Word2Length = fTwipsToPixels(RS.Fields("Word2Width").Value, e_Horizontal, Me)
             DateType = RS.Fields("DateType").Value
-            If ChequeOrientation = 1 Then picLandscape.Visible = True Else picPortrait.Visible = True
+            If ChequeOrientation = PageOrientation.Landscape Then picLandscape.Visible = True Else picPortrait.Visible = True
 
             ' When no date is printed, the full date label and all eight digit boxes are hidden.
             If frmMain.chkPrintDate.Checked = True Then
@@ -268,8 +268,8 @@ Labels_13_Setting: 'Memo
             End If
 
 Labels_13_Show:
-            ChequeTop = fTwipsToPixels(RS.Fields("ChequeTop").Value, 1, Me)
-            ChequeLeft = fTwipsToPixels(RS.Fields("ChequeLeft").Value, 0, Me)
+            ChequeTop = fTwipsToPixels(RS.Fields("ChequeTop").Value, e_Vertical, Me)
+            ChequeLeft = fTwipsToPixels(RS.Fields("ChequeLeft").Value, e_Horizontal, Me)
 
             .Close()
         End With
@@ -352,11 +352,11 @@ L0:     MsgBox("Error #: " & Err.Number.ToString & vbCrLf & "Error Desc: " & Err
         Select Case PaperSize
             Case "A4"
                 PrintCheque.DefaultPageSettings.PaperSize = New PaperSize("A4", 827, 1169)
-                If ChequeOrientation = 1 Then PrintCheque.DefaultPageSettings.Landscape = False Else PrintCheque.DefaultPageSettings.Landscape = True
+                If ChequeOrientation = PageOrientation.Landscape Then PrintCheque.DefaultPageSettings.Landscape = False Else PrintCheque.DefaultPageSettings.Landscape = True
             Case "Cheque Size"
                 ' Orientation 1 keeps the cheque width by height. Any other value swaps the sides
                 ' and sets landscape.
-                If ChequeOrientation = 1 Then
+                If ChequeOrientation = PageOrientation.Landscape Then
                     PrintCheque.DefaultPageSettings.PaperSize = New PaperSize("Custom size", fTwipsToPrinter(pvChequeWidth), fTwipsToPrinter(pvChequeHeight))
                     PrintCheque.DefaultPageSettings.Landscape = False
                 Else
@@ -422,8 +422,8 @@ L0:     MsgBox("Error #: " & Err.Number.ToString & vbCrLf & "Error Desc: " & Err
                 ' position on the page, while the page is drawn. They are put back afterwards.
                 SavedTop(i) = Labels(i).Top
                 SavedLeft(i) = Labels(i).Left
-                Labels(i).Top = fTwipsToPrinter(fPixelsToTwips(Labels(i).Top + ChequeTop, 1, Me))
-                Labels(i).Left = fTwipsToPrinter(fPixelsToTwips(Labels(i).Left + ChequeLeft, 0, Me))
+                Labels(i).Top = fTwipsToPrinter(fPixelsToTwips(Labels(i).Top + ChequeTop, e_Vertical, Me))
+                Labels(i).Left = fTwipsToPrinter(fPixelsToTwips(Labels(i).Left + ChequeLeft, e_Horizontal, Me))
             Next
 
             'serial payee
@@ -445,8 +445,8 @@ L0:     MsgBox("Error #: " & Err.Number.ToString & vbCrLf & "Error Desc: " & Err
 #Region "Load Function"
     Private Sub AdjustChequeSize(ByVal ChequeWidth As Long, ByVal ChequeHeight As Long)
         'Change cheque's picBox size
-        picCheque.Width = fTwipsToPixels(ChequeWidth, 0, Me)
-        picCheque.Height = fTwipsToPixels(ChequeHeight, 1, Me)
+        picCheque.Width = fTwipsToPixels(ChequeWidth, e_Horizontal, Me)
+        picCheque.Height = fTwipsToPixels(ChequeHeight, e_Vertical, Me)
 
         'Adjust Scrollbar Visibles based on cheque and container size
         If picCheque.Width > panBack.Width Then

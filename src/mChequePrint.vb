@@ -156,9 +156,9 @@ Module mChequePrint
         Dim i As Integer
         Dim intTop As Integer
 
-        If ChequeOrientation = 1 Then
+        If ChequeOrientation = PageOrientation.Landscape Then
             intTop = 0
-        ElseIf ChequeOrientation = 2 Then
+        ElseIf ChequeOrientation = PageOrientation.Portrait Then
             intTop = CInt(CSng(CSng(DCheque.DefaultPageSettings.PaperSize.Height) - CSng(ChequeHeight)))
         End If
         intTop = 0
@@ -180,7 +180,7 @@ Module mChequePrint
     ''' tick 20 is full length and numbered. With intCM = 10, quarter ticks cannot occur, because
     ''' 2.5 never equals an integer i.
     ''' </summary>
-    Private Sub PrintRuler(ByVal ChequeHeight As Single, ByVal ChequeWidth As Single, ByVal g As Graphics, Optional ByVal ChequeOrientation As Integer = 1)
+    Private Sub PrintRuler(ByVal ChequeHeight As Single, ByVal ChequeWidth As Single, ByVal g As Graphics, Optional ByVal ChequeOrientation As Integer = PageOrientation.Landscape)
 
         Dim intTop As Single
         Dim intRulerTWIP As Integer = 1440
@@ -196,10 +196,10 @@ Module mChequePrint
         Dim intRulerTop As Single
         Dim intRulerLeft As Single = 100
 
-        If ChequeOrientation = 1 Then
+        If ChequeOrientation = PageOrientation.Landscape Then
             intTop = ChequeHeight + TopSpace
             intRulerTop = 500
-        ElseIf ChequeOrientation = 2 Then
+        ElseIf ChequeOrientation = PageOrientation.Portrait Then
             ' Negating the length and the offset puts the ticks and numbers on the other side of
             ' the line. intTop is never set for orientation 2, so it stays 0.
             intRulerLength = intRulerLength * -1
@@ -207,7 +207,7 @@ Module mChequePrint
             intRulerTop = intTop
         End If
 
-        If frmMain.chequeMeasurement = 1 Then
+        If frmMain.chequeMeasurement = eMeasure.Centimeter Then
             strMeasurement = "CM"
             intCM = 10
         Else
