@@ -250,46 +250,46 @@ Partial Public Class frmBankSetup
         Dim s As Integer
         Dim w As System.Single
         Dim Num As Integer = 1
-        Dim v5090 As Integer
+        Dim TicksPerUnit As Integer
         Dim cf As Font
 
         If frmMain.chequeMeasurement = eMeasure.Centimeter Then
             s = fTwipsToPixels(567, e_Vertical, Me)
-            v5090 = 10
+            TicksPerUnit = 10
         Else
             s = fTwipsToPixels(1440, e_Vertical, Me)
-            v5090 = 20
+            TicksPerUnit = 20
         End If
         cf = New Font("Tahoma", 8, FontStyle.Regular)
         ' s is the pixel length of one unit (567 twips per centimetre, 1440 twips per inch). Ticks
-        ' are s / v5090 apart, e.g. millimetres when v5090 = 10, and the first tick is one step
-        ' in, not at zero.
-        w = CSng((s / v5090))
+        ' are s / TicksPerUnit apart, e.g. millimetres when TicksPerUnit = 10, and the first tick
+        ' is one step in, not at zero.
+        w = CSng(s / TicksPerUnit)
 
-        ' Each pass of the outer loop draws one whole unit of v5090 ticks and numbers its end, so
-        ' the last unit may run past the ruler's edge.
+        ' Each pass of the outer loop draws one whole unit of TicksPerUnit ticks and numbers its
+        ' end, so the last unit may run past the ruler's edge.
         Do While w < picVRuler.Height
-            For i = 1 To v5090
-                ' A full line and the unit number mark the end of each unit. In centimetres (v5090
-                ' = 10) the half-length tick falls at i = 5 and every other tick is
-                ' quarter-length. In inches (v5090 = 20) the half-length tick falls at i = 10.
-                If i = v5090 Then
+            For i = 1 To TicksPerUnit
+                ' A full line and the unit number mark the end of each unit. In centimetres
+                ' (TicksPerUnit = 10) the half-length tick falls at i = 5 and every other tick is
+                ' quarter-length. In inches (TicksPerUnit = 20) the half-length tick falls at i = 10.
+                If i = TicksPerUnit Then
                     e.Graphics.DrawLine(System.Drawing.Pens.Black, 0, w, picVRuler.Width, w)
                     e.Graphics.DrawString(Num.ToString, cf, Brushes.Black, 0, w)
-                ElseIf i = Int(v5090 * 0.75) Then
+                ElseIf i = Int(TicksPerUnit * 0.75) Then
                     Dim x As Single = picVRuler.Width - (picVRuler.Width * 0.25)
                     e.Graphics.DrawLine(System.Drawing.Pens.Black, x, w, picVRuler.Width, w)
-                ElseIf i = Int(v5090 * 0.5) Then
+                ElseIf i = Int(TicksPerUnit * 0.5) Then
                     Dim x As Single = picVRuler.Width - (picVRuler.Width * 0.5)
                     e.Graphics.DrawLine(System.Drawing.Pens.Black, x, w, picVRuler.Width, w)
-                ElseIf i = (v5090) * 0.25 Then
+                ElseIf i = TicksPerUnit * 0.25 Then
                     Dim x As Single = picVRuler.Width - (picVRuler.Width * 0.25)
                     e.Graphics.DrawLine(System.Drawing.Pens.Black, x, w, picVRuler.Width, w)
                 Else
                     Dim x As Single = picVRuler.Width - (picVRuler.Width * 0.25)
                     e.Graphics.DrawLine(System.Drawing.Pens.Black, x, w, picVRuler.Width, w)
                 End If
-                w += s / v5090
+                w += s / TicksPerUnit
 
             Next i
             Num += 1
@@ -301,42 +301,42 @@ Partial Public Class frmBankSetup
         Dim s As Integer
         Dim w As Single
         Dim Num As Integer = 1
-        Dim v509 As Integer
+        Dim TicksPerUnit As Integer
         Dim cf As Font
         Dim WithInchCM As String
 
         If frmMain.chequeMeasurement = eMeasure.Centimeter Then
             s = fTwipsToPixels(567, e_Vertical, Me)
             WithInchCM = "CM"
-            v509 = 10
+            TicksPerUnit = 10
         Else
             s = fTwipsToPixels(1440, e_Vertical, Me)
             WithInchCM = "Inch"
-            v509 = 20
+            TicksPerUnit = 20
         End If
         cf = New Font("Tahoma", 8, FontStyle.Regular)
         e.Graphics.DrawString(WithInchCM, cf, Brushes.Blue, 1, 0)
 
-        w = CSng((s / v509))
+        w = CSng(s / TicksPerUnit)
         Do While w < picHRuler.Width
-            For i = 1 To v509
-                If i = v509 Then
+            For i = 1 To TicksPerUnit
+                If i = TicksPerUnit Then
                     e.Graphics.DrawLine(System.Drawing.Pens.Black, w, 0, w, picHRuler.Height)
                     e.Graphics.DrawString(Num.ToString, cf, Brushes.Black, w, 0)
-                ElseIf i = Int(v509 * 0.75) Then
+                ElseIf i = Int(TicksPerUnit * 0.75) Then
                     Dim y As Single = picHRuler.Height - (picHRuler.Height * 0.25)
                     e.Graphics.DrawLine(System.Drawing.Pens.Black, w, y, w, picHRuler.Height)
-                ElseIf i = Int(v509 * 0.5) Then
+                ElseIf i = Int(TicksPerUnit * 0.5) Then
                     Dim y As Single = picHRuler.Height - (picHRuler.Height * 0.5)
                     e.Graphics.DrawLine(System.Drawing.Pens.Black, w, y, w, picHRuler.Height)
-                ElseIf i = v509 * 0.25 Then
+                ElseIf i = TicksPerUnit * 0.25 Then
                     Dim y As Single = picHRuler.Height - (picHRuler.Height * 0.25)
                     e.Graphics.DrawLine(System.Drawing.Pens.Black, w, y, w, picHRuler.Height)
                 Else
                     Dim y As Single = picHRuler.Height - (picHRuler.Height * 0.25)
                     e.Graphics.DrawLine(System.Drawing.Pens.Black, w, y, w, picHRuler.Height)
                 End If
-                w += s / v509
+                w += s / TicksPerUnit
             Next i
             Num += 1
         Loop
@@ -346,33 +346,33 @@ Partial Public Class frmBankSetup
     Private Sub picCheque_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picCheque.Paint
         Dim i, s As Integer
         Dim w As Single
-        Dim v509 As Integer
-        Dim v5090 As Integer
+        Dim LinesPerUnit As Integer
+        Dim TicksPerUnit As Integer
         If chkDrawGrid.Checked = True Then
             If frmMain.chequeMeasurement = eMeasure.Centimeter Then
                 s = fTwipsToPixels(567, e_Vertical, Me)
-                v5090 = 10
+                TicksPerUnit = 10
             Else
                 s = fTwipsToPixels(1440, e_Vertical, Me)
-                v5090 = 20
+                TicksPerUnit = 20
             End If
             ' The grid uses one line per five ruler ticks: 10 / 5 = 2 lines per centimetre (every
             ' 5 mm), and 20 / 5 = 4 lines per inch (every quarter inch).
-            v509 = CInt(v5090 / 5)
+            LinesPerUnit = CInt(TicksPerUnit / 5)
 
-            w = CSng((s / v509))
+            w = CSng(s / LinesPerUnit)
             Do While w < picCheque.Height
-                For i = 1 To v509
+                For i = 1 To LinesPerUnit
                     e.Graphics.DrawLine(System.Drawing.Pens.DarkGray, 0, w, picCheque.Width, w)
-                    w += s / v509
+                    w += s / LinesPerUnit
                 Next i
             Loop
 
-            w = CSng((s / v509))
+            w = CSng(s / LinesPerUnit)
             Do While w < picCheque.Width
-                For i = 1 To v509
+                For i = 1 To LinesPerUnit
                     e.Graphics.DrawLine(System.Drawing.Pens.DarkGray, w, 0, w, picCheque.Height)
-                    w += (s / v509)
+                    w += s / LinesPerUnit
                 Next i
             Loop
         End If
