@@ -277,7 +277,7 @@ ErrorHandler:
             If Not frmChequeLocation.Visible Then
                 PageWidth = fTwipsToPrinter(ChequeWidth)
                 GGI = fTwipsToPrinter(500)
-                PageHeight = fTwipsToPrinter(720)
+                PageHeight = fTwipsToPrinter(CutHeight)
 
                 .DrawString(cboBanks.Text & " - Sample Output", New Font("Arial", 11.0!, FontStyle.Bold), Brushes.Black, 0.0F, 0.0F)
                 .DrawLine(Pens.Black, 0, GGI, PageWidth, GGI)
@@ -295,7 +295,7 @@ ErrorHandler:
             End If
         End With
 
-        PrintCheque(cboDateType.SelectedIndex, True, Labels, 2, MaxI, e.Graphics, PrintSample)
+        PrintCheque(cboDateType.SelectedIndex, True, Labels, PageOrientation.Portrait, MaxI, e.Graphics, PrintSample)
 
 Restore:
         For i = 0 To 13
@@ -349,7 +349,7 @@ ErrorHandler:
             PageHeight = fTwipsToPrinter(ChequeHeight)
 
             GG = fTwipsToPrinter(500)
-            MultipleLabelWidth = fTwipsToPrinter(720)
+            MultipleLabelWidth = fTwipsToPrinter(CutHeight)
 
             .DrawString(cboBanks.Text, New Font("Arial", 12.0!, FontStyle.Bold), Brushes.Black, 0, 0)
 

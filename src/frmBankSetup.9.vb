@@ -75,7 +75,7 @@ Partial Public Class frmBankSetup
         PrintSample.DocumentName = "Print sample cheque"
         ' PaperSize is in hundredths of an inch, so 827 x 1169 is 8.27 x 11.69 inches.
         PrintSample.DefaultPageSettings.PaperSize = New System.Drawing.Printing.PaperSize("A4", 827, 1169)
-        If intOrientationTemp = 1 Then
+        If intOrientationTemp = PageOrientation.Landscape Then
             PrintSample.DefaultPageSettings.Landscape = False
         Else
             PrintSample.DefaultPageSettings.Landscape = True

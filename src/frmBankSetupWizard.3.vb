@@ -447,7 +447,7 @@ L0:
             lBottom = mGraphic.fTwipsToPrinter(500)
             ' 720 twips is half an inch, the length of the diagonal corner marks at top-left and
             ' bottom-right.
-            lArrowSize = mGraphic.fTwipsToPrinter(720)
+            lArrowSize = mGraphic.fTwipsToPrinter(CutHeight)
             g.DrawString(txtBankName.Text & " (" & txtBankCode.Text & ") - Sample Output", _
                         New Font("Arial", 11, FontStyle.Bold), _
                         Brushes.Black, 0, 0)
@@ -513,7 +513,7 @@ L0:
         mChequePrint.PrintCheque(cboDateType.SelectedIndex, _
                                  True, _
                                  Labels, _
-                                 2, _
+                                 PageOrientation.Portrait, _
                                  lChequeHeight, _
                                  g, _
                                  PrintFieldsSample)
@@ -565,7 +565,7 @@ L0:
         cheque_height = mGraphic.fTwipsToPrinter(ChequeHeight)
 
         Vert_StartBookMeasure = mGraphic.fTwipsToPrinter(500)
-        arrowsize = mGraphic.fTwipsToPrinter(720)
+        arrowsize = mGraphic.fTwipsToPrinter(CutHeight)
         g.DrawString(txtBankName.Text & " (" & txtBankCode.Text & ")", _
                     New Font("Arial", 12, FontStyle.Bold), _
                     Brushes.Black, 0, 0)

@@ -262,7 +262,7 @@ eh:
         Next
 
         '''print the Label(0) to (12) - date, amounts, recipient and amount in words -----
-        mChequePrint.PrintCheque(cboDateType.SelectedIndex, True, Labels, 2, fTwipsToPrinter(ChequeHeight), objGraphic, PrintSample)
+        mChequePrint.PrintCheque(cboDateType.SelectedIndex, True, Labels, PageOrientation.Portrait, fTwipsToPrinter(ChequeHeight), objGraphic, PrintSample)
     End Sub
 
 #End Region

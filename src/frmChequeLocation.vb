@@ -205,7 +205,7 @@ L0:
         Next
 
         'Sends instructions for printing
-        PrintCheque(frmBankSetup.cboDateType.SelectedIndex, True, frmBankSetup.Labels, 2, mGraphic.fTwipsToPrinter(frmBankSetup.ChequeHeight), g, PrintSample)
+        PrintCheque(frmBankSetup.cboDateType.SelectedIndex, True, frmBankSetup.Labels, PageOrientation.Portrait, mGraphic.fTwipsToPrinter(frmBankSetup.ChequeHeight), g, PrintSample)
     End Sub
 
     Private Sub btnTopLeft_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTopLeft.Click

@@ -24,11 +24,11 @@ Public Class frmLogin
     End Sub
 
     Private Sub txtUserID_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        If Asc(e.KeyChar) = 13 Then txtPass.Focus()
+        If Asc(e.KeyChar) = Keys.Return Then txtPass.Focus()
     End Sub
 
     Private Sub txtPass_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPass.KeyPress
-        If Asc(e.KeyChar) = 13 Then Call ValidatePassword()
+        If Asc(e.KeyChar) = Keys.Return Then Call ValidatePassword()
     End Sub
 
     Private Sub btnOK_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles btnOK.KeyDown

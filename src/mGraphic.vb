@@ -46,7 +46,7 @@ Module mGraphic
         g = varForm.CreateGraphics
 
         'Determine the direction
-        If lngDirection = 0 Then
+        If lngDirection = e_Horizontal Then
             ' 1440 twips make one inch. At 96 DPI, 1440 twips give 96 pixels. Storing into a Long
             ' rounds the fractional part.
             lngPixels = (lngTwips / 1440) * g.DpiX
@@ -67,7 +67,7 @@ Module mGraphic
         Dim g As Graphics
         g = varForm.CreateGraphics
         'Determine the direction
-        If lngDirection = 0 Then
+        If lngDirection = e_Horizontal Then
             lngTwips = (lngPixels / g.DpiX) * 1440
         Else
             lngTwips = (lngPixels / g.DpiY) * 1440
