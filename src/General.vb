@@ -27,7 +27,7 @@ Module General
         If d_key Is Nothing = True Then
             txtDatapath = Application.StartupPath
         Else
-            txtDatapath = CType(d_key.GetValue("DataDir", Application.StartupPath), String)
+            txtDatapath = d_key.GetValue("DataDir", Application.StartupPath)
         End If
 
         ChequeDB = Nothing

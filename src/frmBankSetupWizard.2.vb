@@ -235,14 +235,14 @@ ErrHandler:
         If Not RefreshInProgress Then
             ' Converts the entered size to pixels with the current scale. CLng rounds half to
             ' even.
-            ChequeHeight = CLng(txtChequeHeight.Value * CDec(mGraphic.MScale))
+            ChequeHeight = CLng(txtChequeHeight.Value * mGraphic.MScale)
             AdjustChequeSize()
         End If
     End Sub
 
     Private Sub txtChequeWidth_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtChequeWidth.ValueChanged
         If Not RefreshInProgress Then
-            ChequeWidth = CLng(txtChequeWidth.Value * CDec(mGraphic.MScale))
+            ChequeWidth = CLng(txtChequeWidth.Value * mGraphic.MScale)
             AdjustChequeSize()
         End If
     End Sub

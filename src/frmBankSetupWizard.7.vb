@@ -40,7 +40,7 @@ Partial Public Class frmBankSetupWizard
             ' The style is stored as the integer value of the FontStyle flags. For example, 3 is
             ' Bold plus Italic.
             Dim TmpFontStyle As FontStyle = GetFileAsText(12)
-            Labels(0).Font = New Font(TmpFontName, CSng(TmpFontSize), TmpFontStyle)
+            Labels(0).Font = New Font(TmpFontName, TmpFontSize, TmpFontStyle)
 
             Labels(1).Left = fTwipsToPixels(CLng(GetFileAsText(13)), e_Horizontal, Me)
             Labels(1).Top = fTwipsToPixels(CLng(GetFileAsText(14)), e_Vertical, Me)
@@ -48,7 +48,7 @@ Partial Public Class frmBankSetupWizard
             TmpFontName = GetFileAsText(16)
             TmpFontSize = Val(GetFileAsText(17))
             TmpFontStyle = GetFileAsText(18)
-            Labels(1).Font = New Font(TmpFontName, CSng(TmpFontSize), TmpFontStyle)
+            Labels(1).Font = New Font(TmpFontName, TmpFontSize, TmpFontStyle)
 
             Labels(2).Left = fTwipsToPixels(CLng(GetFileAsText(19)), e_Horizontal, Me)
             Labels(2).Top = fTwipsToPixels(CLng(GetFileAsText(20)), e_Vertical, Me)
@@ -56,7 +56,7 @@ Partial Public Class frmBankSetupWizard
             TmpFontName = GetFileAsText(22)
             TmpFontSize = Val(GetFileAsText(23))
             TmpFontStyle = GetFileAsText(24)
-            Labels(2).Font = New Font(TmpFontName, CSng(TmpFontSize), TmpFontStyle)
+            Labels(2).Font = New Font(TmpFontName, TmpFontSize, TmpFontStyle)
 
             Labels(3).Left = fTwipsToPixels(CLng(GetFileAsText(25)), e_Horizontal, Me)
             Labels(3).Top = fTwipsToPixels(CLng(GetFileAsText(26)), e_Vertical, Me)
@@ -64,7 +64,7 @@ Partial Public Class frmBankSetupWizard
             TmpFontName = GetFileAsText(28)
             TmpFontSize = Val(GetFileAsText(29))
             TmpFontStyle = GetFileAsText(30)
-            Labels(3).Font = New Font(TmpFontName, CSng(TmpFontSize), TmpFontStyle)
+            Labels(3).Font = New Font(TmpFontName, TmpFontSize, TmpFontStyle)
 
             Labels(4).Left = fTwipsToPixels(CLng(GetFileAsText(31)), e_Horizontal, Me)
             Labels(4).Top = fTwipsToPixels(CLng(GetFileAsText(32)), e_Vertical, Me)
@@ -72,7 +72,7 @@ Partial Public Class frmBankSetupWizard
             TmpFontName = GetFileAsText(34)
             TmpFontSize = Val(GetFileAsText(35))
             TmpFontStyle = GetFileAsText(36)
-            Labels(4).Font = New Font(TmpFontName, CSng(TmpFontSize), TmpFontStyle)
+            Labels(4).Font = New Font(TmpFontName, TmpFontSize, TmpFontStyle)
 
             ' Labels 5 to 12 store only left, top and width. Their font is the single set in
             ' fields 61 to 63.
@@ -112,7 +112,7 @@ Partial Public Class frmBankSetupWizard
             TmpFontSize = Val(GetFileAsText(62))
             TmpFontStyle = GetFileAsText(63)
             For i As Integer = 5 To 12
-                Labels(i).Font = New Font(TmpFontName, CSng(TmpFontSize), TmpFontStyle)
+                Labels(i).Font = New Font(TmpFontName, TmpFontSize, TmpFontStyle)
             Next
 
             chkPrintMemo.Checked = CBool(GetFileAsText(64))
@@ -123,7 +123,7 @@ Partial Public Class frmBankSetupWizard
             TmpFontName = GetFileAsText(68)
             TmpFontSize = Val(GetFileAsText(69))
             TmpFontStyle = GetFileAsText(70)
-            Labels(13).Font = New Font(TmpFontName, CSng(TmpFontSize), TmpFontStyle)
+            Labels(13).Font = New Font(TmpFontName, TmpFontSize, TmpFontStyle)
 
             ' Setting Checked to its current value raises no CheckedChanged, so the box is cleared
             ' first to make the handler run even when it was already ticked.
@@ -131,8 +131,8 @@ Partial Public Class frmBankSetupWizard
             chkShowChequeImage.Checked = True
             ' The sizes must be in the NumericUpDown controls before AdjustChequeSize runs. A
             ' value outside a control's Minimum or Maximum throws and ends up in Err_Handler.
-            txtChequeHeight.Value = CDbl(ChequeHeight) / MScale
-            txtChequeWidth.Value = CDbl(ChequeWidth) / MScale
+            txtChequeHeight.Value = ChequeHeight / MScale
+            txtChequeWidth.Value = ChequeWidth / MScale
             AdjustChequeSize()
             CheckDate()
             CheckPrintMemo()

@@ -159,7 +159,7 @@ Module mChequePrint
         If ChequeOrientation = PageOrientation.Landscape Then
             intTop = 0
         ElseIf ChequeOrientation = PageOrientation.Portrait Then
-            intTop = CInt(CSng(CSng(DCheque.DefaultPageSettings.PaperSize.Height) - CSng(ChequeHeight)))
+            intTop = CInt(DCheque.DefaultPageSettings.PaperSize.Height - ChequeHeight)
         End If
         intTop = 0
         For i = 0 To 14

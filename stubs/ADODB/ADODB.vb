@@ -327,7 +327,7 @@ Namespace ADODB
             Dim column As Field = Fields(m.Groups(1).Value)
             Dim wanted As String = m.Groups(2).Value.Replace("''", "'")
             Position += SkipRecords
-            While Not EOF AndAlso Not String.Equals(CStr(column.Value & ""), wanted, StringComparison.OrdinalIgnoreCase)
+            While Not EOF AndAlso Not String.Equals(column.Value & "", wanted, StringComparison.OrdinalIgnoreCase)
                 Position += 1
             End While
         End Sub
