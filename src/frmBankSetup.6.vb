@@ -137,9 +137,6 @@ Partial Public Class frmBankSetup
 
 
         Dim SQLstring As String
-        ' Doubling each double quote keeps a value inside its double-quoted SQL literal, e.g.
-        ' Bob"s becomes Bob""s.
-        Dim SqlText As Func(Of String, String) = Function(s As String) Replace(s, """", """""")
         ' The VALUES must follow the column list one for one, so adding or moving a column means
         ' changing both lists in step. BankAdd and Notes are always written as empty strings.
         ' Positions are converted from pixels to twips, with 0 for left and width and 1 for top.

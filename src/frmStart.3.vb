@@ -83,18 +83,17 @@ Partial Public Class frmStart
 
         Next i
 
-        Dim rsBank As ADODB.Recordset = rsData
-        rsBank.Open("SELECT * FROM BankDetails", ChequeDB, ADODB.CursorTypeEnum.adOpenStatic)
+        rsData.Open("SELECT * FROM BankDetails", ChequeDB, ADODB.CursorTypeEnum.adOpenStatic)
 
         ' Stored bank rows mean the bank count and bank detail pages are skipped.
-        If rsBank.EOF Then
+        If rsData.EOF Then
             GotBankData = False
         Else
             GotBankData = True
 
         End If
-        rsBank.Close()
-        rsBank = Nothing
+        rsData.Close()
+        rsData = Nothing
 
         LoadPrivacyPolicy()
         ShowPage()
