@@ -309,22 +309,22 @@ ErrHandler:
         Dim iCount As Integer = 1
         Dim rFont As System.Drawing.Font
         Dim maxI As Integer
-        Dim [cType] As String
+        Dim UnitName As String
         Dim rPos As Single
 
         If frmMain.chequeMeasurement = eMeasure.Centimeter Then
             Count = mGraphic.fTwipsToPixels(567, e_Vertical, Me)
-            [cType] = "CM"
+            UnitName = "CM"
             maxI = 10
         Else
             Count = mGraphic.fTwipsToPixels(1440, e_Vertical, Me)
-            [cType] = "Inch"
+            UnitName = "Inch"
             maxI = 20
         End If
 
         rFont = New System.Drawing.Font("Tahoma", 8, FontStyle.Regular)
         ' Shows the unit name at the ruler's origin.
-        e.Graphics.DrawString([cType], rFont, Brushes.Blue, 1.0!, 0.0!)
+        e.Graphics.DrawString(UnitName, rFont, Brushes.Blue, 1.0!, 0.0!)
 
         tPos = Count / maxI
 

@@ -227,15 +227,15 @@ Partial Public Class frmBankSetupWizard
     End Sub
 
     Public Sub AdjustChequeSize()
-        Dim lTwips As Long
-        lTwips = mGraphic.fTwipsToPixels(ChequeWidth, e_Horizontal, Me)
+        Dim lPixels As Long
+        lPixels = mGraphic.fTwipsToPixels(ChequeWidth, e_Horizontal, Me)
 
         ' The picture is 2 pixels larger than the converted cheque size, and the rulers copy the
         ' final size so their marks line up with it.
-        picCheque.Width = lTwips + 2
+        picCheque.Width = lPixels + 2
 
-        lTwips = mGraphic.fTwipsToPixels(ChequeHeight, e_Vertical, Me)
-        picCheque.Height = lTwips + 2
+        lPixels = mGraphic.fTwipsToPixels(ChequeHeight, e_Vertical, Me)
+        picCheque.Height = lPixels + 2
         picCheque.Top = 0
         picCheque.Left = 0
         picHRuler.Width = picCheque.Width

@@ -585,7 +585,7 @@ eh:
     ''' </summary>
     Private Function ValidatePage() As Boolean
         Dim IsValid As Boolean = True
-        Dim ShellCommand As String
+        Dim BankFilePath As String
         Select Case CurrentPage
             Case 1
                 If txtBankName.Text = "" Then
@@ -614,12 +614,12 @@ eh:
                     Else
                         ' An imported file path takes precedence over a list selection.
                         If lbl2TemplateFilePath.Text <> "" Then
-                            ShellCommand = lbl2TemplateFilePath.Text
+                            BankFilePath = lbl2TemplateFilePath.Text
                         Else
-                            ShellCommand = Application.StartupPath & "\Bank Files\" & lbTemplateFile.SelectedItem.ToString
+                            BankFilePath = Application.StartupPath & "\Bank Files\" & lbTemplateFile.SelectedItem.ToString
                         End If
 
-                        If ImportBank(ShellCommand) = True Then
+                        If ImportBank(BankFilePath) = True Then
                             NextPage = 4
                         Else
                             'When open file failed
