@@ -258,14 +258,15 @@ ErrorHandler:
         On Error GoTo ErrorHandler
 
         Dim i As Integer
-        Dim MaxI, GGI As Long
-        Dim PageHeight, PageWidth As Long
+        Dim lChequeHeight, lFrameTop As Long
+        Dim lArrowSize, lChequeWidth As Long
 
         ' The cheque height is in twips; the frame sizes and label offset below go through the
         ' same conversion.
-        MaxI = fTwipsToPrinter(ChequeHeight)
+        lChequeHeight = fTwipsToPrinter(ChequeHeight)
 
-        ' Labels move down by the header offset so they print inside the frame that starts at GGI.
+        ' Labels move down by the header offset so they print inside the frame that starts at
+        ' lFrameTop.
         ' The loop after PrintCheque moves them back, after an error too.
         For i = 0 To 13
             Labels(i).Top += fTwipsToPrinter(500)
@@ -275,27 +276,27 @@ ErrorHandler:
             ' The header, frame, cut lines and instructions print only when frmChequeLocation is
             ' hidden. Otherwise only the fields print.
             If Not frmChequeLocation.Visible Then
-                PageWidth = fTwipsToPrinter(ChequeWidth)
-                GGI = fTwipsToPrinter(500)
-                PageHeight = fTwipsToPrinter(CutHeight)
+                lChequeWidth = fTwipsToPrinter(ChequeWidth)
+                lFrameTop = fTwipsToPrinter(500)
+                lArrowSize = fTwipsToPrinter(CutHeight)
 
                 .DrawString(cboBanks.Text & " - Sample Output", New Font("Arial", 11.0!, FontStyle.Bold), Brushes.Black, 0.0F, 0.0F)
-                .DrawLine(Pens.Black, 0, GGI, PageWidth, GGI)
-                .DrawLine(Pens.Black, 0, GGI, 0, MaxI + GGI)
-                .DrawLine(Pens.Black, 0, GGI + MaxI, PageWidth, MaxI + GGI)
-                .DrawLine(Pens.Black, PageWidth, GGI, PageWidth, GGI + MaxI)
+                .DrawLine(Pens.Black, 0, lFrameTop, lChequeWidth, lFrameTop)
+                .DrawLine(Pens.Black, 0, lFrameTop, 0, lChequeHeight + lFrameTop)
+                .DrawLine(Pens.Black, 0, lFrameTop + lChequeHeight, lChequeWidth, lChequeHeight + lFrameTop)
+                .DrawLine(Pens.Black, lChequeWidth, lFrameTop, lChequeWidth, lFrameTop + lChequeHeight)
                 ' The corner diagonals are the cut lines the instructions refer to. The cheque's
                 ' top-left and bottom-right corners slip into them.
-                .DrawLine(Pens.Gray, 0, GGI + PageHeight, PageHeight, GGI)
-                .DrawLine(Pens.Black, PageWidth - PageHeight, GGI + MaxI, PageWidth, MaxI + GGI - PageHeight)
+                .DrawLine(Pens.Gray, 0, lFrameTop + lArrowSize, lArrowSize, lFrameTop)
+                .DrawLine(Pens.Black, lChequeWidth - lArrowSize, lFrameTop + lChequeHeight, lChequeWidth, lChequeHeight + lFrameTop - lArrowSize)
 
-                .DrawString("Instruction:", New Font("Arial", 11.0!, FontStyle.Bold), Brushes.Black, 0, MaxI + GGI * 2)
-                .DrawString("1. Cut the dotted line with a small knife" & vbNewLine & "2. Place the cheque beneath this paper. Insert both top-left and bottom-right of the corners of the cheque into the hole you just cut." & vbNewLine & "3. Hold both cheque and paper up to a light source which will shine through both papers." & vbNewLine & "4. Adjust the misaligned word." & vbNewLine & vbNewLine & "Please refer to the manual for more information.", New Font("Arial", 11.0!, FontStyle.Regular), Brushes.Black, 0, MaxI + GGI * 3)
-                .DrawString("www.product.example", New Font("Arial", 11.0!, FontStyle.Regular), Brushes.Black, 0, e.PageBounds.Height - GGI)
+                .DrawString("Instruction:", New Font("Arial", 11.0!, FontStyle.Bold), Brushes.Black, 0, lChequeHeight + lFrameTop * 2)
+                .DrawString("1. Cut the dotted line with a small knife" & vbNewLine & "2. Place the cheque beneath this paper. Insert both top-left and bottom-right of the corners of the cheque into the hole you just cut." & vbNewLine & "3. Hold both cheque and paper up to a light source which will shine through both papers." & vbNewLine & "4. Adjust the misaligned word." & vbNewLine & vbNewLine & "Please refer to the manual for more information.", New Font("Arial", 11.0!, FontStyle.Regular), Brushes.Black, 0, lChequeHeight + lFrameTop * 3)
+                .DrawString("www.product.example", New Font("Arial", 11.0!, FontStyle.Regular), Brushes.Black, 0, e.PageBounds.Height - lFrameTop)
             End If
         End With
 
-        PrintCheque(cboDateType.SelectedIndex, True, Labels, PageOrientation.Portrait, MaxI, e.Graphics, PrintSample)
+        PrintCheque(cboDateType.SelectedIndex, True, Labels, PageOrientation.Portrait, lChequeHeight, e.Graphics, PrintSample)
 
 Restore:
         For i = 0 To 13
@@ -328,10 +329,10 @@ ErrorHandler:
     Private Sub PrintRuler_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintRuler.PrintPage
         On Error GoTo ErrorHandler
 
-        Dim GG As Long
+        Dim lFrameTop As Long
         Dim RulerY As Single
-        Dim LabelTop, LabelRight As Single
-        Dim MultipleLabelWidth As Long
+        Dim TickHeight, TickWidth As Single
+        Dim lArrowSize As Long
         Dim FontRuler As Font
         Dim RulerUnit As Integer
         Dim RulerUnit1 As Single
@@ -340,30 +341,30 @@ ErrorHandler:
         Dim UnitX As Single
         Dim LineY As Single
         Dim Unit, UnitL As Integer
-        Dim PageWidth, PageHeight As Long
+        Dim lChequeWidth, lChequeHeight As Long
 
         With e.Graphics
-            ' This is the same frame as on the sample sheet: the top edge sits at GG, with corner
-            ' cut lines MultipleLabelWidth long.
-            PageWidth = fTwipsToPrinter(ChequeWidth)
-            PageHeight = fTwipsToPrinter(ChequeHeight)
+            ' This is the same frame as on the sample sheet: the top edge sits at lFrameTop, with
+            ' corner cut lines lArrowSize long.
+            lChequeWidth = fTwipsToPrinter(ChequeWidth)
+            lChequeHeight = fTwipsToPrinter(ChequeHeight)
 
-            GG = fTwipsToPrinter(500)
-            MultipleLabelWidth = fTwipsToPrinter(CutHeight)
+            lFrameTop = fTwipsToPrinter(500)
+            lArrowSize = fTwipsToPrinter(CutHeight)
 
             .DrawString(cboBanks.Text, New Font("Arial", 12.0!, FontStyle.Bold), Brushes.Black, 0, 0)
 
-            .DrawLine(Pens.Black, 0, GG, PageWidth, GG)
-            .DrawLine(Pens.Black, 0, GG, 0, PageHeight + GG)
-            .DrawLine(Pens.Black, 0, GG + MultipleLabelWidth, MultipleLabelWidth, GG)
-            .DrawLine(Pens.Black, PageWidth - MultipleLabelWidth, GG + PageHeight, PageWidth, PageHeight + GG - MultipleLabelWidth)
+            .DrawLine(Pens.Black, 0, lFrameTop, lChequeWidth, lFrameTop)
+            .DrawLine(Pens.Black, 0, lFrameTop, 0, lChequeHeight + lFrameTop)
+            .DrawLine(Pens.Black, 0, lFrameTop + lArrowSize, lArrowSize, lFrameTop)
+            .DrawLine(Pens.Black, lChequeWidth - lArrowSize, lFrameTop + lChequeHeight, lChequeWidth, lChequeHeight + lFrameTop - lArrowSize)
 
             ' The length of a full tick. Shorter ticks are fractions of it.
-            LabelTop = fTwipsToPrinter(375)
-            LabelRight = fTwipsToPrinter(375)
+            TickHeight = fTwipsToPrinter(375)
+            TickWidth = fTwipsToPrinter(375)
             Dim TempGrid As Single = fTwipsToPrinter(100)
 
-            RulerY = PageHeight + GG
+            RulerY = lChequeHeight + lFrameTop
 
             ' 567 twips is about one centimetre and 1440 twips is one inch. A centimetre is split
             ' into 10 ticks, which are millimetres, and an inch into 20.
@@ -380,7 +381,7 @@ ErrorHandler:
             FontRuler = New Font("Tahoma", 9, FontStyle.Regular)
             ' The horizontal ruler runs along the bottom edge of the frame, with its ticks
             ' pointing down.
-            .DrawLine(Pens.Black, 0, RulerY, PageWidth, RulerY)
+            .DrawLine(Pens.Black, 0, RulerY, lChequeWidth, RulerY)
             .DrawString(UnitName, FontRuler, Brushes.Black, fTwipsToPrinter(10), RulerY + TempGrid)
 
             ' The tick spacing. "/" gives a fractional step even though both operands are
@@ -389,26 +390,26 @@ ErrorHandler:
             RulerPage = 1
             ' The outer loop counts whole units in RulerPage. The inner If stops drawing past the
             ' edge while the For loop completes.
-            While RulerUnit1 < PageWidth
+            While RulerUnit1 < lChequeWidth
                 For UnitL = 1 To Unit
-                    If RulerUnit1 < PageWidth Then
+                    If RulerUnit1 < lChequeWidth Then
                         ' Tick lengths: full length with a number at each unit mark, 0.7 at the
                         ' half and 0.3 elsewhere. For centimetres Unit * 0.25 is 2.5, so that test
                         ' never matches. The 0.75 and 0.25 branches draw the same as the default.
                         If UnitL = Unit Then
-                            .DrawLine(Pens.Black, RulerUnit1, RulerY, RulerUnit1, RulerY + LabelTop)
+                            .DrawLine(Pens.Black, RulerUnit1, RulerY, RulerUnit1, RulerY + TickHeight)
                             .DrawString(RulerPage.ToString, FontRuler, Brushes.Black, RulerUnit1, RulerY + TempGrid)
                         ElseIf UnitL = Int(Unit * 0.75) Then
-                            LineY = RulerY + LabelTop * 0.3
+                            LineY = RulerY + TickHeight * 0.3
                             .DrawLine(Pens.Black, RulerUnit1, LineY, RulerUnit1, RulerY)
                         ElseIf UnitL = Int(Unit * 0.5) Then
-                            LineY = RulerY + LabelTop * 0.7
+                            LineY = RulerY + TickHeight * 0.7
                             .DrawLine(Pens.Black, RulerUnit1, LineY, RulerUnit1, RulerY)
                         ElseIf UnitL = Unit * 0.25 Then
-                            LineY = RulerY + LabelTop * 0.3
+                            LineY = RulerY + TickHeight * 0.3
                             .DrawLine(Pens.Black, RulerUnit1, LineY, RulerUnit1, RulerY)
                         Else
-                            LineY = RulerY + LabelTop * 0.3
+                            LineY = RulerY + TickHeight * 0.3
                             .DrawLine(Pens.Black, RulerUnit1, LineY, RulerUnit1, RulerY)
                         End If
                     End If
@@ -417,29 +418,29 @@ ErrorHandler:
                 RulerPage = RulerPage + 1
             End While
 
-            ' The vertical ruler runs down the right edge, measured from the frame top GG, with
-            ' its ticks pointing right.
-            .DrawLine(Pens.Black, PageWidth, GG, PageWidth, GG + PageHeight)
+            ' The vertical ruler runs down the right edge, measured from the frame top lFrameTop,
+            ' with its ticks pointing right.
+            .DrawLine(Pens.Black, lChequeWidth, lFrameTop, lChequeWidth, lFrameTop + lChequeHeight)
             RulerUnit1 = RulerUnit / Unit
             RulerPage = 1
-            While RulerUnit1 < PageHeight
+            While RulerUnit1 < lChequeHeight
                 For UnitL = 1 To Unit
-                    If RulerUnit1 < PageHeight Then
+                    If RulerUnit1 < lChequeHeight Then
                         If UnitL = Unit Then
-                            .DrawLine(Pens.Black, PageWidth + LabelRight, GG + RulerUnit1, PageWidth, GG + RulerUnit1)
-                            .DrawString(RulerPage.ToString, FontRuler, Brushes.Black, PageWidth + fTwipsToPrinter(100), GG + RulerUnit1)
+                            .DrawLine(Pens.Black, lChequeWidth + TickWidth, lFrameTop + RulerUnit1, lChequeWidth, lFrameTop + RulerUnit1)
+                            .DrawString(RulerPage.ToString, FontRuler, Brushes.Black, lChequeWidth + fTwipsToPrinter(100), lFrameTop + RulerUnit1)
                         ElseIf UnitL = Int(Unit * 0.75) Then
-                            UnitX = PageWidth + LabelRight * 0.3
-                            .DrawLine(Pens.Black, UnitX, GG + RulerUnit1, PageWidth, GG + RulerUnit1)
+                            UnitX = lChequeWidth + TickWidth * 0.3
+                            .DrawLine(Pens.Black, UnitX, lFrameTop + RulerUnit1, lChequeWidth, lFrameTop + RulerUnit1)
                         ElseIf UnitL = Int(Unit * 0.5) Then
-                            UnitX = PageWidth + LabelRight * 0.7
-                            .DrawLine(Pens.Black, UnitX, GG + RulerUnit1, PageWidth, GG + RulerUnit1)
+                            UnitX = lChequeWidth + TickWidth * 0.7
+                            .DrawLine(Pens.Black, UnitX, lFrameTop + RulerUnit1, lChequeWidth, lFrameTop + RulerUnit1)
                         ElseIf UnitL = Unit * 0.25 Then
-                            UnitX = PageWidth + LabelRight * 0.3
-                            .DrawLine(Pens.Black, UnitX, GG + RulerUnit1, PageWidth, GG + RulerUnit1)
+                            UnitX = lChequeWidth + TickWidth * 0.3
+                            .DrawLine(Pens.Black, UnitX, lFrameTop + RulerUnit1, lChequeWidth, lFrameTop + RulerUnit1)
                         Else
-                            UnitX = PageWidth + LabelRight * 0.3
-                            .DrawLine(Pens.Black, UnitX, GG + RulerUnit1, PageWidth, GG + RulerUnit1)
+                            UnitX = lChequeWidth + TickWidth * 0.3
+                            .DrawLine(Pens.Black, UnitX, lFrameTop + RulerUnit1, lChequeWidth, lFrameTop + RulerUnit1)
                         End If
                     End If
                     RulerUnit1 = RulerUnit1 + RulerUnit / Unit
@@ -447,9 +448,9 @@ ErrorHandler:
                 RulerPage = RulerPage + 1
             End While
 
-            .DrawString("Instruction:", New Font("Arial", 11.0!, FontStyle.Bold), Brushes.Black, 0, PageHeight + GG * 2)
-            .DrawString("1. Cut the dotted line with a small knife." & vbNewLine & "2. Place the cheque on top of this paper with the top-left and bottom-right corners of the cheque inserted into the hole you just cut." & vbNewLine & "3. Measure the words accordingly." & vbNewLine & vbNewLine & "Please follow the instruction in the manual to align the word.", New Font("Arial", 11.0!, FontStyle.Regular), Brushes.Black, 0, PageHeight + GG * 3)
-            .DrawString("www.product.example", New Font("Arial", 11.0!, FontStyle.Regular), Brushes.Black, 0, e.PageBounds.Height - GG)
+            .DrawString("Instruction:", New Font("Arial", 11.0!, FontStyle.Bold), Brushes.Black, 0, lChequeHeight + lFrameTop * 2)
+            .DrawString("1. Cut the dotted line with a small knife." & vbNewLine & "2. Place the cheque on top of this paper with the top-left and bottom-right corners of the cheque inserted into the hole you just cut." & vbNewLine & "3. Measure the words accordingly." & vbNewLine & vbNewLine & "Please follow the instruction in the manual to align the word.", New Font("Arial", 11.0!, FontStyle.Regular), Brushes.Black, 0, lChequeHeight + lFrameTop * 3)
+            .DrawString("www.product.example", New Font("Arial", 11.0!, FontStyle.Regular), Brushes.Black, 0, e.PageBounds.Height - lFrameTop)
 
         End With
 

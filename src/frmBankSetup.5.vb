@@ -5,7 +5,7 @@ Partial Public Class frmBankSetup
     Private Sub btnExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExport.Click
         On Error GoTo LocalError
         Dim regEBF As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey("Software\\calriLix\\ezyCheque Lite Edition\\Settings", True)
-        Dim strExportFileName As String
+        Dim strExportData As String
 
         SaveFile.Title = "Export Bank Data"
         ' OpenSubKey returns Nothing when the key is missing. The dialog then starts in the Bank
@@ -23,7 +23,7 @@ Partial Public Class frmBankSetup
             ' comma inside any value, a font name included, would shift every later index on
             ' import; font sizes are written with a point whatever the system's culture. Left and
             ' Width pass 0 and Top passes 1, matching the import.
-            strExportFileName = ChequeOrientation & "," & _
+            strExportData = ChequeOrientation & "," & _
                                 ChequeWidth & "," & _
                                 ChequeHeight & "," & _
                                 ChequeTop & "," & _
@@ -94,7 +94,7 @@ Partial Public Class frmBankSetup
                                   Trim(Str(Labels(13).Font.Size)) & "," & _
                                   Labels(13).Font.Style
 
-            If cZip.SaveEzyFile(strExportFileName, ImagePathTemp, SaveFile.FileName) = True Then
+            If cZip.SaveEzyFile(strExportData, ImagePathTemp, SaveFile.FileName) = True Then
                 MsgBox("Export file successed.", vbInformation)
             Else
                 MsgBox("Export file failed.", vbExclamation)
@@ -252,8 +252,8 @@ LocalError:
 
                     ' Setting Value outside the spin box's Minimum and Maximum throws, which lands
                     ' in LocalError.
-                    txtChequeHeight.Value = ChequeHeight / mScale
-                    txtChequeWidth.Value = ChequeWidth / mScale
+                    txtChequeHeight.Value = ChequeHeight / MScale
+                    txtChequeWidth.Value = ChequeWidth / MScale
 
                     AdjustChequeSize()
 
