@@ -471,7 +471,7 @@ L0:     MsgBox("Error #: " & Err.Number.ToString & vbCrLf & "Error Desc: " & Err
 
     Private Sub ShowRecipient()
         Dim RecipientEntity As String
-        Dim LabelIndex As Long
+        Dim WordIndex As Long
         Dim Tmp() As String
 
         'Check case of recipient
@@ -497,12 +497,12 @@ L0:     MsgBox("Error #: " & Err.Number.ToString & vbCrLf & "Error Desc: " & Err
             Tmp = Split(RecipientEntity, " ")
             lblTemp.Text = ""
             'seperate label into two line
-            For LabelIndex = 0 To UBound(Tmp)
-                lblTemp.Text = lblTemp.Text & " " & Tmp(LabelIndex)
+            For WordIndex = 0 To UBound(Tmp)
+                lblTemp.Text = lblTemp.Text & " " & Tmp(WordIndex)
                 If lblTemp.Width < Labels(14).Width Then
-                    Labels(14).Text = Labels(14).Text & " " & Tmp(LabelIndex)
+                    Labels(14).Text = Labels(14).Text & " " & Tmp(WordIndex)
                 Else
-                    Labels(1).Text = Labels(1).Text & " " & Tmp(LabelIndex)
+                    Labels(1).Text = Labels(1).Text & " " & Tmp(WordIndex)
                 End If
             Next
         Else
@@ -517,7 +517,7 @@ L0:     MsgBox("Error #: " & Err.Number.ToString & vbCrLf & "Error Desc: " & Err
     End Sub
 
     Private Sub ShowWord()
-        Dim LabelIndex As Long
+        Dim WordIndex As Long
         Dim StrWord As String, Tmp() As String
 
         'Convert cheque amount into word
@@ -538,12 +538,12 @@ L0:     MsgBox("Error #: " & Err.Number.ToString & vbCrLf & "Error Desc: " & Err
         lblTemp.Text = ""
 
         'seperate word into two sections + convert both section to new label
-        For LabelIndex = 0 To UBound(Tmp)
-            lblTemp.Text = lblTemp.Text & " " & Tmp(LabelIndex)
+        For WordIndex = 0 To UBound(Tmp)
+            lblTemp.Text = lblTemp.Text & " " & Tmp(WordIndex)
             If lblTemp.Width < Labels(3).Width Then
-                Labels(3).Text = Labels(3).Text & " " & Tmp(LabelIndex)
+                Labels(3).Text = Labels(3).Text & " " & Tmp(WordIndex)
             Else
-                Labels(4).Text = Labels(4).Text & " " & Tmp(LabelIndex)
+                Labels(4).Text = Labels(4).Text & " " & Tmp(WordIndex)
             End If
         Next
 
