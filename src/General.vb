@@ -200,26 +200,26 @@ ErrHandler:
     End Sub
 
     Public Sub DisplayOperatingSystemInformation()
-        Dim vOSv As OperatingSystem
-        Dim vv As Version
+        Dim osInfo As OperatingSystem
+        Dim osVersion As Version
 
         Dim sMsg As String
 
-        vOSv = Environment.OSVersion
-        vv = vOSv.Version
+        osInfo = Environment.OSVersion
+        osVersion = osInfo.Version
 
 
         ' IntPtr.Size * 8 is the bit width of the running process, 32 or 64, not that of the
         ' operating system.
         MsgBox(IntPtr.Size * 8)
 
-        MessageBox.Show("Major Version   = " & vv.Major & vbCrLf & _
-                        "Minor Version   = " & vv.Minor & vbCrLf & _
-                        "Revision        = " & vv.Revision & vbCrLf & _
-                        "Build           = " & vv.Build & vbCrLf & _
-                        "Service Pack    = " & vOSv.ServicePack & vbCrLf & _
-                        "Platform        = " & vOSv.Platform & vbCrLf & _
-                        "Platform String = " & vOSv.VersionString, _
+        MessageBox.Show("Major Version   = " & osVersion.Major & vbCrLf & _
+                        "Minor Version   = " & osVersion.Minor & vbCrLf & _
+                        "Revision        = " & osVersion.Revision & vbCrLf & _
+                        "Build           = " & osVersion.Build & vbCrLf & _
+                        "Service Pack    = " & osInfo.ServicePack & vbCrLf & _
+                        "Platform        = " & osInfo.Platform & vbCrLf & _
+                        "Platform String = " & osInfo.VersionString, _
                         "Operating System Information", _
                         MessageBoxButtons.OK, _
                         MessageBoxIcon.Information)
