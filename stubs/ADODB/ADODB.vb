@@ -111,11 +111,11 @@ Namespace ADODB
 
         ' Runs one statement; a statement that returns columns comes back as an open Recordset.
         Friend Function Run(ByVal Sql As String, ByVal Params As List(Of Parameter)) As Recordset
-            Dim jet As String = Translate(Sql)
+            Dim sqliteSql As String = Translate(Sql)
             Dim rs As New Recordset
-            If jet = "" Then Return rs
+            If sqliteSql = "" Then Return rs
             Using cmd As SqliteCommand = Db.CreateCommand()
-                cmd.CommandText = jet
+                cmd.CommandText = sqliteSql
                 cmd.Transaction = Transaction
                 For i As Integer = 0 To Params.Count - 1
                     cmd.Parameters.Add(New SqliteParameter("@p" & i, If(Params(i).Value, DBNull.Value)))
