@@ -4,7 +4,7 @@ Module mChequePrint
 
     ''' <summary>
     ''' Vertical gap between the bottom of the cheque and the horizontal ruler in PrintRuler's
-    ''' portrait layout, in the same units as the Graphics being drawn on.
+    ''' landscape layout, in the same units as the Graphics being drawn on.
     ''' </summary>
     Public Const TopSpace As Long = 500
     Public Const CutHeight As Long = 720
