@@ -71,7 +71,7 @@ Public Class frmChequeLocation
             frmBankSetup.ChequeOrientation = PageOrientation.Portrait
         End If
 
-        frmBankSetup.PaperSize = cboPaperSize.Text()
+        frmBankSetup.PaperSize = cboPaperSize.Text
         ' Called after every property above is assigned, so it works with the new values.
         frmBankSetup.SetChequeLocation()
 
@@ -141,7 +141,7 @@ Public Class frmChequeLocation
         PrintSample.DocumentName = "Print sample cheque"
 
         'Sets the paper size for printing. 
-        Select Case cboPaperSize.SelectedIndex()
+        Select Case cboPaperSize.SelectedIndex
             'A4
             Case 0
                 ' PaperSize takes hundredths of an inch, so 827 x 1169 is 8.27 x 11.69 in, which
@@ -167,10 +167,10 @@ Public Class frmChequeLocation
         End Select
 
         'Sets the paper source for the printer to use to load paper. 
-        If frmBankSetup.cboPaperSource.SelectedIndex() <> -1 Then
+        If frmBankSetup.cboPaperSource.SelectedIndex <> -1 Then
             ' The paper source combo's index must line up with PaperSources of the printer set
             ' just above.
-            PrintSample.DefaultPageSettings.PaperSource = PrintSample.PrinterSettings.PaperSources(frmBankSetup.cboPaperSource.SelectedIndex())
+            PrintSample.DefaultPageSettings.PaperSource = PrintSample.PrinterSettings.PaperSources(frmBankSetup.cboPaperSource.SelectedIndex)
         End If
 
 
@@ -281,7 +281,7 @@ L0:
             picPortrait.Visible = False
 
             'display current paper's setting
-            Select Case cboPaperSize.SelectedIndex()
+            Select Case cboPaperSize.SelectedIndex
                 'A4
                 Case 0
                     ' The preview is one tenth scale. 11909 x 16834 twips is about 21.0 x 29.7 cm,
@@ -299,7 +299,7 @@ L0:
 
 
             'display current paper's setting
-            Select Case cboPaperSize.SelectedIndex()
+            Select Case cboPaperSize.SelectedIndex
                 'A4
                 Case 0
                     picPaper.Width = mGraphic.fTwipsToPixels(16834, e_Horizontal, Me) / 10
