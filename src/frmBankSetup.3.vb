@@ -222,7 +222,8 @@ Partial Public Class frmBankSetup
     Private Sub txtFieldLeft_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtFieldLeft.ValueChanged
         If textFieldClick = True Then
             ' The value is scaled by MScale and rounded by CLng before conversion to pixels.
-            ' Horizontal values pass 0 and vertical values pass 1, as in the paint handlers.
+            ' Horizontal values pass e_Horizontal and vertical values e_Vertical, as in the paint
+            ' handlers.
             CurrLabel.Left = fTwipsToPixels(CLng(txtFieldLeft.Value * MScale), e_Horizontal, Me)
             PictureHandle(CurrLabel)
         End If

@@ -266,8 +266,7 @@ ErrorHandler:
         lChequeHeight = fTwipsToPrinter(ChequeHeight)
 
         ' Labels move down by the header offset so they print inside the frame that starts at
-        ' lFrameTop.
-        ' The loop after PrintCheque moves them back, after an error too.
+        ' lFrameTop. The loop after PrintCheque moves them back, after an error too.
         For i = 0 To 13
             Labels(i).Top += fTwipsToPrinter(500)
         Next i

@@ -22,7 +22,7 @@ Partial Public Class frmBankSetup
             ' fields must stay in this order. Values are joined by commas with no quoting, so a
             ' comma inside any value, a font name included, would shift every later index on
             ' import; font sizes are written with a point whatever the system's culture. Left and
-            ' Width pass 0 and Top passes 1, matching the import.
+            ' Width pass e_Horizontal and Top passes e_Vertical, matching the import.
             strExportData = ChequeOrientation & "," & _
                                 ChequeWidth & "," & _
                                 ChequeHeight & "," & _

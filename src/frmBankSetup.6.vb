@@ -72,8 +72,9 @@ Partial Public Class frmBankSetup
         textFieldClick = False
 
         With Me
-            ' The second argument is 0 for horizontal values and 1 for vertical ones. Each result
-            ' is rounded to two decimals and set as the box's Value, no lower than its Minimum 0.
+            ' The second argument is e_Horizontal for horizontal values and e_Vertical for vertical
+            ' ones. Each result is rounded to two decimals and set as the box's Value, no lower
+            ' than its Minimum 0.
             txtFieldLeft.Value = Math.Max(0D, CDec(Format(mGraphic.fPixelsToTwips(lLeft, e_Horizontal, Me) / mGraphic.MScale, "0.00")))
             txtFieldTop.Value = Math.Max(0D, CDec(Format(mGraphic.fPixelsToTwips(lTop, e_Vertical, Me) / mGraphic.MScale, "0.00")))
             txtFieldWidth.Value = Math.Max(0D, CDec(Format(mGraphic.fPixelsToTwips(lWidth, e_Horizontal, Me) / mGraphic.MScale, "0.00")))
@@ -139,7 +140,8 @@ Partial Public Class frmBankSetup
         Dim SQLstring As String
         ' The VALUES must follow the column list one for one, so adding or moving a column means
         ' changing both lists in step. BankAdd and Notes are always written as empty strings.
-        ' Positions are converted from pixels to twips, with 0 for left and width and 1 for top.
+        ' Positions are converted from pixels to twips, with e_Horizontal for left and width and
+        ' e_Vertical for top.
         ' Labels 0 to 4 fill the Date, Recipient, Amount, Word1 and Word2 columns, labels 5 to 12
         ' fill SDateD1 through SDateY4, and label 13 fills Memo. Only the font of label 5 is
         ' stored, as the one SDate font for all eight digits. PrintMemo receives the text of a

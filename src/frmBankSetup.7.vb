@@ -27,8 +27,8 @@ Partial Public Class frmBankSetup
         ' data folder, and ChequeImgPath has to store that new path.
         CheckSaveImage()
 
-        ' Left and Width pass 0 and Top passes 1 to fPixelsToTwips. The eight date boxes share one
-        ' font, taken from Labels(5).
+        ' Left and Width pass e_Horizontal and Top passes e_Vertical to fPixelsToTwips. The eight
+        ' date boxes share one font, taken from Labels(5).
         MySQL = "UPDATE BankDetails " & _
                 "SET BankName = " & Chr(34) & SqlText(txtBankName.Text) & Chr(34) & _
                 ", BankCode = " & Chr(34) & SqlText(txtBankCode.Text) & Chr(34) & _

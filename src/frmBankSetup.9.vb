@@ -4,7 +4,8 @@ Partial Public Class frmBankSetup
     Public Sub SetChequeLocation()
         With lblCheque
             ' Sizes are in twips scaled by MScale, and the converted value is divided by 15 to
-            ' give the preview size; 0 is passed for horizontal values and 1 for vertical ones.
+            ' give the preview size; e_Horizontal is passed for horizontal values and e_Vertical for
+            ' vertical ones.
             .Width = fTwipsToPixels(txtChequeWidth.Value * MScale, e_Horizontal, Me) / 15
             .Height = fTwipsToPixels(txtChequeHeight.Value * MScale, e_Vertical, Me) / 15
 

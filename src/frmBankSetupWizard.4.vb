@@ -272,7 +272,7 @@ eh:
     Private Sub btn4Up_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn4Up.Click
         'align the adjust position by minus the current position of textTop
         If frmMain.chequeMeasurement = eMeasure.Centimeter Then
-            ' In centimetres (chequeMeasurement 1) one press moves 0.1, otherwise 0.05.
+            ' In centimetres one press moves 0.1, otherwise 0.05.
             ' NumericUpDown raises an error if the result passes its Minimum or Maximum.
             txtTop.Value -= 0.1
         Else

@@ -143,10 +143,10 @@ Partial Public Class frmBankSetupWizard
         Dim qCommand As String
         ' Text fields are placed inside double-quoted literals with each quote doubled. For
         ' example, a"b is stored as "a""b". BankAdd and Notes are always saved as empty strings.
-        ' Label positions go from pixels to twips, with 0 for Left and Width and 1 for Top. Font
-        ' sizes go through Str, so 8.25 is written with a point whatever the culture. All
-        ' SDate fields use the font of Labels(5). Labels(14) is not saved. DateType and
-        ' SecureStyle get SelectedIndex, which is -1 when nothing is selected.
+        ' Label positions go from pixels to twips, with e_Horizontal for Left and Width and
+        ' e_Vertical for Top. Font sizes go through Str, so 8.25 is written with a point whatever
+        ' the culture. All SDate fields use the font of Labels(5). Labels(14) is not saved.
+        ' DateType and SecureStyle get SelectedIndex, which is -1 when nothing is selected.
         qCommand = "INSERT INTO BankDetails (BankName, BankCode, AccNo, Branch, BankAdd, ChequeRunNo, Notes, " & _
         "AmountLanguage, ChequeImgPath, PrinterName, Orientation, ChequeWidth, ChequeHeight, ChequeTop, ChequeLeft, " & _
         "DateType, DateLeft, DateTop, DateWidth, DateFont, DateFontSize, DateFontStyle, RecipientLeft, RecipientTop, " & _

@@ -21,7 +21,7 @@ Partial Public Class frmBankSetupWizard
         ' statement stores ImagePath.
         CheckSaveImage()
 
-        ' Left and Width are converted with argument 0 and Top with argument 1. Label heights are
+        ' Left and Width are converted with e_Horizontal and Top with e_Vertical. Label heights are
         ' not stored. All eight SDate boxes share one font, which is read from SDateD1. Font sizes
         ' go through Str, so 8.25 is written with a point whatever the culture. PrintMemo is
         ' concatenated as the Boolean text True or False.
@@ -243,8 +243,8 @@ ErrorLine:
         chkPrintMemo.Checked = False
         CheckPrintMemo()
 
-        ' An orientation of 1 selects landscape in SetChequeLocation, and any other value selects
-        ' portrait.
+        ' PageOrientation.Landscape selects landscape in SetChequeLocation, and any other value
+        ' selects portrait.
         ChequeOrientation = PageOrientation.Landscape
         ChequeTop = 0
         ChequeLeft = 0
@@ -294,8 +294,7 @@ ErrorLine:
             radioPortrait.Checked = True
         End If
 
-        ' ChequeTop uses the vertical conversion (1) and ChequeLeft uses the horizontal conversion
-        ' (0).
+        ' ChequeTop uses the vertical conversion and ChequeLeft uses the horizontal conversion.
         InsertTop(fTwipsToPixels(ChequeTop, e_Vertical, Me))
         InsertLeft(fTwipsToPixels(ChequeLeft, e_Horizontal, Me))
 

@@ -28,8 +28,8 @@ Partial Public Class frmBankSetupWizard
             ChequeLeft = GetFileAsText(5)
             cboDateType.SelectedIndex = GetFileAsText(6)
 
-            ' Left and Width are passed to fTwipsToPixels with 0, and Top with 1. Each of labels 0
-            ' to 4 uses six fields: left, top, width, font name, size and style.
+            ' Left and Width are passed to fTwipsToPixels with e_Horizontal, and Top with e_Vertical.
+            ' Each of labels 0 to 4 uses six fields: left, top, width, font name, size and style.
             Labels(0).Left = fTwipsToPixels(CLng(GetFileAsText(7)), e_Horizontal, Me)
             Labels(0).Top = fTwipsToPixels(CLng(GetFileAsText(8)), e_Vertical, Me)
             Labels(0).Width = fTwipsToPixels(CLng(GetFileAsText(9)), e_Horizontal, Me)

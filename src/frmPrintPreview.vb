@@ -103,8 +103,8 @@ Public Class frmPrintPreview
 
 Labels_0_Setting: 'Date
             With Labels(0)
-                ' The second argument is 0 for horizontal values and 1 for vertical ones
-                ' throughout this form.
+                ' The second argument is e_Horizontal for horizontal values and e_Vertical for
+                ' vertical ones throughout this form.
                 .Left = fTwipsToPixels(RS.Fields("DateLeft").Value, e_Horizontal, Me)
                 .Top = fTwipsToPixels(RS.Fields("DateTop").Value, e_Vertical, Me)
                 .Width = fTwipsToPixels(RS.Fields("DateWidth").Value, e_Horizontal, Me)
@@ -354,7 +354,7 @@ L0:     MsgBox("Error #: " & Err.Number.ToString & vbCrLf & "Error Desc: " & Err
                 PrintCheque.DefaultPageSettings.PaperSize = New PaperSize("A4", 827, 1169)
                 If ChequeOrientation = PageOrientation.Landscape Then PrintCheque.DefaultPageSettings.Landscape = False Else PrintCheque.DefaultPageSettings.Landscape = True
             Case "Cheque Size"
-                ' Orientation 1 keeps the cheque width by height. Any other value swaps the sides
+                ' Landscape keeps the cheque width by height. Any other value swaps the sides
                 ' and sets landscape.
                 If ChequeOrientation = PageOrientation.Landscape Then
                     PrintCheque.DefaultPageSettings.PaperSize = New PaperSize("Custom size", fTwipsToPrinter(pvChequeWidth), fTwipsToPrinter(pvChequeHeight))

@@ -201,7 +201,7 @@ Module mChequePrint
             intRulerTop = 500
         ElseIf ChequeOrientation = PageOrientation.Portrait Then
             ' Negating the length and the offset puts the ticks and numbers on the other side of
-            ' the line. intTop is never set for orientation 2, so it stays 0.
+            ' the line. intTop is never set for Portrait, so it stays 0.
             intRulerLength = intRulerLength * -1
             intRulerLeft = intRulerLeft * -1 * 3
             intRulerTop = intTop
